@@ -1,0 +1,49 @@
+Partial Class ordTopForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents InvDnBut As System.Windows.Forms.Button
+    Friend WithEvents InvUpBut As System.Windows.Forms.Button
+    Friend WithEvents NewBut As System.Windows.Forms.Button
+    Friend WithEvents copyBut As System.Windows.Forms.Button
+    Friend WithEvents invDocVBut As System.Windows.Forms.Button
+    Friend WithEvents loadoldBut As System.Windows.Forms.Button
+    Friend WithEvents EmailBut As System.Windows.Forms.Button
+    Friend WithEvents PayInvBut As System.Windows.Forms.Button
+    Friend WithEvents viewTotBut As System.Windows.Forms.Button
+    Friend WithEvents PartFillBut As System.Windows.Forms.Button
+    Friend WithEvents PrnBut As System.Windows.Forms.Button
+    Friend WithEvents Label134 As System.Windows.Forms.Label
+    Friend WithEvents ReturnBut As System.Windows.Forms.Button
+    Friend WithEvents Label135 As System.Windows.Forms.Label
+    Friend WithEvents AccDocBut As System.Windows.Forms.Button
+    Friend WithEvents ServiceBut As System.Windows.Forms.Button
+    Friend WithEvents stock2But As System.Windows.Forms.Button
+    Friend WithEvents wrapBut As System.Windows.Forms.Button
+    Friend WithEvents partpayBut As System.Windows.Forms.Button
+    Friend WithEvents replaceBut As System.Windows.Forms.Button
+    Friend WithEvents emailsaveBut As System.Windows.Forms.Button
+    Friend WithEvents VTotBut As System.Windows.Forms.Button
+    Friend WithEvents InvDocBut As System.Windows.Forms.Button
+    Friend WithEvents Label136 As System.Windows.Forms.Label
+    Friend WithEvents FindOPTPanel As System.Windows.Forms.Panel
+    Friend WithEvents AskPriceCk As System.Windows.Forms.CheckBox
+    Friend WithEvents askQutCk As System.Windows.Forms.CheckBox
+    Friend WithEvents allPartsOpt As System.Windows.Forms.RadioButton
+    Friend WithEvents Label139 As System.Windows.Forms.Label
+    Friend WithEvents SaveBut As System.Windows.Forms.Button
+    Friend WithEvents prnSavBut As System.Windows.Forms.Button
+    Friend WithEvents Label140 As System.Windows.Forms.Label
+    Friend WithEvents SavefindsetBut As System.Windows.Forms.Button
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents stocklabel As System.Windows.Forms.Label
+    Friend WithEvents Label113 As System.Windows.Forms.Label
+    Friend WithEvents BOrderLabel As System.Windows.Forms.Label
+    Friend WithEvents Label119 As System.Windows.Forms.Label
+    Friend WithEvents Label117 As System.Windows.Forms.Label
+    Friend WithEvents binLabel As System.Windows.Forms.Label
+    Friend WithEvents Label143 As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents loadStockbookBut As System.Windows.Forms.Button
+    Friend WithEvents ExitStockBut As System.Windows.Forms.Button
+    Friend WithEvents Label109 As System.Windows.Forms.Label
+End Class

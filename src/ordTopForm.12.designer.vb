@@ -1,0 +1,55 @@
+Partial Class ordTopForm
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Label114 As System.Windows.Forms.Label
+    Friend WithEvents Label116 As System.Windows.Forms.Label
+    Friend WithEvents Label118 As System.Windows.Forms.Label
+    Friend WithEvents Label120 As System.Windows.Forms.Label
+    Friend WithEvents Label138 As System.Windows.Forms.Label
+    Friend WithEvents reloadBut As System.Windows.Forms.Button
+    Friend WithEvents TypeLabel As System.Windows.Forms.Label
+    Friend WithEvents Notepanel As System.Windows.Forms.Panel
+    Friend WithEvents Label142 As System.Windows.Forms.Label
+    Friend WithEvents Label146 As System.Windows.Forms.Label
+    Friend WithEvents Label145 As System.Windows.Forms.Label
+    Friend WithEvents Label144 As System.Windows.Forms.Label
+    Friend WithEvents Label147 As System.Windows.Forms.Label
+    Friend WithEvents noteexitBut As System.Windows.Forms.Button
+    Friend WithEvents NotesBox As System.Windows.Forms.TextBox
+    Friend WithEvents showPictBut As System.Windows.Forms.Button
+    Friend WithEvents picturePanel As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicttopPanel As System.Windows.Forms.Panel
+    Friend WithEvents picBut As System.Windows.Forms.Button
+    Friend WithEvents upPicBut As System.Windows.Forms.Button
+    Friend WithEvents maxpicBut As System.Windows.Forms.Button
+    Friend WithEvents dnpicbut As System.Windows.Forms.Button
+    Friend WithEvents exPicbut As System.Windows.Forms.Button
+    Friend WithEvents Label148 As System.Windows.Forms.Label
+    Friend WithEvents spellBut As System.Windows.Forms.Button
+    Friend WithEvents noteBut As System.Windows.Forms.Button
+    Friend WithEvents Label149 As System.Windows.Forms.Label
+    Friend WithEvents C1Spell1 As C1.Win.C1Spell.C1Spell
+    Friend WithEvents spellnoteBut As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents CEmailBut As System.Windows.Forms.Button
+    Friend WithEvents pay2but As System.Windows.Forms.Button
+    Friend WithEvents listfullCk As System.Windows.Forms.CheckBox
+    Friend WithEvents scanbackCk As System.Windows.Forms.CheckBox
+    Friend WithEvents ReturnCk As System.Windows.Forms.RadioButton
+    Friend WithEvents Label121 As System.Windows.Forms.Label
+    Friend WithEvents BkOrderOpt As System.Windows.Forms.RadioButton
+    Friend WithEvents ReOderOpt As System.Windows.Forms.RadioButton
+    Friend WithEvents AllSuppCk As System.Windows.Forms.CheckBox
+    Friend WithEvents TSuppCk As System.Windows.Forms.CheckBox
+    Friend WithEvents Label115 As System.Windows.Forms.Label
+    Friend WithEvents DateLabel As System.Windows.Forms.Label
+    Friend WithEvents reorderLabel As System.Windows.Forms.Label
+    Friend WithEvents Label128 As System.Windows.Forms.Label
+    Friend WithEvents onOrderLabel As System.Windows.Forms.Label
+    Friend WithEvents emailPanel As System.Windows.Forms.Panel
+    Friend WithEvents Label141 As System.Windows.Forms.Label
+    Friend WithEvents OrPan As System.Windows.Forms.Panel
+    Friend WithEvents BrPan As System.Windows.Forms.Panel
+    Friend WithEvents GrPan As System.Windows.Forms.Panel
+End Class
