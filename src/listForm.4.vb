@@ -79,7 +79,7 @@ Partial Public Class listForm
         If Val(IvAray0(AC).sentEmail0) = 1 Then A = A & "E"
         ' A starts as two spaces, so the last two characters right-align the flags: "P" gives "
         ' P", "E" gives " E", both give "PE" and neither gives two spaces.
-        C = Right(A, 2)
+        C = Strings.Right(A, 2)
         Call PrintText(e, C, 212, T, True)
 
         Call TextLongprint(e, Trim(IvAray0(AC).name0) & "  " & Trim(IvAray0(AC).first0), 175, 235, T, 1, 10, 0)

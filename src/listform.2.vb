@@ -217,7 +217,7 @@ Partial Public Class listForm
         If Me.WindowState = FormWindowState.Maximized Then
             Me.WindowState = FormWindowState.Normal
             Me.Height = 718
-            Me.Width = 2024
+            Me.Width = 1024
             Listall.Focus()
             Exit Sub
         End If

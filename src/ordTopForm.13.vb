@@ -148,7 +148,7 @@ Partial Public Class ordTopForm
             ' Rounds the total to the nearest 5 cents by its last cent digit: 0-2 go down to 0,
             ' 3-7 go to 5, and 8-9 go up to the next 10. For example, 12.34 becomes 12.35, 12.38
             ' becomes 12.40 and 12.32 becomes 12.30.
-            Dim rounddol As Decimal = Val(Right(IvTopRec0.invTotal0, 1)) / 100
+            Dim rounddol As Decimal = Val(Strings.Right(IvTopRec0.invTotal0, 1)) / 100
             If CDbl(rounddol) < 0.03 Then tot = tot - rounddol
             If CDbl(rounddol) > 0.02 And CDbl(rounddol) < 0.08 Then tot = tot - rounddol + 0.05
             If CDbl(rounddol) > 0.07 Then tot = tot - rounddol + 0.1

@@ -181,7 +181,7 @@ Partial Public Class ordTopForm
         ' So "A123" gives book A, order 123, and "A12x" gives order 12.
         InvNumber = Val(Mid$(Rub, 2, Len(Rub) - 1))
         H = 0
-        RecF = New FileInfo(NetPath & Pre & "ordtop.iv4")
+        RecF = New FileInfo(NetPath & Pre & "OrdTop.iv4")
         If RecF.Exists = True Then loadone(Pre & "ordtop.iv4", H, 1, 20, IvTopLn)
         ' H is used as the book's last order number. It stays 0 when the prefixed book file does
         ' not exist.

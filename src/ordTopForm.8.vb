@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 Imports C1.Win.C1Spell
 Imports Microsoft.VisualBasic.Compatibility
-Partial Friend Class ordTopForm
+Partial Public Class ordTopForm
 	Inherits System.Windows.Forms.Form
 	''' <summary>
 	''' WithEvents lets handler methods bind to these controls through Handles clauses. Assigning a

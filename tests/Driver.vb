@@ -1,0 +1,117 @@
+''' <summary>
+''' Drives the program as a user would, in this process: a fresh company folder per test, the
+''' program's own default form instances, and message boxes and dialogs answered from the test.
+''' </summary>
+Public Module Driver
+
+    Public Folder As String
+    ''' <summary>Texts of the message boxes answered so far in this test.</summary>
+    Public Messages As New List(Of String)
+    Private ReadOnly answers As New List(Of Func(Of Form, Boolean))
+    Private WithEvents clock As Timer
+
+    ''' <summary>Makes an empty company folder holding the program's sounds, makes it current and starts the session.</summary>
+    Public Sub NewCompany()
+        Folder = Path.Combine(Path.GetTempPath(), "ordtest-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Directory.CreateDirectory(Folder)
+        For Each wav As String In Directory.GetFiles(Path.Combine(RepoRoot(), "company"))
+            File.Copy(wav, Path.Combine(Folder, Path.GetFileName(wav)))
+        Next
+        Environment.CurrentDirectory = Folder
+        Messages.Clear()
+        answers.Clear()
+        If clock Is Nothing Then clock = New Timer With {.Interval = 40}
+        clock.Enabled = True
+    End Sub
+
+    ''' <summary>Starts the program's session on the current company folder.</summary>
+    Public Sub StartProgram()
+        StartSession()
+    End Sub
+
+    Public Function RepoRoot() As String
+        Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
+        Do Until Directory.Exists(Path.Combine(dir, "company")) AndAlso Directory.Exists(Path.Combine(dir, "src"))
+            dir = Path.GetDirectoryName(dir.TrimEnd(Path.DirectorySeparatorChar))
+        Loop
+        Return dir
+    End Function
+
+    ''' <summary>The program's default instance of a form (what its code calls ordTopForm, listForm ...).</summary>
+    Public Function Screen(Of T As Form)() As T
+        Dim project As Type = GetType(ordForm).Assembly.GetType("Order.My.MyProject")
+        Dim forms As Object = project.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing, Nothing)
+        Return forms.GetType().GetProperty(GetType(T).Name).GetValue(forms, Nothing)
+    End Function
+
+    ''' <summary>Answers the next message box with the button whose caption is given ("OK", "Yes", "No", "Cancel").</summary>
+    Public Sub Answer(ByVal button As String)
+        answers.Add(Function(f As Form)
+                        If Not f.GetType().Name.Contains("MessageBox") Then Return False
+                        Messages.Add(MessageText(f))
+                        For Each c As Control In f.Controls
+                            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = button Then CType(c, Button).PerformClick() : Return True
+                        Next
+                        Throw New InvalidOperationException("no button " & button)
+                    End Function)
+    End Sub
+
+    ''' <summary>Acts on the next dialog of type T once it shows, e.g. clicks its OK button.</summary>
+    Public Sub OnDialog(Of T As Form)(ByVal act As Action(Of T))
+        answers.Add(Function(f As Form)
+                        If Not TypeOf f Is T OrElse Not f.Visible Then Return False
+                        act(CType(f, T))
+                        Return True
+                    End Function)
+    End Sub
+
+    Private Function MessageText(ByVal f As Form) As String
+        For Each fi As Reflection.FieldInfo In f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+            If fi.FieldType Is GetType(String) AndAlso fi.Name.ToLower().Contains("text") Then Return CStr(fi.GetValue(f))
+        Next
+        Return f.Text
+    End Function
+
+    Private Sub clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles clock.Tick
+        If answers.Count = 0 Then Exit Sub
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If answers(0)(f) Then answers.RemoveAt(0) : Exit Sub
+        Next
+    End Sub
+
+    ''' <summary>True when every queued answer was used.</summary>
+    Public Function AllAnswered() As Boolean
+        Return answers.Count = 0
+    End Function
+
+    ''' <summary>Lets the screens process their pending events and timers for a while.</summary>
+    Public Sub Pump(Optional ByVal ms As Integer = 100)
+        Dim until As Date = Now.AddMilliseconds(ms)
+        Do While Now < until
+            Application.DoEvents()
+            Threading.Thread.Sleep(5)
+        Loop
+    End Sub
+
+    ''' <summary>Saves an order record and its lines as the program does.</summary>
+    Public Sub SaveSampleOrder(ByVal book As String, ByVal number As Integer, ByVal stat As String, ByVal name As String, ByVal total As Double, Optional ByVal paid As Double = 0, Optional ByVal tax As Double = 0, Optional ByVal freight As Double = 0)
+        cleanInvTop(IvTopRec0)
+        For n As Integer = 1 To 80
+            cleanInvline(ivlist0(n))
+        Next
+        IvTopRec0.Stat0 = stat
+        IvTopRec0.name0 = name
+        IvTopRec0.Actnum0 = "00002"
+        IvTopRec0.IDay0 = dateday0 : IvTopRec0.IMonth0 = datemonth0 : IvTopRec0.IYear0 = dateyear0
+        IvTopRec0.crdate0 = dateyear0 & datemonth0 & dateday0
+        IvTopRec0.invTotal0 = Format(total, "0.00")
+        IvTopRec0.invtaxtot0 = Format(tax, "0.00")
+        IvTopRec0.LabourTot0 = Format(freight, "0.00")
+        IvTopRec0.PartPaid0 = Format(paid, "0.00")
+        IvTopRec0.printStat0 = "0" : IvTopRec0.sentEmail0 = "0" : IvTopRec0.locktag0 = "0"
+        IvTopRec0.term0 = "30" : IvTopRec0.md0 = "D" : IvTopRec0.Staff0 = "01"
+        IvTopRec0.PageLen0 = "0"
+        saveOrder(book, number)
+    End Sub
+
+End Module
