@@ -29,6 +29,15 @@ Public Module Driver
         StartSession()
     End Sub
 
+    ''' <summary>Writes the stand-in Stock program's sample company into the current folder and starts the session on it.</summary>
+    Public Sub SampleCompany()
+        Dim stock As String = Path.Combine(RepoRoot(), "stubs", "Stock", "bin", "Debug", "net48", "Stock.exe")
+        Using run As Process = Process.Start(New ProcessStartInfo("mono", Chr(34) & stock & Chr(34) & " sample") With {.WorkingDirectory = Folder, .UseShellExecute = False})
+            run.WaitForExit()
+        End Using
+        StartProgram()
+    End Sub
+
     Public Function RepoRoot() As String
         Dim dir As String = AppDomain.CurrentDomain.BaseDirectory
         Do Until Directory.Exists(Path.Combine(dir, "company")) AndAlso Directory.Exists(Path.Combine(dir, "src"))
