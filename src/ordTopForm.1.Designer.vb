@@ -133,6 +133,7 @@ Partial Public Class ordTopForm
     Friend WithEvents Label100 As System.Windows.Forms.Label
     Friend WithEvents Label102 As System.Windows.Forms.Label
     Friend WithEvents Label112 As System.Windows.Forms.Label
+
     Private tabNo As Integer
 
     Private Function Mk(Of T As {Control, New})(ByVal parent As Control, ByVal x As Integer, ByVal y As Integer, ByVal w As Integer, ByVal h As Integer, Optional ByVal text As String = "", Optional ByVal tag As String = Nothing) As T
@@ -360,10 +361,14 @@ Partial Public Class ordTopForm
         Me.m3 = HotKey(Me.HotKeyPanel, 2, 82, 76, 38, "3")
         Me.m4 = HotKey(Me.HotKeyPanel, 2, 122, 76, 38, "4")
         Me.HotkeyExit = Mk(Of Button)(Me.HotKeyPanel, 2, 164, 76, 40, "Hide")
-        Me.b1 = HotKey(Me.HotKeyPanel, 82, 2, 61, 49, "1") : Me.b2 = HotKey(Me.HotKeyPanel, 145, 2, 61, 49, "2") : Me.b3 = HotKey(Me.HotKeyPanel, 208, 2, 61, 49, "3") : Me.b4 = HotKey(Me.HotKeyPanel, 271, 2, 61, 49, "4") : Me.b5 = HotKey(Me.HotKeyPanel, 334, 2, 61, 49, "5") : Me.b6 = HotKey(Me.HotKeyPanel, 397, 2, 61, 49, "6") : Me.b7 = HotKey(Me.HotKeyPanel, 460, 2, 61, 49, "7") : Me.b8 = HotKey(Me.HotKeyPanel, 523, 2, 61, 49, "8") : Me.b9 = HotKey(Me.HotKeyPanel, 586, 2, 61, 49, "9") : Me.b10 = HotKey(Me.HotKeyPanel, 649, 2, 61, 49, "10")
-        Me.b11 = HotKey(Me.HotKeyPanel, 82, 53, 61, 49, "11") : Me.b12 = HotKey(Me.HotKeyPanel, 145, 53, 61, 49, "12") : Me.b13 = HotKey(Me.HotKeyPanel, 208, 53, 61, 49, "13") : Me.b14 = HotKey(Me.HotKeyPanel, 271, 53, 61, 49, "14") : Me.b15 = HotKey(Me.HotKeyPanel, 334, 53, 61, 49, "15") : Me.b16 = HotKey(Me.HotKeyPanel, 397, 53, 61, 49, "16") : Me.b17 = HotKey(Me.HotKeyPanel, 460, 53, 61, 49, "17") : Me.b18 = HotKey(Me.HotKeyPanel, 523, 53, 61, 49, "18") : Me.b19 = HotKey(Me.HotKeyPanel, 586, 53, 61, 49, "19") : Me.b20 = HotKey(Me.HotKeyPanel, 649, 53, 61, 49, "20")
-        Me.b21 = HotKey(Me.HotKeyPanel, 82, 104, 61, 49, "21") : Me.b22 = HotKey(Me.HotKeyPanel, 145, 104, 61, 49, "22") : Me.b23 = HotKey(Me.HotKeyPanel, 208, 104, 61, 49, "23") : Me.b24 = HotKey(Me.HotKeyPanel, 271, 104, 61, 49, "24") : Me.b25 = HotKey(Me.HotKeyPanel, 334, 104, 61, 49, "25") : Me.b26 = HotKey(Me.HotKeyPanel, 397, 104, 61, 49, "26") : Me.b27 = HotKey(Me.HotKeyPanel, 460, 104, 61, 49, "27") : Me.b28 = HotKey(Me.HotKeyPanel, 523, 104, 61, 49, "28") : Me.b29 = HotKey(Me.HotKeyPanel, 586, 104, 61, 49, "29") : Me.b30 = HotKey(Me.HotKeyPanel, 649, 104, 61, 49, "30")
-        Me.b31 = HotKey(Me.HotKeyPanel, 82, 155, 61, 49, "31") : Me.b32 = HotKey(Me.HotKeyPanel, 145, 155, 61, 49, "32") : Me.b33 = HotKey(Me.HotKeyPanel, 208, 155, 61, 49, "33") : Me.b34 = HotKey(Me.HotKeyPanel, 271, 155, 61, 49, "34") : Me.b35 = HotKey(Me.HotKeyPanel, 334, 155, 61, 49, "35") : Me.b36 = HotKey(Me.HotKeyPanel, 397, 155, 61, 49, "36") : Me.b37 = HotKey(Me.HotKeyPanel, 460, 155, 61, 49, "37") : Me.b38 = HotKey(Me.HotKeyPanel, 523, 155, 61, 49, "38") : Me.b39 = HotKey(Me.HotKeyPanel, 586, 155, 61, 49, "39") : Me.b40 = HotKey(Me.HotKeyPanel, 649, 155, 61, 49, "40")
+        Me.b1 = HotKey(Me.HotKeyPanel, 82, 2, 61, 49, "1") : Me.b2 = HotKey(Me.HotKeyPanel, 145, 2, 61, 49, "2") : Me.b3 = HotKey(Me.HotKeyPanel, 208, 2, 61, 49, "3") : Me.b4 = HotKey(Me.HotKeyPanel, 271, 2, 61, 49, "4") : Me.b5 = HotKey(Me.HotKeyPanel, 334, 2, 61, 49, "5")
+        Me.b6 = HotKey(Me.HotKeyPanel, 397, 2, 61, 49, "6") : Me.b7 = HotKey(Me.HotKeyPanel, 460, 2, 61, 49, "7") : Me.b8 = HotKey(Me.HotKeyPanel, 523, 2, 61, 49, "8") : Me.b9 = HotKey(Me.HotKeyPanel, 586, 2, 61, 49, "9") : Me.b10 = HotKey(Me.HotKeyPanel, 649, 2, 61, 49, "10")
+        Me.b11 = HotKey(Me.HotKeyPanel, 82, 53, 61, 49, "11") : Me.b12 = HotKey(Me.HotKeyPanel, 145, 53, 61, 49, "12") : Me.b13 = HotKey(Me.HotKeyPanel, 208, 53, 61, 49, "13") : Me.b14 = HotKey(Me.HotKeyPanel, 271, 53, 61, 49, "14") : Me.b15 = HotKey(Me.HotKeyPanel, 334, 53, 61, 49, "15")
+        Me.b16 = HotKey(Me.HotKeyPanel, 397, 53, 61, 49, "16") : Me.b17 = HotKey(Me.HotKeyPanel, 460, 53, 61, 49, "17") : Me.b18 = HotKey(Me.HotKeyPanel, 523, 53, 61, 49, "18") : Me.b19 = HotKey(Me.HotKeyPanel, 586, 53, 61, 49, "19") : Me.b20 = HotKey(Me.HotKeyPanel, 649, 53, 61, 49, "20")
+        Me.b21 = HotKey(Me.HotKeyPanel, 82, 104, 61, 49, "21") : Me.b22 = HotKey(Me.HotKeyPanel, 145, 104, 61, 49, "22") : Me.b23 = HotKey(Me.HotKeyPanel, 208, 104, 61, 49, "23") : Me.b24 = HotKey(Me.HotKeyPanel, 271, 104, 61, 49, "24") : Me.b25 = HotKey(Me.HotKeyPanel, 334, 104, 61, 49, "25")
+        Me.b26 = HotKey(Me.HotKeyPanel, 397, 104, 61, 49, "26") : Me.b27 = HotKey(Me.HotKeyPanel, 460, 104, 61, 49, "27") : Me.b28 = HotKey(Me.HotKeyPanel, 523, 104, 61, 49, "28") : Me.b29 = HotKey(Me.HotKeyPanel, 586, 104, 61, 49, "29") : Me.b30 = HotKey(Me.HotKeyPanel, 649, 104, 61, 49, "30")
+        Me.b31 = HotKey(Me.HotKeyPanel, 82, 155, 61, 49, "31") : Me.b32 = HotKey(Me.HotKeyPanel, 145, 155, 61, 49, "32") : Me.b33 = HotKey(Me.HotKeyPanel, 208, 155, 61, 49, "33") : Me.b34 = HotKey(Me.HotKeyPanel, 271, 155, 61, 49, "34") : Me.b35 = HotKey(Me.HotKeyPanel, 334, 155, 61, 49, "35")
+        Me.b36 = HotKey(Me.HotKeyPanel, 397, 155, 61, 49, "36") : Me.b37 = HotKey(Me.HotKeyPanel, 460, 155, 61, 49, "37") : Me.b38 = HotKey(Me.HotKeyPanel, 523, 155, 61, 49, "38") : Me.b39 = HotKey(Me.HotKeyPanel, 586, 155, 61, 49, "39") : Me.b40 = HotKey(Me.HotKeyPanel, 649, 155, 61, 49, "40")
         Me.StockPanel = Mk(Of Panel)(Me, 0, 52, 1008, 175, "", "Stock mode: find, scan and add parts to the order.")
         Me.StockPanel.Visible = False
         Me.FileListBox = Mk(Of Microsoft.VisualBasic.Compatibility.VB6.FileListBox)(Me.StockPanel, 64, 4, 152, 164)
@@ -372,16 +377,16 @@ Partial Public Class ordTopForm
         Me.fileBox = Mk(Of TextBox)(Me.StockPanel, 64, 4, 150, 20, "", "The stock file; click to pick another (F5).")
         Me.Label85 = Mk(Of Label)(Me.StockPanel, 222, 7, 40, 16, "Part")
         Me.ScanBox = Mk(Of TextBox)(Me.StockPanel, 264, 4, 200, 20, "", "Type or scan a part number.  = Find, + Refind, # Scan.")
-        Me.OkScanBut = Mk(Of Button)(Me.StockPanel, 468, 2, 70, 24, "&Select", "Add the part or run the search (Enter).")
-        Me.FindCk = Mk(Of RadioButton)(Me.StockPanel, 544, 5, 58, 18, "Find =", "Find parts whose ticked fields hold the text.")
-        Dim scan As RadioButton = Mk(Of RadioButton)(Me.StockPanel, 604, 5, 58, 18, "Scan #", "Scan or type a part number to add it (F6).")
+        Me.OkScanBut = Mk(Of Button)(Me.StockPanel, 468, 2, 64, 24, "&Select", "Add the part or run the search (Enter).")
+        Me.FindCk = Mk(Of RadioButton)(Me.StockPanel, 536, 5, 62, 18, "Find =", "Find parts whose ticked fields hold the text.")
+        Dim scan As RadioButton = Mk(Of RadioButton)(Me.StockPanel, 600, 5, 64, 18, "Scan #", "Scan or type a part number to add it (F6).")
         scan.Checked = True
         Me.ScanCk = scan
-        Me.RefindCK = Mk(Of RadioButton)(Me.StockPanel, 664, 5, 68, 18, "Refind +", "Search again within the parts listed.")
-        Me.ListSizeSmBut = Mk(Of Button)(Me.StockPanel, 736, 2, 70, 24, "Small List", "Make the parts list small (Ctrl+Up).")
+        Me.RefindCK = Mk(Of RadioButton)(Me.StockPanel, 666, 5, 78, 18, "Refind +", "Search again within the parts listed.")
+        Me.ListSizeSmBut = Mk(Of Button)(Me.StockPanel, 746, 2, 70, 24, "Small List", "Make the parts list small (Ctrl+Up).")
         Me.ListSizeSmBut.Visible = False
-        Me.ListSizeLgBut = Mk(Of Button)(Me.StockPanel, 808, 2, 70, 24, "Full List", "Make the parts list full size (Ctrl+Down).")
-        Me.Label86 = Mk(Of Label)(Me.StockPanel, 882, 7, 122, 16, "F5 File   F6 Scan")
+        Me.ListSizeLgBut = Mk(Of Button)(Me.StockPanel, 820, 2, 70, 24, "Full List", "Make the parts list full size (Ctrl+Down).")
+        Me.Label86 = Mk(Of Label)(Me.StockPanel, 894, 7, 110, 16, "F5 File   F6 Scan")
         Me.PartsList = Mk(Of ListView)(Me.StockPanel, 0, 30, 716, 145, "", "Double click or Enter adds a part; right click edits it; click a heading to sort.")
         Me.PartsList.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Bottom
         Me.PartsList.View = View.Details
@@ -481,15 +486,15 @@ Partial Public Class ordTopForm
         Me.salespL = Mk(Of Label)(Me.EditTopPanel, 674, 119, 118, 16, "Staff =")
         Me.StatPanel = Mk(Of Panel)(Me.EditTopPanel, 796, 4, 208, 100)
         Me.StatPanel.BorderStyle = BorderStyle.FixedSingle
-        Me.OrdCk = Mk(Of RadioButton)(Me.StatPanel, 2, 2, 102, 30, "Ordered Parts", "Status: parts ordered, not yet filled.")
-        Me.ReturnCk = Mk(Of RadioButton)(Me.StatPanel, 104, 2, 102, 30, "Return Action", "Status: goods being returned to the supplier.")
-        Me.SuppCk = Mk(Of RadioButton)(Me.StatPanel, 2, 34, 102, 30, "Supplied Only", "Status: parts supplied and added to stock, not sent to creditors.")
-        Me.RetDoneCk = Mk(Of RadioButton)(Me.StatPanel, 104, 34, 102, 30, "Return Credited", "Status: the return has been credited.")
-        Me.FilledCk = Mk(Of RadioButton)(Me.StatPanel, 2, 66, 102, 30, "Finalised Order", "Status: finalised, without sending to the creditors.")
-        Me.PAck = Mk(Of RadioButton)(Me.StatPanel, 104, 66, 102, 30, "Price/Avail.", "Status: price and availability enquiry only.")
-        Me.ActLable = Mk(Of Label)(Me.EditTopPanel, 796, 104, 208, 16)
+        Me.OrdCk = Mk(Of RadioButton)(Me.StatPanel, 4, 1, 200, 16, "Ordered Parts", "Status: parts ordered, not yet filled.")
+        Me.SuppCk = Mk(Of RadioButton)(Me.StatPanel, 4, 17, 200, 16, "Supplied Only", "Status: parts supplied and added to stock, not sent to creditors.")
+        Me.FilledCk = Mk(Of RadioButton)(Me.StatPanel, 4, 33, 200, 16, "Finalised Order", "Status: finalised, without sending to the creditors.")
+        Me.ReturnCk = Mk(Of RadioButton)(Me.StatPanel, 4, 49, 200, 16, "Return Action", "Status: goods being returned to the supplier.")
+        Me.RetDoneCk = Mk(Of RadioButton)(Me.StatPanel, 4, 65, 200, 16, "Return Credited", "Status: the return has been credited.")
+        Me.PAck = Mk(Of RadioButton)(Me.StatPanel, 4, 81, 200, 16, "Price/Availability", "Status: price and availability enquiry only.")
         Me.YesPrintedCk = Mk(Of CheckBox)(Me.EditTopPanel, 796, 110, 100, 18, "Printed", "Ticked once the order has been printed.")
         Me.YesEmailedCk = Mk(Of CheckBox)(Me.EditTopPanel, 900, 110, 100, 18, "Emailed", "Ticked once the order has been emailed.")
+        Me.ActLable = Mk(Of Label)(Me.EditTopPanel, 796, 104, 208, 16)
         Me.TypeLabel = Mk(Of Label)(Me.EditTopPanel, 796, 144, 208, 24, "", "The order status.")
         Me.TypeLabel.Font = bold
         Me.TypeLabel.TextAlign = ContentAlignment.MiddleCenter

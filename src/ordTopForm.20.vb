@@ -217,7 +217,7 @@ Partial Public Class ordTopForm
                 TextBox147.MouseClick, TextBox148.MouseClick, TextBox149.MouseClick, TextBox150.MouseClick, TextBox151.MouseClick, TextBox152.MouseClick, TextBox153.MouseClick, TextBox154.MouseClick, TextBox155.MouseClick, TextBox156.MouseClick, _
                 TextBox157.MouseClick, TextBox158.MouseClick, TextBox159.MouseClick, TextBox160.MouseClick, TextBox92.MouseClick, TextBox93.MouseClick, TextBox94.MouseClick, TextBox95.MouseClick, TextBox96.MouseClick, TextBox97.MouseClick, _
                 TextBox98.MouseClick, TextBox99.MouseClick, TextBox100.MouseClick, TextBox86.MouseClick, TextBox87.MouseClick, TextBox88.MouseClick, TextBox89.MouseClick, TextBox90.MouseClick, TextBox91.MouseClick, TextBox84.MouseClick, _
-                TextBox85.MouseClick, TextBox83.MouseClick, TextBox82.MouseClick
+                TextBox85.MouseClick, TextBox83.MouseClick, TextBox82.MouseClick, TextBox116.MouseClick, TextBox117.MouseClick, TextBox118.MouseClick, TextBox119.MouseClick, TextBox121.MouseClick, TextBox122.MouseClick, TextBox123.MouseClick, TextBox124.MouseClick, TextBox125.MouseClick, TextBox126.MouseClick, TextBox127.MouseClick, TextBox128.MouseClick, TextBox129.MouseClick, TextBox130.MouseClick, TextBox131.MouseClick, TextBox132.MouseClick, TextBox133.MouseClick, TextBox134.MouseClick, TextBox135.MouseClick, TextBox136.MouseClick
 
         ' Same rule as the part column, with col 2; col 3 to 5 follow in the tax, sell and
         ' quantity handlers.
