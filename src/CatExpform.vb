@@ -3,6 +3,7 @@ Public Class CatExpform
 
     Private Sub CatExpform_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Not Visible Then Exit Sub
+        DialogResult = Windows.Forms.DialogResult.None
         ' The supplier's last category is offered first.
         Dim c As Integer = Val(custrec0.ccat0)
         If c < catBox.Minimum Or c > catBox.Maximum Then c = 1

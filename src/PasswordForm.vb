@@ -2,7 +2,7 @@
 Public Class PasswordForm
 
     Private Sub PasswordForm_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
-        If Visible Then pinBox.Text = "" : pinBox.Select()
+        If Visible Then pinBox.Text = "" : pinBox.Select() : DialogResult = Windows.Forms.DialogResult.None
     End Sub
 
     Private Sub OK_Button_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles OK_Button.Click

@@ -6,6 +6,7 @@ Public Class Payinputform
 
     Private Sub Payinputform_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Not Visible Then Exit Sub
+        DialogResult = Windows.Forms.DialogResult.None
         supLabel.Text = Trim(IvTopRec0.Actnum0) & "  " & Trim(IvTopRec0.name0)
         ordLabel.Text = Pre & InvNumber.ToString
         amountLabel.Text = Format(tot, "0.00")

@@ -4,23 +4,26 @@
 ''' </summary>
 Public Class custForm
 
-    ' The window custForm was opened from, shown again on Exit.
+    ' The window custForm was opened from for a new order, shown again on Exit.
     Private origin As Form
-    ' Set when an order was made: the order screen's exit (invreturn 2) shows this list again.
-    Private madeOrder As Boolean
 
     Private Sub custForm_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Not Me.Visible Then Exit Sub
+        ' Mono's ShowDialog disables every open form, this one too when it was shown before.
+        Me.Enabled = True
         If custlisttype = 3 Then custrecnum = 0
-        Dim opener As Form = Nothing
-        For Each f As Form In Application.OpenForms
-            If f IsNot Me AndAlso f.Visible Then
-                If TypeOf f Is ordTopForm OrElse opener Is Nothing OrElse (TypeOf f Is listForm And TypeOf opener Is ordForm) Then opener = f
-            End If
-        Next
-        ' Back from the order just made (its exit set invreturn 0): the first opener is kept.
-        If Not (madeOrder And invreturn = 0 And TypeOf opener Is ordTopForm) Then origin = opener
-        madeOrder = False
+        If custlisttype = 0 Then
+            ' Back from the exit of the order made here (invreturn 2): the list is for new orders again.
+            custlisttype = 1
+            If TypeOf origin Is ordTopForm Then origin = ordform
+        ElseIf custlisttype = 1 Then
+            origin = Nothing
+            For Each f As Form In Application.OpenForms
+                If f IsNot Me AndAlso f.Visible Then
+                    If TypeOf f Is ordTopForm OrElse origin Is Nothing OrElse (TypeOf f Is listForm And TypeOf origin Is ordForm) Then origin = f
+                End If
+            Next
+        End If
         Select Case custlisttype
             Case 1 : TopLabel.Text = "Pick the Supplier for a New Order"
             Case 2 : TopLabel.Text = "Pick the Supplier to put on Order " & Trim(Pre) & InvNumber.ToString
@@ -98,13 +101,13 @@ Public Class custForm
             newinvtag = 1
             ' The order screen's exit comes back to this list (invreturn 2).
             invreturn = 2
-            madeOrder = True
         Else
             ' Replace supplier: the order keeps its number, lines and status.
             SupplierToOrder(acc)
             saveOrder(Pre, InvNumber)
             newinvtag = 2
         End If
+        custlisttype = 0
         ordTopForm.Show()
         Me.Hide()
     End Sub
@@ -145,6 +148,7 @@ Public Class custForm
         Else
             ordform.Show()
         End If
+        custlisttype = 0
         Me.Hide()
     End Sub
 

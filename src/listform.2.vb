@@ -26,6 +26,7 @@ Partial Public Class listForm
 
         If Me.Visible = False Then Exit Sub
 
+        salesCombo.Items.Clear()
         For I = 1 To 50
             salesCombo.Items.Add(User0(I).userNum0 & " - " & User0(I).username0)
         Next

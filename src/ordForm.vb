@@ -57,6 +57,7 @@ Public Class ordForm
         TotBut_Click(sender, e)
         doctype = 7
         toptext = "Order Totals"
+        copys = 1
         listForm.printtype()
     End Sub
 

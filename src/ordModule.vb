@@ -473,8 +473,10 @@ Public Module ordModule
 
     ''' <summary>Opens a help page of the help folder beside the program.</summary>
     Public Sub loadhelp(ByVal page As String)
+        Dim file As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "help", page)
         Try
-            Process.Start(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "help", page))
+            ' Mono's shell start opens no .htm page (it tries to run it): the desktop's opener does.
+            If IO.Path.DirectorySeparatorChar = "/"c Then Process.Start("xdg-open", Chr(34) & file & Chr(34)) Else Process.Start(file)
         Catch
         End Try
     End Sub
@@ -498,7 +500,13 @@ Public Module ordModule
     Public Sub DialComPort(ByVal port As String, ByVal baud As String, ByVal number As String)
         Try
             Using modem As New IO.Ports.SerialPort(port, CInt(Val(baud & "") + If(Val(baud & "") = 0, 9600, 0)))
-                modem.Open()
+                Try
+                    modem.Open()
+                Catch ex As IO.IOException When IO.File.Exists(port)
+                    ' Mono 6.8 opens no pseudo terminal as a serial port (mono/mono#21203): write the device.
+                    IO.File.WriteAllText(port, "ATDT" & Trim(number) & vbCr)
+                    Exit Sub
+                End Try
                 modem.Write("ATDT" & Trim(number) & vbCr)
             End Using
         Catch ex As Exception

@@ -59,10 +59,10 @@ Partial Public Class ordTopForm
                     ' Parts not normally held and with no back order are dropped, unless
                     ' notheldList0 is "1".
                     If Val(part0(I).NormHeld0) = 0 And AllSetup0.notheldList0 <> "1" And Val(part0(I).backord0) = 0 Then GoTo Next157
-                    ' Unlike the back-order test, this uses >=, so only parts strictly below
-                    ' ReOrderAt remain. Example: stock 5, on order 0, backord 0, ReOrderAt 5 gives
-                    ' 5 >= 5, so the part is skipped.
-                    If tmpstock - Val(part0(I).backord0) + Val(part0(I).OnOrder0) >= Val(part0(I).ReOrderAt0) Then GoTo Next157
+                    ' The same tests as loadAllParts, so Find lists what the reorder list shows.
+                    If tmpstock - Val(part0(I).backord0) + Val(part0(I).OnOrder0) = 0 And Val(part0(I).NormHeld0) = 0 Then GoTo Next157
+                    If Val(part0(I).NormHeld0) + Val(part0(I).backord0) - Val(part0(I).OnOrder0) - tmpstock = 0 Then GoTo Next157
+                    If tmpstock - Val(part0(I).backord0) + Val(part0(I).OnOrder0) > Val(part0(I).ReOrderAt0) Then GoTo Next157
                 End If
                 If Trim(part0(I).partnum0) <> "" Then
                     ' The leading space lets a blank search match every row. Fields are joined
@@ -153,7 +153,9 @@ Next157:
                         tmpstock = Val(parttemp0(I).Stock0)
                     End If
                     If Val(parttemp0(I).NormHeld0) = 0 And AllSetup0.notheldList0 <> "1" And Val(parttemp0(I).backord0) = 0 Then GoTo Next154
-                    If tmpstock - Val(parttemp0(I).backord0) + Val(parttemp0(I).OnOrder0) >= Val(parttemp0(I).ReOrderAt0) Then GoTo Next154
+                    If tmpstock - Val(parttemp0(I).backord0) + Val(parttemp0(I).OnOrder0) = 0 And Val(parttemp0(I).NormHeld0) = 0 Then GoTo Next154
+                    If Val(parttemp0(I).NormHeld0) + Val(parttemp0(I).backord0) - Val(parttemp0(I).OnOrder0) - tmpstock = 0 Then GoTo Next154
+                    If tmpstock - Val(parttemp0(I).backord0) + Val(parttemp0(I).OnOrder0) > Val(parttemp0(I).ReOrderAt0) Then GoTo Next154
 
                 End If
                 If Trim(parttemp0(I).partnum0) <> "" Then
@@ -301,9 +303,9 @@ End157:
         ' InvMode selects which shortcut set is live. Escape calls ExitStockBut here, SaveBut in
         ' mode 1 and FormExitBut in mode 0.
         If InvMode = 2 Then
-            ' Shift+= also reports KeyValue Oemplus, so this test must stay ahead of the plain
+            ' Shift+= also reports KeyCode Oemplus, so this test must stay ahead of the plain
             ' Oemplus test below. Otherwise Shift+= would start Find instead of Refind.
-            If e.KeyValue = Keys.Add Or (e.Shift = True And e.KeyValue = Keys.Oemplus) Then
+            If e.KeyCode = Keys.Add Or (e.Shift = True And e.KeyCode = Keys.Oemplus) Then
                 RefindCK.Checked = True
                 e.SuppressKeyPress = True
                 ScanBox.Select()
@@ -312,7 +314,7 @@ End157:
             End If
 
 
-            If e.KeyValue = Keys.Oemplus Then
+            If e.KeyCode = Keys.Oemplus Then
                 FindCk.Checked = True
                 e.SuppressKeyPress = True
                 ScanBox.Select()
@@ -366,16 +368,16 @@ End157:
             End If
 
 
-            ' KeyValue 40 is Down and 38 is Up, so Ctrl+Down enlarges the list and Ctrl+Up shrinks
+            ' KeyCode 40 is Down and 38 is Up, so Ctrl+Down enlarges the list and Ctrl+Up shrinks
             ' it.
-            If e.Control = True And e.KeyValue = 40 Then
+            If e.Control = True And e.KeyCode = 40 Then
                 ListSizeLgBut_Click(sender, e)
                 e.SuppressKeyPress = True
                 Exit Sub
             End If
 
 
-            If e.Control = True And e.KeyValue = 38 Then
+            If e.Control = True And e.KeyCode = 38 Then
                 ListSizeSmBut_Click(sender, e)
                 e.SuppressKeyPress = True
                 Exit Sub
@@ -448,15 +450,15 @@ End157:
                 Exit Sub
             End If
 
-            ' KeyValue 39 is Right and 37 is Left.
-            If e.Control = True And e.KeyValue = 39 Then
+            ' KeyCode 39 is Right and 37 is Left.
+            If e.Control = True And e.KeyCode = 39 Then
                 InvUpBut_Click(sender, e)
                 e.SuppressKeyPress = True
                 Exit Sub
             End If
 
 
-            If e.Control = True And e.KeyValue = 37 Then
+            If e.Control = True And e.KeyCode = 37 Then
                 InvDnBut_Click(sender, e)
                 e.SuppressKeyPress = True
                 Exit Sub

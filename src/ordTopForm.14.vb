@@ -158,7 +158,7 @@ Partial Public Class ordTopForm
             Rub = IvAray0(listallnum).ArayRecNum0
             IvAray0(listallnum) = IvTopRec0
             IvAray0(listallnum).ArayRecNum0 = Rub
-            If IvAray0(listallnum).Stat0 = "N" Or IvAray0(listallnum).Stat0 = "L" Or IvAray0(listallnum).Stat0 = "H" Then
+            If IvAray0(listallnum).Stat0 = "N" Or IvAray0(listallnum).Stat0 = "Q" Or IvAray0(listallnum).Stat0 = "R" Or IvAray0(listallnum).Stat0 = "D" Then
                 ' This uses 360-day years and 30-day months. For example, year 10, month 3, term
                 ' 14 and day 5 give 3600 + 90 + 14 + 5 = 3709. With md "M", a flat 30 replaces the
                 ' day.
@@ -245,7 +245,7 @@ Partial Public Class ordTopForm
             If Row > 21 Then partbox(21).Focus() : Exit Sub
             If Row > 1 Then partbox(1).Focus() : Exit Sub
         End If
-        If e.Control And e.KeyValue = Keys.B Then
+        If e.Control And e.KeyCode = Keys.B Then
             e.SuppressKeyPress = True
             partbox(Row).Text = ""
             cleanInvline(ivlist0(Row))
@@ -253,7 +253,7 @@ Partial Public Class ordTopForm
             calcBotLine(Row)
             partbox(Row).Text = ""
         End If
-        If e.Control And e.KeyValue = Keys.Insert Then
+        If e.Control And e.KeyCode = Keys.Insert Then
             Dim shape As Integer
             e.SuppressKeyPress = True
             Me.editBut.Select()
@@ -273,7 +273,7 @@ Partial Public Class ordTopForm
             partbox(Row).Text = ""
             partbox(Row).Select()
         End If
-        If e.Control And e.KeyValue = Keys.Delete Then
+        If e.Control And e.KeyCode = Keys.Delete Then
             e.SuppressKeyPress = True
             Me.editBut.Select()
             ' The line is cleared and retotalled before the shift. This lets its stock and sales
@@ -291,13 +291,13 @@ Partial Public Class ordTopForm
             calcBotLine(Row)
             partbox(Row).Select()
         End If
-        If e.Control And e.KeyValue = Keys.S Then
+        If e.Control And e.KeyCode = Keys.S Then
             e.SuppressKeyPress = True
             ' A stock lookup fills the current line, so it must be empty first.
             If Trim$(ivlist0(Row).partnum0) <> "" Or Trim$(ivlist0(Row).partname0) <> "" Or Val(ivlist0(Row).cost0) <> 0 Or Val(ivlist0(Row).CurrQtyRecv0) <> 0 Then MsgBox("Line Must Be Blank To Add Parts. ", MsgBoxStyle.Exclamation, "EDIT KEYS") : Exit Sub
             Call stockBut_Click(Nothing, Nothing)
         End If
-        If e.Control And e.KeyValue = Keys.F Then
+        If e.Control And e.KeyCode = Keys.F Then
             e.SuppressKeyPress = True
             If Trim$(ivlist0(Row).partnum0) <> "" Or Trim$(ivlist0(Row).partname0) <> "" Or Val(ivlist0(Row).cost0) <> 0 Or Val(ivlist0(Row).CurrQtyRecv0) <> 0 Then MsgBox("You can not do this control function on a line that is already used. ", MsgBoxStyle.Exclamation, "EDIT KEYS") : Exit Sub
             partbox(Row).AppendText("- Freight -")

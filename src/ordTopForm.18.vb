@@ -164,7 +164,7 @@ Partial Public Class ordTopForm
 
         Dim tmpPre As String = Pre
         Dim tmpinvnum As Integer = InvNumber
-        loadone(Pre & "OrdTop.iv4", InvEndi, 1, 20, IvTopLn)
+        loadone(Pre & "OrdTop.iv4", InvEndi, 1, 0, IvTopLn)
         utilform.inputPanel.Visible = True
         utilform.InputLabel.Text = "Load   Order Number"
         utilform.NoteLabel.Visible = True
@@ -182,7 +182,7 @@ Partial Public Class ordTopForm
         InvNumber = Val(Mid$(Rub, 2, Len(Rub) - 1))
         H = 0
         RecF = New FileInfo(NetPath & Pre & "OrdTop.iv4")
-        If RecF.Exists = True Then loadone(Pre & "ordtop.iv4", H, 1, 20, IvTopLn)
+        If RecF.Exists = True Then loadone(Pre & "ordtop.iv4", H, 1, 0, IvTopLn)
         ' H is used as the book's last order number. It stays 0 when the prefixed book file does
         ' not exist.
         If (H = 0 Or InvNumber > H) Then
@@ -192,7 +192,7 @@ Partial Public Class ordTopForm
             If Val(Rub) > 0 Then
                 Pre = tmpPre
                 InvNumber = Val(Rub)
-                loadone(Pre & "ordtop.iv4", H, 1, 20, IvTopLn)
+                loadone(Pre & "ordtop.iv4", H, 1, 0, IvTopLn)
                 If H = 0 Then Pre = tmpPre : InvNumber = tmpinvnum : GoTo no
             Else
                 Pre = tmpPre : InvNumber = tmpinvnum : GoTo no
@@ -200,11 +200,11 @@ Partial Public Class ordTopForm
         End If
         ' On success InvEndi takes the new book's count. On any failure the saved prefix and
         ' number are restored so the form keeps showing the order it had.
-        If (InvNumber < 1 Or InvNumber > H) Then Pre = tmpPre : InvNumber = tmpinvnum Else InvEndi = H : loadOrder(Pre, InvNumber) : Exit Sub
+        If (InvNumber < 1 Or InvNumber > H) Then Pre = tmpPre : InvNumber = tmpinvnum Else InvEndi = H : loadOrder(Pre, InvNumber) : fillOrderBoxs() : Exit Sub
 no:
         ' InvEndi is reloaded from the current book because the lookups above may have read
         ' another book's count.
-        loadone(Pre & "OrdTop.iv4", InvEndi, 1, 20, IvTopLn)
+        loadone(Pre & "OrdTop.iv4", InvEndi, 1, 0, IvTopLn)
         If CompSetup0.Osoundoff0 <> "1" Then
 
             ' This stays in force for the rest of the method, so a missing or unplayable

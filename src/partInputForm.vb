@@ -79,6 +79,10 @@ Public Class partInputForm
             partrec0.recordNum0 = partrecnum.ToString
         End If
         saveone(FILENAME & ".Pbf", 0, partrecnum, 1, 416)
+        ' The caller's loadparts lists part0, so the loaded copy takes the change too.
+        If partrecnum > partarayENDI Then partarayENDI = partrecnum
+        If part0 Is Nothing OrElse UBound(part0) < partarayENDI Then ReDim Preserve part0(partarayENDI)
+        part0(partrecnum) = partrec0
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Hide()
     End Sub

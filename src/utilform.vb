@@ -7,6 +7,7 @@ Public Class utilform
 
     Private Sub utilform_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Not Visible Then Exit Sub
+        DialogResult = Windows.Forms.DialogResult.None
         Dim pan As Panel = Nothing
         For Each p As Panel In New Panel() {PrintPanel, formatPanel, EmailPanel, inputPanel}
             If p.Visible Then pan = p : Exit For

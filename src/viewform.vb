@@ -3,9 +3,15 @@
 ''' purchases by month for three tax years from salearay0.
 ''' </summary>
 Public Class viewform
+    Private keep As System.Drawing.Printing.PrintController
 
     Private Sub viewform_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
-        If Not Visible Then Exit Sub
+        ' Mono's preview leaves its own controller on the document, after which Print prints nothing.
+        If Not Visible Then
+            If keep IsNot Nothing Then listForm.PrintDocument1.PrintController = keep
+            keep = Nothing
+            Exit Sub
+        End If
         salesList.Visible = (viewtype = 8)
         PrintPreviewControl1.Visible = (viewtype <> 8)
         prevBut.Visible = (viewtype <> 8)
@@ -15,6 +21,7 @@ Public Class viewform
             FillSales()
         Else
             Text = "Print Preview"
+            keep = listForm.PrintDocument1.PrintController
             PrintPreviewControl1.Document = listForm.PrintDocument1
             PrintPreviewControl1.StartPage = 0
             PrintPreviewControl1.InvalidatePreview()

@@ -87,7 +87,7 @@ Namespace C1.Win.C1Spell
         End Sub
 
         ''' <summary>One unknown word with its suggestions: Replace (OK), Skip (Ignore), Cancel.</summary>
-        Private Class SpellDialog
+        Public Class SpellDialog
             Inherits Form
             Private ReadOnly wordBox As New TextBox
             Private ReadOnly suggestList As New ListBox
