@@ -145,8 +145,10 @@ Partial Public Class ordTopForm
                     Exit Sub
                 End If
             End If
-            ' No pass is made under the old code before Q is set, and there is no stock question.
-            ' The stock pass always runs with Q.
+            ' The old code's effect is taken away before Q is set; there is no stock question.
+            For I = 1 To 80
+                AdjustStockAndSales(ivlist0(I), IvTopRec0.Stat0, 0, 0, 0)
+            Next I
             IvTopRec0.Stat0 = "Q" 'and load back with new stat code!
             I = 1
             Do

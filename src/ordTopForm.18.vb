@@ -455,7 +455,7 @@ PasFile:
         ' returns 1. An empty extension is therefore rejected, and "pump.jpg" gives "JPG" at
         ' position 6.
         If InStr("-GIF-JPG-JPEG-BMP-WMF-PNG-ICO", ty) > 1 Then
-            PictureBox1.ImageLocation = NetPath & "Pictures\" & Trim(parttemp0(plistnum).partpict0)
+            PictureBox1.ImageLocation = DataPath("Pictures\" & Trim(parttemp0(plistnum).partpict0))
             PictureBox1.Load()
             picturePanel.Top = 66
             picturePanel.Left = 740

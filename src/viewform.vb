@@ -6,7 +6,8 @@ Public Class viewform
     Private keep As System.Drawing.Printing.PrintController
 
     Private Sub viewform_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
-        ' Mono's preview leaves its own controller on the document, after which Print prints nothing.
+        ' Mono's preview leaves its own controller on the document (Print then prints nothing), and
+        ' it prints instead of previewing when the print dialog has put a status controller there.
         If Not Visible Then
             If keep IsNot Nothing Then listForm.PrintDocument1.PrintController = keep
             keep = Nothing
@@ -21,7 +22,8 @@ Public Class viewform
             FillSales()
         Else
             Text = "Print Preview"
-            keep = listForm.PrintDocument1.PrintController
+            If keep Is Nothing Then keep = listForm.PrintDocument1.PrintController
+            listForm.PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController
             PrintPreviewControl1.Document = listForm.PrintDocument1
             PrintPreviewControl1.StartPage = 0
             PrintPreviewControl1.InvalidatePreview()

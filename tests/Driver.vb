@@ -9,9 +9,13 @@ Public Module Driver
     Public Messages As New List(Of String)
     Private ReadOnly answers As New List(Of Func(Of Form, Boolean))
     Private WithEvents clock As Timer
+    Private clockThread As Threading.Thread
 
     ''' <summary>Makes an empty company folder holding the program's sounds, makes it current and starts the session.</summary>
     Public Sub NewCompany()
+        For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            open.Dispose()
+        Next
         Folder = Path.Combine(Path.GetTempPath(), "ordtest-" & Guid.NewGuid().ToString("N").Substring(0, 8))
         Directory.CreateDirectory(Folder)
         For Each wav As String In Directory.GetFiles(Path.Combine(RepoRoot(), "company"))
@@ -20,7 +24,10 @@ Public Module Driver
         Environment.CurrentDirectory = Folder
         Messages.Clear()
         answers.Clear()
-        If clock Is Nothing Then clock = New Timer With {.Interval = 40}
+        If clockThread IsNot Threading.Thread.CurrentThread Then
+            clock = New Timer With {.Interval = 40}
+            clockThread = Threading.Thread.CurrentThread
+        End If
         clock.Enabled = True
     End Sub
 
@@ -65,11 +72,14 @@ Public Module Driver
                     End Function)
     End Sub
 
-    ''' <summary>Acts on the next dialog of type T once it shows, e.g. clicks its OK button.</summary>
+    ''' <summary>
+    ''' Acts on the next dialog of type T once it shows, e.g. clicks its OK button. The act runs after
+    ''' the answering tick, so a message box it brings up is answered in turn.
+    ''' </summary>
     Public Sub OnDialog(Of T As Form)(ByVal act As Action(Of T))
         answers.Add(Function(f As Form)
                         If Not TypeOf f Is T OrElse Not f.Visible Then Return False
-                        act(CType(f, T))
+                        f.BeginInvoke(New MethodInvoker(Sub() act(CType(f, T))))
                         Return True
                     End Function)
     End Sub
