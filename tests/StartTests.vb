@@ -42,7 +42,7 @@ Public Class StartTests
     End Sub
 
     Private Sub SaveSetup()
-        Dim head As HeadRec
+        Dim head As HeadRec = Nothing
         BlankRec(head)
         FileOpen(1, "Letterhd.fil", OpenMode.Random, OpenAccess.Write, OpenShare.Shared, RecLen(GetType(HeadRec)))
         FilePut(1, CType(head, ValueType), 1)
