@@ -221,7 +221,7 @@ no:
         Dim InvNumber5 As Integer
         Dim Pre5 As String
         If Notepanel.Visible = True Then noteexitBut_Click(Nothing, Nothing)
-        loadone(Pre & "OrdTop.iv4", InvEndi, 1, 20, IvTopLn)
+        loadone(Pre & "OrdTop.iv4", InvEndi, 1, 0, IvTopLn)
         utilform.inputPanel.Visible = True
         utilform.InputLabel.Text = "Copy   Order Number"
         utilform.NoteLabel.Visible = True
@@ -239,7 +239,7 @@ no:
         InvNumber5 = Val(Mid$(Rub, 2, Len(Rub) - 1))
         ' This overwrites InvEndi with the source book's count; PasFile reloads the current book's
         ' count before returning.
-        loadone(Pre5 & "OrdTop.iv4", InvEndi, 1, 20, IvTopLn)
+        loadone(Pre5 & "OrdTop.iv4", InvEndi, 1, 0, IvTopLn)
         If InvEndi = 0 Then GoTo PasFile
         If (InvNumber5 < 1 Or InvNumber5 > InvEndi) Then GoTo PasFile
 
@@ -281,7 +281,7 @@ no:
 
         Exit Sub
 PasFile:
-        loadone(Pre & "OrdTop.iv4", InvEndi, 1, 20, IvTopLn)
+        loadone(Pre & "OrdTop.iv4", InvEndi, 1, 0, IvTopLn)
         If CompSetup0.Osoundoff0 <> "1" Then
 
 
