@@ -84,6 +84,14 @@ Public Module Driver
                     End Function)
     End Sub
 
+    Public Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
+        c.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {e})
+    End Sub
+
+    Public Sub Press(ByVal c As Control, ByVal k As Keys)
+        Raise(c, "OnKeyDown", New KeyEventArgs(k))
+    End Sub
+
     Private Function MessageText(ByVal f As Form) As String
         For Each fi As Reflection.FieldInfo In f.GetType().GetFields(Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
             If fi.FieldType Is GetType(String) AndAlso fi.Name.ToLower().Contains("text") Then Return CStr(fi.GetValue(f))

@@ -324,10 +324,6 @@ Public Class FillTests
         Assert.AreEqual({"C0 0.00", "10/115", "1"}, {FileTop(6), Figs(1), CStr(Creditors().Length)})
     End Sub
 
-    Private Sub Press(ByVal c As Control, ByVal k As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {New KeyEventArgs(k)})
-    End Sub
-
     ''' <summary>PricesDialog: Enter, Down, Up keys; price boxes open only with "Dont auto change sell prices".</summary>
     <Test> Public Sub PricesDialogKeysAndManualBoxes()
         Dim d As PricesDialog = Screen(Of PricesDialog)()

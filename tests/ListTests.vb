@@ -50,10 +50,6 @@ Public Class ListTests
     End Function
 
     ''' <summary>Raises a control's protected On... method, as a user's click or key does.</summary>
-    Private Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
-        c.GetType().GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, New Object() {e})
-    End Sub
-
     ''' <summary>All Supplier, ticks, find text and Find button ok; returns the orders listed.</summary>
     Private Function Listed(ByVal L As listForm, ByVal find As String, ByVal ok As Button, ByVal ParamArray ticks() As CheckBox) As String
         L.AllActBut.PerformClick()

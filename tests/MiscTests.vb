@@ -23,10 +23,6 @@ Public Class MiscTests
         Next
     End Sub
 
-    Private Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {e})
-    End Sub
-
     Private Sub OpenOrder(ByVal index As Integer)
         Screen(Of ordForm)().Show()
         Screen(Of ordForm)().listbut.PerformClick()

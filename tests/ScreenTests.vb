@@ -26,14 +26,6 @@ Public Class ScreenTests
     End Sub
 
     ''' <summary>Raises a control's event the way Windows Forms does, e.g. Raise(box, "OnLeave", EventArgs.Empty).</summary>
-    Private Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
-        GetType(Control).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {e})
-    End Sub
-
-    Private Sub Press(ByVal c As Control, ByVal k As Keys)
-        Raise(c, "OnKeyDown", New KeyEventArgs(k))
-    End Sub
-
     ''' <summary>From the main window: list, its filter panel from All Supplier, OK shows the book's orders.</summary>
     Private Sub OpenList()
         Dim main As ordForm = Screen(Of ordForm)()
