@@ -121,7 +121,6 @@ Public Module rwmod
     ''' <summary>Loads order number of book pre: its top into IvTopRec0, its 80 lines into ivlist0 and IvListOrig0.</summary>
     Public Sub loadOrder(ByVal pre As String, ByVal number As Integer)
         loadone(pre & "OrdTop.iv4", 0, number, 20, IvTopLn)
-        Dim lines(79) As IvListRec
         Dim endi As Integer
         Dim f As Integer = OpenRecords(pre & "OrdLine.iv4", IvListLn, endi)
         For n As Integer = 1 To 80
