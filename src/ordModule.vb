@@ -519,9 +519,12 @@ Public Module ordModule
     ''' Order moves the unreceived quantity to on order and the received one to stock and
     ''' purchases, Supplied moves the quantity received now from on order to stock, Finalised
     ''' adds the whole quantity to stock and purchases, Return and Credited take it away, P&amp;A does
-    ''' nothing. With newCost 1 (a fill) the freight share is added to the unit cost and the part's
+    ''' nothing. With newCost 1 (a fill) the freight share is added to the cost of the units this
+    ''' fill brings in (those beyond what the sign 0 call of line slot I took away) and the part's
     ''' buy and sell prices follow the PricesDialog choice.
     ''' </summary>
+    Private takenBought(80) As Double
+
     Public Sub AdjustStockAndSales(ByVal line As IvListRec, ByVal status As String, ByVal freight As Double, ByVal newCost As Integer, ByVal sign As Integer)
         If Trim(line.FileName0) = "" Or Val(line.recordNum0) < 1 Then Exit Sub
         Dim s As Double = If(sign = 1, 1, -1)
@@ -540,11 +543,14 @@ Public Module ordModule
         Dim file As String = Trim(line.FileName0)
         Dim recnum As Integer = CInt(Val(line.recordNum0))
         Dim unit As Double = (Val(line.cost0) + freight) / per
+        Dim fresh As Double = bought
+        If sign = 0 Then takenBought(I) = -bought
+        If newCost = 1 Then fresh = bought - takenBought(I)
         Dim keep As PartRec = partrec0
         loadone(file & ".Pbf", 0, recnum, 1, 416)
-        If newCost = 1 And sign = 1 And bought > 0 And Math.Round(unit, 4) <> Math.Round(Val(partrec0.buy0), 4) Then NewBuyPrice(unit, bought)
         partrec0.OnOrder0 = (Val(partrec0.OnOrder0) + onOrder).ToString
         partrec0.Stock0 = (Val(partrec0.Stock0) + stock).ToString
+        If newCost = 1 And sign = 1 And fresh > 0 And Math.Round(unit, 4) <> Math.Round(Val(partrec0.buy0), 4) Then NewBuyPrice(unit, fresh)
         saveone(file & ".Pbf", 0, recnum, 1, 416)
         partrec0 = keep
         If bought = 0 Then Exit Sub
@@ -554,7 +560,7 @@ Public Module ordModule
         Dim taxRate As Double = Val(line.tax0)
         loadone(file & year & ".Pbs", 0, recnum, 24, saleLn)
         With salefileRec0.salesmonth0(month)
-            .partcost0 = (Val(.partcost0) + bought * unit).ToString
+            .partcost0 = (Val(.partcost0) + bought * Val(line.cost0) / per + fresh * freight / per).ToString
             .partSoldEx0 = (Val(.partSoldEx0) + bought * Val(line.cost0) / per).ToString
             .partsold0 = (Val(.partsold0) + bought * Val(line.cost0) / per * (1 + taxRate / 100)).ToString
             .partsoldQut0 = (Val(.partsoldQut0) + bought).ToString
@@ -566,7 +572,6 @@ Public Module ordModule
     Private Sub NewBuyPrice(ByVal unit As Double, ByVal received As Double)
         Dim oldBuy As Double = Val(partrec0.buy0)
         Dim shown As Boolean = False
-        If I <= 1 Then PricesDialogshow = 0
         If PricesDialogshow = 0 Then
             shown = True
             PricesDialog.Label1.Text = Trim(partrec0.partnum0) & "  " & Trim(partrec0.partname0) & vbCrLf & "Buy price " & Format(oldBuy, "0.00##") & "   Cost now " & Format(unit, "0.00##")
@@ -580,7 +585,7 @@ Public Module ordModule
         If PricesDialog.NoChangeCk.Checked Then Exit Sub
         Dim newBuy As Double = unit
         If PricesDialog.averageCk.Checked Then
-            Dim stock As Double = Math.Max(Val(partrec0.Stock0), 0)
+            Dim stock As Double = Math.Max(Val(partrec0.Stock0) - received, 0)
             newBuy = (stock * oldBuy + received * unit) / (stock + received)
         End If
         partrec0.buy0 = Format(newBuy, "0.00##")

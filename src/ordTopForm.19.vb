@@ -100,7 +100,7 @@ Partial Public Class ordTopForm
 						sum = 0
 					End If
 				End If
-
+				PricesDialogshow = 0
 				For I = 1 To 80
 					' Only status N orders take the freight share.
 					If IvTopRec0.Stat0 = "N" Then

@@ -121,9 +121,11 @@ Public Class FillTests
         Assert.AreEqual({"0/21", "-3"}, {Figs(6), Bought(6)})
     End Sub
 
-    ''' <summary>Wrong PIN; Order to Finalised with stock; its refusals; to Order; Finalised without stock.</summary>
+    ''' <summary>Wrong PIN; Order to Finalised with stock; its refusals; to Order (redated, flags cleared); Finalised without stock.</summary>
     <Test> Public Sub FinaliseWithPinRefusalsAndBack()
         Ord(1, "N", "1", "10", "4", "")
+        IvTopRec0.IDay0 = "0" : IvTopRec0.sentEmail0 = "1"
+        saveOrder("A", 1)
         Open(1)
         pinSetup0.pinChange0 = "1234"
         For Each pin As String In {"9", "1234"}
@@ -144,7 +146,7 @@ Public Class FillTests
         Shows("Finalised Order")
         top.OrdCk.PerformClick()
         Shows("ORDER")
-        Assert.AreEqual({"10/120", "0", ""}, {Figs(1), Bought(1), Trim(ivlist0(1).TotQtyRecv0)})
+        Assert.AreEqual({"10/120", "0", "", Trim(dateday0), "0"}, {Figs(1), Bought(1), Trim(ivlist0(1).TotQtyRecv0), top.DayBox.Text, IvTopRec0.sentEmail0})
         Answer("OK") : Answer("No")
         top.FilledCk.PerformClick()
         Shows("Finalised Order")
@@ -293,6 +295,37 @@ Public Class FillTests
         Assert.IsTrue(AllAnswered())
         Assert.AreEqual({"1", "1.98 0.18", "5", "4.29 0.39"}, seen.ToArray())
         Assert.AreEqual({"P0 0.00", "0/130", "0/40"}, {FileTop(1), Figs(1), Figs(2)})
+    End Sub
+
+    ''' <summary>Each part fill asks the prices again and averages and takes freight on its own units only.</summary>
+    <Test> Public Sub PartFillsPriceTheirOwnUnits()
+        Ord(1, "N", "1", "10", "0", "", "6", "10", "0", "")
+        ivlist0(2).cost0 = "4.20"
+        ivlist0(3).partnum0 = "- Freight -" : ivlist0(3).cost0 = "4" : ivlist0(3).tax0 = "0" : ivlist0(3).Qty0 = "1"
+        IvTopRec0.invTotal0 = "100"
+        saveOrder("A", 1)
+        Open(1)
+        Dim seen As New List(Of String)
+        For Each fill As String() In {New String() {"4", ""}, New String() {"4", "1"}}
+            top.editBut.PerformClick()
+            Typed(top.TextBox322, fill(0))
+            Typed(top.TextBox323, fill(1))
+            top.TextBox2.Select()
+            Dialogs(True, True, seen)
+            If fill(1) = "" Then
+                OnDialog(Of PricesDialog)(Sub(f)
+                    f.changepriceCk.Checked = True : f.DontRetailCk.Checked = False : f.PricesDialogshowCk.Checked = True
+                    f.OK_Button.PerformClick()
+                End Sub)
+            Else
+                Answer("Yes")
+                Prices(Function(f) f.averageCk, False)
+            End If
+            top.partpayBut.PerformClick()
+        Next
+        Assert.IsTrue(AllAnswered())
+        loadone("Parts" & yr & ".Pbs", 0, 6, 24, saleLn)
+        Assert.AreEqual({"4.325", "37.6", "2/32"}, {Trim(Part(6).buy0), Trim(salefileRec0.salesmonth0(Val(datemonth0)).partcost0), Figs(6)})
     End Sub
 
     ''' <summary>Fills refused; cancelled category or amount leave the order unlocked; a Return fills to Credited.</summary>
