@@ -514,6 +514,9 @@ Public Module ordModule
         End Try
     End Sub
 
+    ''' <summary>Units of purchase that the last sign 0 call took away, by line slot I.</summary>
+    Private takenBought(80) As Double
+
     ''' <summary>
     ''' Puts a line's effect on its part (sign 1) or takes it away (sign 0), by the order status:
     ''' Order moves the unreceived quantity to on order and the received one to stock and
@@ -523,8 +526,6 @@ Public Module ordModule
     ''' fill brings in (those beyond what the sign 0 call of line slot I took away) and the part's
     ''' buy and sell prices follow the PricesDialog choice.
     ''' </summary>
-    Private takenBought(80) As Double
-
     Public Sub AdjustStockAndSales(ByVal line As IvListRec, ByVal status As String, ByVal freight As Double, ByVal newCost As Integer, ByVal sign As Integer)
         If Trim(line.FileName0) = "" Or Val(line.recordNum0) < 1 Then Exit Sub
         Dim s As Double = If(sign = 1, 1, -1)
