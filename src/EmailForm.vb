@@ -101,7 +101,7 @@ Public Class EmailForm
             Dim pics As New List(Of LinkedResource)
             If attachLHeadFile Or lheadCk.Checked Then
                 For Each src As String In ImageSources(body)
-                    Dim f As String = LocalPath(src)
+                    Dim f As String = LocalPath(Trim(src))
                     If File.Exists(f) Then
                         Dim lr As New LinkedResource(f, "image/" & Replace(LCase(Mid(Path.GetExtension(f), 2)), "jpg", "jpeg"))
                         lr.ContentId = "pic" & (pics.Count + 1)
@@ -120,12 +120,13 @@ Public Class EmailForm
         If mAttachments IsNot Nothing Then
             For Each a As String In mAttachments
                 If Trim(a) = "" Then Continue For
-                If Not File.Exists(LocalPath(a)) Then
+                Dim f As String = LocalPath(Trim(a))
+                If Not File.Exists(f) Then
                     Rub = "attachment " & a
                     mail.Dispose()
                     Return EmailModError.AttachmentMissing
                 End If
-                mail.Attachments.Add(New Attachment(LocalPath(a)))
+                mail.Attachments.Add(New Attachment(f))
             Next
         End If
 
@@ -163,12 +164,13 @@ Public Class EmailForm
             mail.HTMLBody = JoinHtml(mMessage, mHTML)
             If mAttachments IsNot Nothing Then
                 For Each a As String In mAttachments
-                    If Trim(a) <> "" Then mail.Attachments.Add(LocalPath(a))
+                    If Trim(a) <> "" Then mail.Attachments.Add(LocalPath(Trim(a)))
                 Next
             End If
             If attachLHeadFile Then
                 For Each src As String In ImageSources(mail.HTMLBody)
-                    If File.Exists(LocalPath(src)) Then mail.Attachments.Add(LocalPath(src))
+                    Dim f As String = LocalPath(Trim(src))
+                    If File.Exists(f) Then mail.Attachments.Add(f)
                 Next
             End If
             mail.Send()
@@ -224,19 +226,5 @@ Public Class EmailForm
         For Each m As Match In Regex.Matches(html, "<img src=""([^""]+)""", RegexOptions.IgnoreCase)
             If Not ImageSources.Contains(m.Groups(1).Value) Then ImageSources.Add(m.Groups(1).Value)
         Next
-    End Function
-
-    ''' <summary>A file name as this machine spells it: \ as / where that is the separator, and the case found on disk.</summary>
-    Private Function LocalPath(ByVal f As String) As String
-        f = Trim(f)
-        If Path.DirectorySeparatorChar = "/"c Then f = f.Replace("\", "/")
-        If File.Exists(f) Then Return f
-        Dim folder As String = Path.GetDirectoryName(Path.GetFullPath(f))
-        If Directory.Exists(folder) Then
-            For Each found As String In Directory.GetFiles(folder)
-                If String.Compare(Path.GetFileName(found), Path.GetFileName(f), True) = 0 Then Return found
-            Next
-        End If
-        Return f
     End Function
 End Class

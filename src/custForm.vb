@@ -31,9 +31,7 @@ Public Class custForm
         End Select
 
         ' Suppliers are reread so that ones added by the other programs show.
-        loadone("SNamedata.bw1", custendi, 1, 0, custln)
-        ReDim custaray0(custendi)
-        LoadRecords("SNamedata.bw1", custaray0, 1, custln)
+        LoadAll("SNamedata.bw1", custaray0, custendi, custln)
         CustList.BeginUpdate()
         CustList.Items.Clear()
         For n As Integer = 1 To custendi

@@ -28,20 +28,14 @@ Public Class ordForm
         Dim book As String = UCase(Trim(PreToTotBox.Text))
         Dim total, taxes, freight, filled, unfilled As Double
         Dim endi As Integer
+        Dim tops() As IvTopRec = Nothing
         PreToTotBox.Text = book
-        loadone(book & "OrdTop.iv4", endi, 1, 0, IvTopLn)
+        LoadAll(book & "OrdTop.iv4", tops, endi, IvTopLn)
         For n As Integer = Math.Max(1, CInt(Val(FromNumBox.Text))) To Math.Min(endi, CInt(Val(toNumBox.Text)))
-            loadone(book & "OrdTop.iv4", endi, n, 20, IvTopLn)
-            If Trim(IvTopRec0.Stat0) <> "" And Asc(IvTopRec0.Stat0) <> 0 And IvTopRec0.Stat0 <> "Q" Then
-                total = total + Val(IvTopRec0.invTotal0)
-                taxes = taxes + Val(IvTopRec0.invtaxtot0)
-                freight = freight + Val(IvTopRec0.LabourTot0)
-                If IvTopRec0.Stat0 = "P" Then
-                    filled = filled + Val(IvTopRec0.invTotal0)
-                Else
-                    filled = filled + Val(IvTopRec0.PartPaid0)
-                    unfilled = unfilled + Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0)
-                End If
+            If UsedOrder(tops(n)) And tops(n).Stat0 <> "Q" Then
+                AddOrderTotals(tops(n), total, filled, unfilled)
+                taxes = taxes + Val(tops(n).invtaxtot0)
+                freight = freight + Val(tops(n).LabourTot0)
             End If
         Next
         TotCostLabel.Text = Format(total - taxes - freight, "currency")

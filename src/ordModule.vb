@@ -499,15 +499,18 @@ Public Module ordModule
     ''' <summary>Sends the dial command for number to the modem on a serial port.</summary>
     Public Sub DialComPort(ByVal port As String, ByVal baud As String, ByVal number As String)
         Try
-            Using modem As New IO.Ports.SerialPort(port, CInt(Val(baud & "") + If(Val(baud & "") = 0, 9600, 0)))
+            Dim rate As Integer = CInt(Val(baud & ""))
+            If rate = 0 Then rate = 9600
+            Dim dial As String = "ATDT" & Trim(number) & vbCr
+            Using modem As New IO.Ports.SerialPort(port, rate)
                 Try
                     modem.Open()
                 Catch ex As IO.IOException When IO.File.Exists(port)
                     ' Mono 6.8 opens no pseudo terminal as a serial port (mono/mono#21203): write the device.
-                    IO.File.WriteAllText(port, "ATDT" & Trim(number) & vbCr)
+                    IO.File.WriteAllText(port, dial)
                     Exit Sub
                 End Try
-                modem.Write("ATDT" & Trim(number) & vbCr)
+                modem.Write(dial)
             End Using
         Catch ex As Exception
             MsgBox("Could not dial on " & port & ": " & ex.Message, MsgBoxStyle.Exclamation)

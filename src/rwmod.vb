@@ -6,7 +6,11 @@ Public Module rwmod
 
     ''' <summary>NetPath and file, matched to a file already there whatever the case of its name.</summary>
     Public Function DataPath(ByVal file As String) As String
-        Dim path As String = NetPath & file
+        Return LocalPath(NetPath & file)
+    End Function
+
+    ''' <summary>A file name as this machine spells it: \ as / where that is the separator, and the case found on disk.</summary>
+    Public Function LocalPath(ByVal path As String) As String
         If IO.Path.DirectorySeparatorChar = "/"c Then path = path.Replace("\", "/")
         If IO.File.Exists(path) Then Return path
         Dim folder As String = IO.Path.GetDirectoryName(IO.Path.GetFullPath(path))
@@ -103,6 +107,13 @@ Public Module rwmod
         FileClose(f)
     End Sub
 
+    ''' <summary>Reads every record of a file into items(1..endi).</summary>
+    Public Sub LoadAll(Of T As Structure)(ByVal file As String, ByRef items() As T, ByRef endi As Integer, ByVal reclen As Integer)
+        loadone(file, endi, 1, 0, reclen)
+        ReDim items(endi)
+        LoadRecords(file, items, 1, reclen)
+    End Sub
+
     ''' <summary>The setup records the whole session reads: letterhead, staff, PIN and display options, suppliers.</summary>
     Public Sub LoadSetupFiles()
         LoadRecords("Letterhd.fil", HEAD0, 0, RecLen(GetType(HeadRec)))
@@ -113,9 +124,7 @@ Public Module rwmod
         Dim util(0) As UtilRec
         LoadRecords("Util.fil", util, 0, RecLen(GetType(UtilRec)))
         Utilfile0 = util(0)
-        loadone("SNamedata.bw1", custendi, 1, 0, custln)
-        ReDim custaray0(custendi)
-        LoadRecords("SNamedata.bw1", custaray0, 1, custln)
+        LoadAll("SNamedata.bw1", custaray0, custendi, custln)
     End Sub
 
     ''' <summary>Loads order number of book pre: its top into IvTopRec0, its 80 lines into ivlist0 and IvListOrig0.</summary>
@@ -153,6 +162,22 @@ Public Module rwmod
         Next
     End Sub
 
+    ''' <summary>False for an order slot that was never used (its status blank or a zero byte).</summary>
+    Public Function UsedOrder(ByVal top As IvTopRec) As Boolean
+        Return Trim(top.Stat0) <> "" And Asc(top.Stat0 & " ") <> 0
+    End Function
+
+    ''' <summary>Adds an order to total, filled (all of a Finalised order, else what is part paid) and unfilled.</summary>
+    Public Sub AddOrderTotals(ByVal top As IvTopRec, ByRef total As Double, ByRef filled As Double, ByRef unfilled As Double)
+        total = total + Val(top.invTotal0)
+        If top.Stat0 = "P" Then
+            filled = filled + Val(top.invTotal0)
+        Else
+            filled = filled + Val(top.PartPaid0)
+            unfilled = unfilled + Val(top.invTotal0) - Val(top.PartPaid0)
+        End If
+    End Sub
+
     ''' <summary>
     ''' Sets number to the first order slot of file that was never used, or to the next one past
     ''' its end; 0 when the book already holds AllSetup0.OrdPerBook0 orders.
@@ -163,7 +188,7 @@ Public Module rwmod
         number = endi + 1
         For n As Integer = 1 To endi
             GetRec(f, top, n, endi)
-            If Trim(top.Stat0) = "" Or Asc(top.Stat0 & " ") = 0 Then number = n : Exit For
+            If Not UsedOrder(top) Then number = n : Exit For
         Next
         FileClose(f)
         If Val(AllSetup0.OrdPerBook0) > 0 And number > Val(AllSetup0.OrdPerBook0) Then number = 0
@@ -184,8 +209,8 @@ Public Module rwmod
         Dim fl As Integer = OpenRecords(book & "OrdLine.iv4", IvListLn, lineEndi)
         For n As Integer = 1 To topEndi
             GetRec(ft, top, n, topEndi)
+            If Not UsedOrder(top) Then Continue For
             Dim stat As String = top.Stat0
-            If Trim(stat) = "" Or Asc(stat) = 0 Then Continue For
             If staff <> 0 And Val(top.Staff0) <> staff Then Continue For
             If payFilter = 1 And (stat = "P" Or stat = "C") Then Continue For
             If payFilter = 2 And Not (stat = "P" Or stat = "C") Then Continue For
@@ -211,15 +236,7 @@ Public Module rwmod
             Else
                 top.hiretag0 = " "
             End If
-            If stat <> "Q" Then
-                listtot = listtot + Val(top.invTotal0)
-                If stat = "P" Then
-                    listpaid = listpaid + Val(top.invTotal0)
-                Else
-                    listpaid = listpaid + Val(top.PartPaid0)
-                    listNPaid = listNPaid + Val(top.invTotal0) - Val(top.PartPaid0)
-                End If
-            End If
+            If stat <> "Q" Then AddOrderTotals(top, listtot, listpaid, listNPaid)
             endi = endi + 1
             top.ArayRecNum0 = endi.ToString
             IvAray0(endi) = top
@@ -250,9 +267,7 @@ Public Module rwmod
 
     ''' <summary>Loads every part of a part file into part0(1..endi).</summary>
     Public Sub LOADpartFile(ByVal file As String, ByRef endi As Integer, ByVal reclen As Integer)
-        loadone(file, endi, 1, 0, reclen)
-        ReDim part0(endi)
-        LoadRecords(file, part0, 1, reclen)
+        LoadAll(file, part0, endi, reclen)
     End Sub
 
     ''' <summary>Loads the hot keys hotkey0(1..164).</summary>

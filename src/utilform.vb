@@ -3,7 +3,7 @@
 ''' inputPanel) and reads the answer from K, I or Rub after ShowDialog.
 ''' </summary>
 Public Class utilform
-    Private shown As Panel
+    Private shownPanel As Panel
 
     Private Sub utilform_VisibleChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Not Visible Then Exit Sub
@@ -13,7 +13,7 @@ Public Class utilform
             If p.Visible Then pan = p : Exit For
         Next
         If pan Is Nothing Then Exit Sub
-        shown = pan
+        shownPanel = pan
         ' Visible controls are stacked from the top so hidden buttons leave no gap.
         Dim y As Integer = 4
         For Each c As Control In pan.Controls
@@ -34,9 +34,9 @@ Public Class utilform
     Private Sub utilform_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Esc, Cancel and the close box all give the cancel answer of the panel shown.
         If DialogResult <> Windows.Forms.DialogResult.OK Then
-            If shown Is PrintPanel Or shown Is EmailPanel Then K = 0
-            If shown Is formatPanel Then I = 0
-            If shown Is inputPanel Then Rub = ""
+            If shownPanel Is PrintPanel Or shownPanel Is EmailPanel Then K = 0
+            If shownPanel Is formatPanel Then I = 0
+            If shownPanel Is inputPanel Then Rub = ""
         End If
         PrintPanel.Visible = False
         formatPanel.Visible = False
@@ -46,7 +46,7 @@ Public Class utilform
         condPrintbut.Visible = False
         binBut.Visible = False
         binViewBut.Visible = False
-        shown = Nothing
+        shownPanel = Nothing
     End Sub
 
     Private Sub Done(ByVal kk As Integer, ByVal pp As Integer)
