@@ -84,6 +84,51 @@ Public Module Driver
                     End Function)
     End Sub
 
+    ''' <summary>The order list, opened from the main window.</summary>
+    Public Function OpenList() As listForm
+        Screen(Of ordForm)().Show()
+        Screen(Of ordForm)().listbut.PerformClick()
+        Pump()
+        Return Screen(Of listForm)()
+    End Function
+
+    ''' <summary>The order list from the main window showing all orders of the book (All Supplier, OK).</summary>
+    Public Function ListAll() As listForm
+        ListAll = OpenList()
+        ListAll.AllActBut.PerformClick()
+        ListAll.OkTopBut.PerformClick()
+        Pump()
+    End Function
+
+    ''' <summary>Highlights row index of the order list.</summary>
+    Public Sub ShowRow(ByVal index As Integer)
+        With Screen(Of listForm)().Listall
+            .SelectedIndices.Clear()
+            .Items(index).Focused = True
+            .Items(index).Selected = True
+        End With
+    End Sub
+
+    ''' <summary>Opens the order in row index of the full order list on the order screen.</summary>
+    Public Sub OpenOrder(ByVal index As Integer)
+        ListAll()
+        ShowRow(index)
+        Screen(Of listForm)().showbut.PerformClick()
+    End Sub
+
+    ''' <summary>The user goes to a box and types; its Leave runs when the next box is selected.</summary>
+    Public Sub Typed(ByVal box As TextBox, ByVal text As String)
+        box.Select()
+        box.Text = text
+    End Sub
+
+    ''' <summary>Hides every open screen, for the next test.</summary>
+    Public Sub HideScreens()
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Hide()
+        Next
+    End Sub
+
     Public Sub Raise(ByVal c As Control, ByVal name As String, ByVal e As EventArgs)
         c.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {e})
     End Sub

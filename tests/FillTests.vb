@@ -14,9 +14,7 @@ Public Class FillTests
 
     <TearDown> Public Sub Done()
         If top.Visible Then top.viewBut.PerformClick()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Hide()
-        Next
+        HideScreens()
     End Sub
 
     Private Function Part(ByVal n As Integer) As PartRec
@@ -65,21 +63,11 @@ Public Class FillTests
 
     Private Sub Open(ByVal n As Integer)
         If top.Visible Then top.FormExitBut.PerformClick()
-        Screen(Of ordForm)().Show()
-        Screen(Of ordForm)().listbut.PerformClick()
-        Dim L As listForm = Screen(Of listForm)()
-        L.AllActBut.PerformClick()
-        L.OkTopBut.PerformClick()
-        L.Listall.SelectedIndices.Clear()
+        Dim L As listForm = ListAll()
         For r As Integer = 0 To L.Listall.Items.Count - 1
-            If L.Listall.Items(r).SubItems(1).Text = "A" & n Then L.Listall.Items(r).Focused = True : L.Listall.Items(r).Selected = True
+            If L.Listall.Items(r).SubItems(1).Text = "A" & n Then ShowRow(r)
         Next
         L.showbut.PerformClick()
-    End Sub
-
-    Private Sub Typed(ByVal box As TextBox, ByVal text As String)
-        box.Select()
-        box.Text = text
     End Sub
 
     Private Sub Shows(ByVal label As String)

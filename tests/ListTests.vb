@@ -42,14 +42,6 @@ Public Class ListTests
         Ord("B", 1, "C", 4, 30, 0, 4)
     End Sub
 
-    Private Function OpenList() As listForm
-        Screen(Of ordForm)().Show()
-        Screen(Of ordForm)().listbut.PerformClick()
-        Pump()
-        Return Screen(Of listForm)()
-    End Function
-
-    ''' <summary>Raises a control's protected On... method, as a user's click or key does.</summary>
     ''' <summary>All Supplier, ticks, find text and Find button ok; returns the orders listed.</summary>
     Private Function Listed(ByVal L As listForm, ByVal find As String, ByVal ok As Button, ByVal ParamArray ticks() As CheckBox) As String
         L.AllActBut.PerformClick()

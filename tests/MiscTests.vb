@@ -18,21 +18,7 @@ Public Class MiscTests
 
     <TearDown> Public Sub Done()
         If top.Visible And top.EditButPanel.Visible Then top.SaveBut.PerformClick()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Hide()
-        Next
-    End Sub
-
-    Private Sub OpenOrder(ByVal index As Integer)
-        Screen(Of ordForm)().Show()
-        Screen(Of ordForm)().listbut.PerformClick()
-        list.AllActBut.PerformClick()
-        list.OkTopBut.PerformClick()
-        Pump()
-        list.Listall.SelectedIndices.Clear()
-        list.Listall.Items(index).Focused = True
-        list.Listall.Items(index).Selected = True
-        list.showbut.PerformClick()
+        HideScreens()
     End Sub
 
     ''' <summary>Answers the next spell dialog: Replace with word, or Cancel when word is Nothing.</summary>

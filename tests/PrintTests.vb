@@ -30,9 +30,7 @@ Public Class PrintTests
     End Sub
 
     <TearDown> Public Sub Done()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Hide()
-        Next
+        HideScreens()
         lock.Dispose()
     End Sub
 
@@ -49,20 +47,10 @@ Public Class PrintTests
         saveOrder("A", num)
     End Sub
 
-    Private Sub OpenList()
-        Dim main As ordForm = Screen(Of ordForm)()
-        main.Show()
-        main.listbut.PerformClick()
-        list.AllActBut.PerformClick()
-        list.OkTopBut.PerformClick()
-    End Sub
-
     ''' <summary>Saves A1 (unless stat is "") and opens it on the order screen from the list.</summary>
     Private Sub OpenOrder(ByVal stat As String, Optional ByVal lines As Integer = 2)
         If stat <> "" Then Ord(1, stat, lines)
-        OpenList()
-        list.Listall.Items(0).Selected = True
-        list.showbut.PerformClick()
+        Driver.OpenOrder(0)
     End Sub
 
     Private Sub Choose(ByVal b As Func(Of utilform, Button))
@@ -247,7 +235,7 @@ Public Class PrintTests
         For n As Integer = 1 To 40
             SaveSampleOrder("A", n, "N", "Supplier " & n, n)
         Next
-        OpenList()
+        ListAll()
         list.Listall.SelectedIndices.Clear()
         Choose(Function(f) f.printBut)
         list.printBut.PerformClick()

@@ -20,26 +20,7 @@ Public Class ScreenTests
 
     <TearDown> Public Sub Done()
         If top.Visible And top.EditButPanel.Visible Then top.SaveBut.PerformClick()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Hide()
-        Next
-    End Sub
-
-    ''' <summary>Raises a control's event the way Windows Forms does, e.g. Raise(box, "OnLeave", EventArgs.Empty).</summary>
-    ''' <summary>From the main window: list, its filter panel from All Supplier, OK shows the book's orders.</summary>
-    Private Sub OpenList()
-        Dim main As ordForm = Screen(Of ordForm)()
-        main.Show()
-        main.listbut.PerformClick()
-        list.AllActBut.PerformClick()
-        list.OkTopBut.PerformClick()
-        Pump()
-    End Sub
-
-    Private Sub ShowRow(ByVal index As Integer)
-        list.Listall.SelectedIndices.Clear()
-        list.Listall.Items(index).Focused = True
-        list.Listall.Items(index).Selected = True
+        HideScreens()
     End Sub
 
     Private Sub LoadTyped(ByVal typed As String)
@@ -56,18 +37,6 @@ Public Class ScreenTests
         FileTop = IvTopRec0
         IvTopRec0 = keep
     End Function
-
-    ''' <summary>The user goes to a box and types; its Leave runs when the next box is selected.</summary>
-    Private Sub Typed(ByVal box As TextBox, ByVal text As String)
-        box.Select()
-        box.Text = text
-    End Sub
-
-    Private Sub OpenOrder(ByVal index As Integer)
-        OpenList()
-        ShowRow(index)
-        list.showbut.PerformClick()
-    End Sub
 
     <Test> Public Sub ListOpensFromMainWindowAndItsButtonsAct()
         Dim main As ordForm = Screen(Of ordForm)()
@@ -92,7 +61,7 @@ Public Class ScreenTests
     End Sub
 
     <Test> Public Sub ViewShowsTheHighlightedOrder()
-        OpenList()
+        ListAll()
         Assert.AreEqual(3, list.Listall.Items.Count)
         Assert.AreEqual("A2", list.Listall.Items(1).SubItems(1).Text)
         ShowRow(1)
@@ -110,7 +79,7 @@ Public Class ScreenTests
     End Sub
 
     <Test> Public Sub DoubleClickEnterAndRightClickOpenTheRow()
-        OpenList()
+        ListAll()
         ShowRow(0)
         Raise(list.Listall, "OnDoubleClick", EventArgs.Empty)
         Assert.AreEqual("A1", top.invnumLabel.Text)
@@ -127,7 +96,7 @@ Public Class ScreenTests
     End Sub
 
     <Test> Public Sub ShowNeedsExactlyOneRow()
-        OpenList()
+        ListAll()
         list.Listall.SelectedIndices.Clear()
         Answer("OK")
         list.showbut.PerformClick()
@@ -142,7 +111,7 @@ Public Class ScreenTests
     End Sub
 
     <Test> Public Sub CtrlArrowsStepAndLoadOrderJumps()
-        OpenList()
+        ListAll()
         ShowRow(1)
         list.showbut.PerformClick()
         Press(top, Keys.Control Or Keys.Right)
@@ -163,7 +132,7 @@ Public Class ScreenTests
     End Sub
 
     <Test> Public Sub PagesScrollAndTotalsFold()
-        OpenList()
+        ListAll()
         ShowRow(0)
         list.showbut.PerformClick()
         Press(top, Keys.PageDown)
@@ -287,7 +256,7 @@ Public Class ScreenTests
             IvTopRec0.Stat0 = Mid("PDC", n, 1)
             saveOrder("A", n)
         Next
-        OpenList()
+        ListAll()
         For n As Integer = 0 To 2
             ShowRow(n)
             list.showbut.PerformClick()

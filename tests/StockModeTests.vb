@@ -15,21 +15,13 @@ Public Class StockModeTests
         top.AllSuppCk.Checked = True
         top.TSuppCk.Checked = False
         top.ScanCk.Checked = True
-        Dim list As listForm = Screen(Of listForm)()
-        Screen(Of ordForm)().Show()
-        Screen(Of ordForm)().listbut.PerformClick()
-        list.AllActBut.PerformClick()
-        list.OkTopBut.PerformClick()
-        list.Listall.Items(0).Selected = True
-        list.showbut.PerformClick()
+        OpenOrder(0)
     End Sub
 
     <TearDown> Public Sub Done()
         If top.Visible Then top.viewBut.PerformClick()
         top.Timer1.Enabled = False
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Hide()
-        Next
+        HideScreens()
     End Sub
 
     Private Sub Key(ByVal c As Control, ByVal ch As Char)

@@ -16,9 +16,7 @@ Public Class SupplierTests
 
     <TearDown> Public Sub Done()
         If top.Visible And top.EditButPanel.Visible Then top.SaveBut.PerformClick()
-        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            f.Hide()
-        Next
+        HideScreens()
         invreturn = 0
     End Sub
 
