@@ -38,10 +38,7 @@ Public Class docmanform
 
     Private Sub OpenBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpenBut.Click, DocList.DoubleClick
         If DocList.SelectedIndex < 0 Then Beep() : Exit Sub
-        Try
-            Process.Start(IO.Path.Combine(folder, DocList.Text))
-        Catch
-        End Try
+        OpenDocument(IO.Path.Combine(folder, DocList.Text))
     End Sub
 
     Private Sub DelBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DelBut.Click

@@ -16,7 +16,6 @@ Public Module ordModule
     Public totlabour, labourcost, totparts, Partscost, PointsTot, taxtot, temptot, Gtot As Double
     Public listtot, listpaid, listNPaid, sublisttot, sublistpaid, sublistNPaid, CurrQtyRec As Double
     Public todaynumber As Integer
-    Public alinex, aliney As Double
     Public LogoImage As Image
 
     ''' <summary>One order's top record (file Book & "OrdTop.iv4", record = order number).</summary>
@@ -338,11 +337,16 @@ Public Module ordModule
     ''' <summary>Fills every fixed string field of a record with spaces.</summary>
     Public Sub BlankRec(Of T As Structure)(ByRef rec As T)
         Dim o As ValueType = New T
-        For Each fi As Reflection.FieldInfo In GetType(T).GetFields()
-            Dim a As VBFixedStringAttribute = Attribute.GetCustomAttribute(fi, GetType(VBFixedStringAttribute))
-            If a IsNot Nothing Then fi.SetValue(o, Space(a.Length))
-        Next
+        PadFields(o)
         rec = o
+    End Sub
+
+    ''' <summary>Fills each fixed string field of a boxed record out to its width with spaces, as a record file holds it.</summary>
+    Public Sub PadFields(ByVal rec As ValueType)
+        For Each fi As Reflection.FieldInfo In rec.GetType().GetFields()
+            Dim a As VBFixedStringAttribute = Attribute.GetCustomAttribute(fi, GetType(VBFixedStringAttribute))
+            If a IsNot Nothing Then fi.SetValue(rec, Left(fi.GetValue(rec) & Space(a.Length), a.Length))
+        Next
     End Sub
 
     Public Sub cleanInvline(ByRef line As IvListRec)
@@ -473,9 +477,13 @@ Public Module ordModule
 
     ''' <summary>Opens a help page of the help folder beside the program.</summary>
     Public Sub loadhelp(ByVal page As String)
-        Dim file As String = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "help", page)
+        OpenDocument(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "help", page))
+    End Sub
+
+    ''' <summary>Opens a file (help page or kept document) with the program the desktop gives its kind.</summary>
+    Public Sub OpenDocument(ByVal file As String)
         Try
-            ' Mono's shell start opens no .htm page (it tries to run it): the desktop's opener does.
+            ' Mono's shell start opens no document (it tries to run it): the desktop's opener does.
             If IO.Path.DirectorySeparatorChar = "/"c Then Process.Start("xdg-open", Chr(34) & file & Chr(34)) Else Process.Start(file)
         Catch
         End Try

@@ -642,4 +642,12 @@ Partial Public Class ordTopForm
         Me.ResumeLayout(False)
     End Sub
 
+    ' Mono's form takes arrow keys as focus moves even with Ctrl held; as on Windows, those go on
+    ' to the KeyDown handler (Ctrl+Right/Left step orders, Ctrl+Down/Up size the part list).
+    Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
+        Dim key As Keys = keyData And Keys.KeyCode
+        If (keyData And Keys.Control) = Keys.Control And key >= Keys.Left And key <= Keys.Down Then Return False
+        Return MyBase.ProcessDialogKey(keyData)
+    End Function
+
 End Class

@@ -536,8 +536,14 @@ Partial Public Class ordTopForm
                 resetstats()
                 fillOrderBoxs()
                 Exit Sub
+            ElseIf IvTopRec0.Stat0 = "P" Then
+                ' IvListOrig0 is copied after the received counts are cleared, so the cleared
+                ' lines count as the saved state.
+                For I = 1 To 80
+                    ivlist0(I).TotQtyRecv0 = " " : ivlist0(I).CurrQtyRecv0 = " " : IvListOrig0(I) = ivlist0(I)
+                Next I
             Else
-                ' From P, R or Q the order is re-dated to today. Under accrual GST the create
+                ' For other statuses the order is re-dated to today. Under accrual GST the create
                 ' date is also reset, stored as year, month and day (yyyymmdd).
                 IvTopRec0.IDay0 = dateday0 : IvTopRec0.IMonth0 = datemonth0 : IvTopRec0.IYear0 = dateyear0
                 If Val(AllSetup0.gstaccrual0) = 1 Then IvTopRec0.crdate0 = dateyear0 & datemonth0 & dateday0
@@ -549,8 +555,6 @@ Partial Public Class ordTopForm
                 ' The printed and emailed flags are cleared because the order is treated as new
                 ' again.
                 YesPrintedCk.Checked = False : YesEmailedCk.Checked = False
-                ' IvListOrig0 is copied after the received counts are cleared, so the cleared
-                ' lines count as the saved state.
                 For I = 1 To 80
                     ivlist0(I).TotQtyRecv0 = " " : ivlist0(I).CurrQtyRecv0 = " " : IvListOrig0(I) = ivlist0(I)
                 Next I
@@ -564,6 +568,15 @@ Partial Public Class ordTopForm
                 fillOrderBoxs()
                 Exit Sub
             End If
+            ' The P path falls through to here and gets the same second pass as the other
+            ' statuses.
+            IvTopRec0.Stat0 = "N"
+            For I = 1 To 80
+                AdjustStockAndSales(ivlist0(I), IvTopRec0.Stat0, 0, 0, 1)
+            Next I
+            resetstats()
+            fillOrderBoxs()
+            Exit Sub
         End If
 
     End Sub

@@ -36,8 +36,10 @@ Public Module rwmod
         rec = v
     End Sub
 
+    ''' <summary>Writes a record with its short fields space-padded (Mono's FilePut pads them with zero bytes).</summary>
     Private Sub PutRec(Of T As Structure)(ByVal f As Integer, ByVal rec As T, ByVal recnum As Integer)
         Dim v As ValueType = rec
+        PadFields(v)
         FilePut(f, v, recnum)
     End Sub
 

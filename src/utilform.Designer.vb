@@ -33,7 +33,6 @@ Partial Class utilform
         Me.EmailPanel = New System.Windows.Forms.Panel
         Me.htmlBut = New System.Windows.Forms.Button
         Me.pdfMailBut = New System.Windows.Forms.Button
-        Me.bothBut = New System.Windows.Forms.Button
         Me.ShowCk = New System.Windows.Forms.CheckBox
         Me.folderCk = New System.Windows.Forms.CheckBox
         Me.emailCancelBut = New System.Windows.Forms.Button
@@ -138,7 +137,6 @@ Partial Class utilform
         Me.formatCancelBut.Name = "formatCancelBut"
         Me.EmailPanel.Controls.Add(Me.htmlBut)
         Me.EmailPanel.Controls.Add(Me.pdfMailBut)
-        Me.EmailPanel.Controls.Add(Me.bothBut)
         Me.EmailPanel.Controls.Add(Me.ShowCk)
         Me.EmailPanel.Controls.Add(Me.folderCk)
         Me.EmailPanel.Controls.Add(Me.emailCancelBut)
@@ -156,11 +154,6 @@ Partial Class utilform
         Me.pdfMailBut.Text = "Email as &PDF Attachment"
         Me.pdfMailBut.Tag = "2"
         Me.pdfMailBut.Name = "pdfMailBut"
-        Me.bothBut.Location = New System.Drawing.Point(4, 0)
-        Me.bothBut.Size = New System.Drawing.Size(207, 28)
-        Me.bothBut.Text = "HTML &and PDF File"
-        Me.bothBut.Tag = "3"
-        Me.bothBut.Name = "bothBut"
         Me.ShowCk.Location = New System.Drawing.Point(8, 0)
         Me.ShowCk.Size = New System.Drawing.Size(203, 20)
         Me.ShowCk.Text = "&Show PDF when made"
@@ -247,7 +240,6 @@ Partial Class utilform
     Friend WithEvents EmailPanel As System.Windows.Forms.Panel
     Friend WithEvents htmlBut As System.Windows.Forms.Button
     Friend WithEvents pdfMailBut As System.Windows.Forms.Button
-    Friend WithEvents bothBut As System.Windows.Forms.Button
     Friend WithEvents ShowCk As System.Windows.Forms.CheckBox
     Friend WithEvents folderCk As System.Windows.Forms.CheckBox
     Friend WithEvents emailCancelBut As System.Windows.Forms.Button

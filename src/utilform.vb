@@ -82,7 +82,7 @@ Public Class utilform
         DialogResult = Windows.Forms.DialogResult.OK
     End Sub
 
-    Private Sub emailBut_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles htmlBut.Click, pdfMailBut.Click, bothBut.Click
+    Private Sub emailBut_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles htmlBut.Click, pdfMailBut.Click
         K = Val(sender.Tag)
         DialogResult = Windows.Forms.DialogResult.OK
     End Sub

@@ -11,6 +11,8 @@ Namespace RareFind.DigitalDocumentCreation
         Public PForeColor As Color = Color.Black
         Public PFillColor As Color = Color.White
         Public PDrawWidth As Single = 1
+        ' The page shift the caller sets from its alignment setting, added to every x and y drawn here.
+        Public alinex, aliney As Double
 
         Friend Fmt As StringFormat = MakeFormat()
 
@@ -59,6 +61,7 @@ Namespace RareFind.DigitalDocumentCreation
         End Function
 
         Private Sub Put(ByVal e As Object, ByVal op As DrawOp)
+            op.X += alinex : op.Y += aliney : op.X2 += alinex : op.Y2 += aliney
             If TypeOf e Is PrintGraphicsWrapper Then
                 CType(e, PrintGraphicsWrapper).Export.Add(op)
             Else

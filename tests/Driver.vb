@@ -5,6 +5,7 @@
 Public Module Driver
 
     Public Folder As String
+    Private ReadOnly SystemPath As String = Environment.GetEnvironmentVariable("PATH")
     ''' <summary>Texts of the message boxes answered so far in this test.</summary>
     Public Messages As New List(Of String)
     Private ReadOnly answers As New List(Of Func(Of Form, Boolean))
@@ -22,6 +23,12 @@ Public Module Driver
             File.Copy(wav, Path.Combine(Folder, Path.GetFileName(wav)))
         Next
         Environment.CurrentDirectory = Folder
+        ' The desktop's opener only notes what the program opens (in opened.txt); no viewer starts.
+        Dim bin As String = Path.Combine(Folder, "bin")
+        Directory.CreateDirectory(bin)
+        File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & Path.Combine(Folder, "opened.txt") & """" & vbLf)
+        Process.Start("chmod", "+x " & Path.Combine(bin, "xdg-open")).WaitForExit()
+        Environment.SetEnvironmentVariable("PATH", bin & ":" & SystemPath)
         Messages.Clear()
         answers.Clear()
         If clockThread IsNot Threading.Thread.CurrentThread Then
@@ -133,6 +140,22 @@ Public Module Driver
         c.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, New Object() {e})
     End Sub
 
+    ''' <summary>Presses keys (xdotool names, e.g. ctrl+Right) on the keyboard into control c, as a user does.</summary>
+    Public Sub KeyStroke(ByVal c As Control, ByVal keys As String)
+        Pump()
+        Using run As Process = Process.Start(New ProcessStartInfo("xdotool", "windowfocus --sync " & c.Handle.ToInt64() & " key " & keys) With {.UseShellExecute = False})
+            run.WaitForExit()
+        End Using
+        ' The program's own message loop takes them (DoEvents skips the form's dialog key handling).
+        Dim running As New ApplicationContext(c.FindForm())
+        Dim stopper As New Timer With {.Interval = 300, .Enabled = True}
+        AddHandler stopper.Tick, Sub()
+                                     stopper.Dispose()
+                                     running.ExitThread()
+                                 End Sub
+        Application.Run(running)
+    End Sub
+
     Public Sub Press(ByVal c As Control, ByVal k As Keys)
         Raise(c, "OnKeyDown", New KeyEventArgs(k))
     End Sub
@@ -150,6 +173,16 @@ Public Module Driver
             If answers(0)(f) Then answers.RemoveAt(0) : Exit Sub
         Next
     End Sub
+
+    ''' <summary>The files the desktop's opener was given, once it has opened count of them.</summary>
+    Public Function Opened(ByVal count As Integer) As String()
+        Dim log As String = Path.Combine(Folder, "opened.txt")
+        For n As Integer = 1 To 50
+            If File.Exists(log) AndAlso File.ReadAllLines(log).Length >= count Then Exit For
+            Pump(100)
+        Next
+        Return If(File.Exists(log), File.ReadAllLines(log), New String() {})
+    End Function
 
     ''' <summary>True when every queued answer was used.</summary>
     Public Function AllAnswered() As Boolean

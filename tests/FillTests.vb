@@ -109,7 +109,7 @@ Public Class FillTests
         Assert.AreEqual({"0/21", "-3"}, {Figs(6), Bought(6)})
     End Sub
 
-    ''' <summary>Wrong PIN; Order to Finalised with stock; its refusals; to Order (redated, flags cleared); Finalised without stock.</summary>
+    ''' <summary>Wrong PIN; Order to Finalised with stock; its refusals; to Order (date and flags kept); Finalised without stock.</summary>
     <Test> Public Sub FinaliseWithPinRefusalsAndBack()
         Ord(1, "N", "1", "10", "4", "")
         IvTopRec0.IDay0 = "0" : IvTopRec0.sentEmail0 = "1"
@@ -134,7 +134,7 @@ Public Class FillTests
         Shows("Finalised Order")
         top.OrdCk.PerformClick()
         Shows("ORDER")
-        Assert.AreEqual({"10/120", "0", "", Trim(dateday0), "0"}, {Figs(1), Bought(1), Trim(ivlist0(1).TotQtyRecv0), top.DayBox.Text, IvTopRec0.sentEmail0})
+        Assert.AreEqual({"10/120", "0", "", "0", "1"}, {Figs(1), Bought(1), Trim(ivlist0(1).TotQtyRecv0), top.DayBox.Text, IvTopRec0.sentEmail0})
         Answer("OK") : Answer("No")
         top.FilledCk.PerformClick()
         Shows("Finalised Order")

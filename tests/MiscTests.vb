@@ -122,10 +122,12 @@ Public Class MiscTests
         Dim listed As String = ""
         OnDialog(Of docmanform)(Sub(f)
                                     listed = f.DocList.Text
+                                    f.OpenBut.PerformClick()
                                     f.ExitBut.PerformClick()
                                 End Sub)
         top.invDocVBut.PerformClick()
         Assert.AreEqual("quote.txt", listed)
+        Assert.AreEqual(Path.Combine(Folder, "Documents", "OrdA1", "quote.txt"), Path.GetFullPath(Opened(1).Single()))
         Assert.AreEqual(Drawing.Color.DeepSkyBlue, top.invDocVBut.BackColor)
         loadone("AOrdTop.iv4", 0, 1, 20, IvTopLn)
         Assert.AreEqual("1", IvTopRec0.doctag0)
@@ -194,33 +196,19 @@ Public Class MiscTests
         End Using
     End Sub
 
-    ''' <summary>F1 and the help buttons open the shipped pages through the desktop's opener (a recording xdg-open first on PATH).</summary>
+    ''' <summary>F1 and the help buttons open the shipped pages through the desktop's opener.</summary>
     <Test> Public Sub HelpOpensThePagesOfEachScreen()
-        Dim bin As String = Path.Combine(Folder, "bin"), log As String = Path.Combine(Folder, "opened.txt")
-        Directory.CreateDirectory(bin)
-        File.WriteAllText(Path.Combine(bin, "xdg-open"), "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & log & """" & vbLf)
-        Process.Start("chmod", "+x " & Path.Combine(bin, "xdg-open")).WaitForExit()
-        Dim path0 As String = Environment.GetEnvironmentVariable("PATH")
-        Environment.SetEnvironmentVariable("PATH", bin & ":" & path0)
-        Try
-            OpenOrder(0)
-            top.helpBut.PerformClick()
-            Raise(top, "OnKeyDown", New KeyEventArgs(Keys.F1))
-            top.FormExitBut.PerformClick()
-            list.helpBut.PerformClick()
-            Raise(list, "OnKeyDown", New KeyEventArgs(Keys.F1))
-            Dim prices As PricesDialog = Screen(Of PricesDialog)()
-            prices.Show()
-            prices.helpBut.PerformClick()
-            Raise(prices, "OnKeyDown", New KeyEventArgs(Keys.F1))
-            For n As Integer = 1 To 50
-                If File.Exists(log) AndAlso File.ReadAllLines(log).Length >= 6 Then Exit For
-                Pump(100)
-            Next
-        Finally
-            Environment.SetEnvironmentVariable("PATH", path0)
-        End Try
-        Dim pages As String() = File.ReadAllLines(log)
+        OpenOrder(0)
+        top.helpBut.PerformClick()
+        Raise(top, "OnKeyDown", New KeyEventArgs(Keys.F1))
+        top.FormExitBut.PerformClick()
+        list.helpBut.PerformClick()
+        Raise(list, "OnKeyDown", New KeyEventArgs(Keys.F1))
+        Dim prices As PricesDialog = Screen(Of PricesDialog)()
+        prices.Show()
+        prices.helpBut.PerformClick()
+        Raise(prices, "OnKeyDown", New KeyEventArgs(Keys.F1))
+        Dim pages As String() = Opened(6)
         Assert.IsTrue(pages.All(Function(p) File.Exists(p)))
         Assert.AreEqual({"orfill.htm", "orfill.htm", "orlist.htm", "orlist.htm", "ortop.htm", "ortop.htm"}, pages.Select(Function(p) Path.GetFileName(p)).OrderBy(Function(p) p).ToArray())
     End Sub

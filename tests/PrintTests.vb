@@ -98,10 +98,10 @@ Public Class PrintTests
         Return text.TrimEnd(ControlChars.FormFeed).Split(ControlChars.FormFeed)
     End Function
 
-    ''' <summary>Top of a word on page 1, in hundredths of an inch.</summary>
-    Private Function TopOf(ByVal file As String, ByVal word As String) As Double
-        Dim m As Match = Regex.Match(Run("pdftotext", "-bbox -f 1 -l 1 """ & file & """ -"), "yMin=""([\d.]+)""[^>]*>" & word & "<")
-        Return Val(m.Groups(1).Value) / 0.72
+    ''' <summary>Left and top of a word on page 1, in hundredths of an inch.</summary>
+    Private Function Place(ByVal file As String, ByVal word As String) As Double()
+        Dim m As Match = Regex.Match(Run("pdftotext", "-bbox -f 1 -l 1 """ & file & """ -"), "xMin=""([\d.]+)"" yMin=""([\d.]+)""[^>]*>" & word & "<")
+        Return {Val(m.Groups(1).Value) / 0.72, Val(m.Groups(2).Value) / 0.72}
     End Function
 
     ''' <summary>Each layout with letterhead and boxes: 40 lines run onto page 2, one or two copies as OxTwo0 says.</summary>
@@ -120,10 +120,24 @@ Public Class PrintTests
             Assert.AreEqual({2, 2, 3, 2}(layout), pg.Length, "pages of layout " & layout)
             StringAssert.Contains("Bayside Building Supplies", pg(0))
             StringAssert.Contains("TOTAL ON NEXT PAGE", pg(0))
-            Assert.AreEqual(nextAt(layout), TopOf(made(0), "NEXT"), 12, "layout " & layout)
+            Assert.AreEqual(nextAt(layout), Place(made(0), "NEXT")(1), 12, "layout " & layout)
             If layout <> 1 Then StringAssert.Contains("GarroNex", pg(0))
-            StringAssert.Contains(Format(396, "currency"), pg.Last())
+            StringAssert.Contains("$396.00", pg.Last())
         Next
+    End Sub
+
+    ''' <summary>The setup's alignment moves the whole printed page right and down, 3.935 hundredths of an inch a step.</summary>
+    <Test> Public Sub AlignmentSettingMovesThePage()
+        OpenOrder("N")
+        Dim at As New List(Of Double())
+        For Each shift As String() In {New String() {"0", "0"}, New String() {"20", "10"}}
+            CompSetup0.LEFTaline0 = shift(0) : CompSetup0.TOPaline0 = shift(1)
+            Choose(Function(f) f.printBut)
+            top.PrnBut.PerformClick()
+            at.Add(Place(Printed().Single(), "Harbour"))
+        Next
+        Assert.AreEqual(20 * 3.935, at(1)(0) - at(0)(0), 1)
+        Assert.AreEqual(10 * 3.935, at(1)(1) - at(0)(1), 1)
     End Sub
 
     ''' <summary>Save &amp; Print saves the edit, prints it, marks the order printed and dates it today; a reprint keeps the date.</summary>
@@ -243,7 +257,7 @@ Public Class PrintTests
         Assert.AreEqual(2, pg.Length)
         StringAssert.Contains("MORE ON NEXT PAGE", pg(0))
         StringAssert.Contains("Contact", pg(0))
-        StringAssert.IsMatch("Total = +" & Regex.Escape(Format(820, "currency")), pg(1))
+        StringAssert.IsMatch("Total = +" & Regex.Escape("$820.00"), pg(1))
         Choose(Function(f) f.condPrintbut)
         list.printBut.PerformClick()
         pg = Pages(Pdf(Printed().Single()))
@@ -259,7 +273,7 @@ Public Class PrintTests
         StringAssert.Contains("Selected", s)
         StringAssert.Contains("Supplier 5", s)
         StringAssert.DoesNotContain("Supplier 3", s)
-        StringAssert.IsMatch("Total = +" & Regex.Escape(Format(7, "currency")), s)
+        StringAssert.IsMatch("Total = +" & Regex.Escape("$7.00"), s)
     End Sub
 
     ''' <summary>The main window's totals of A1..A9 print and preview.</summary>
@@ -275,7 +289,7 @@ Public Class PrintTests
         Dim s As String = Pdf(Printed().Single())
         StringAssert.Contains("Order Totals", s)
         StringAssert.Contains("From Order No. A1 To No. A9", s)
-        StringAssert.IsMatch("FULL TOTAL = +" & Regex.Escape(Format(49.5, "currency")), s)
+        StringAssert.IsMatch("FULL TOTAL = +" & Regex.Escape("$49.50"), s)
         Assert.AreEqual("0", Preview(main.prnTotBut, Function(f) f.viewbut))
         Assert.AreEqual(0, Printed().Count)
     End Sub

@@ -75,7 +75,7 @@ Public Class ScreenTests
         Assert.AreEqual("2", top.TextBox241.Text)
         Assert.AreEqual("1", top.TextBox321.Text)
         Assert.IsTrue(top.OrdCk.Checked)
-        Assert.AreEqual(Format(22, "c"), top.InvTotLabel.Text)
+        Assert.AreEqual("$22.00", top.InvTotLabel.Text)
     End Sub
 
     <Test> Public Sub DoubleClickEnterAndRightClickOpenTheRow()
@@ -114,13 +114,12 @@ Public Class ScreenTests
         ListAll()
         ShowRow(1)
         list.showbut.PerformClick()
-        Press(top, Keys.Control Or Keys.Right)
+        Assert.IsInstanceOf(Of Button)(top.ActiveControl)
+        KeyStroke(top.ActiveControl, "ctrl+Right")
         Assert.AreEqual("A3", top.invnumLabel.Text)
-        Press(top, Keys.Control Or Keys.Right)
+        KeyStroke(top.ActiveControl, "ctrl+Right")
         Assert.AreEqual("A3", top.invnumLabel.Text)
-        For n As Integer = 1 To 3
-            Press(top, Keys.Control Or Keys.Left)
-        Next
+        KeyStroke(top.ActiveControl, "ctrl+Left ctrl+Left ctrl+Left")
         Assert.AreEqual("A1", top.invnumLabel.Text)
         LoadTyped("a2")
         Assert.AreEqual("A2", top.invnumLabel.Text)
@@ -191,13 +190,13 @@ Public Class ScreenTests
         Typed(top.TextBox242, "3")
         top.TextBox3.Select()
         Assert.AreEqual("10", Trim(ivlist0(2).cost0))
-        Assert.AreEqual(Format(55, "c"), top.InvTotLabel.Text)
+        Assert.AreEqual("$55.00", top.InvTotLabel.Text)
         Press(top.TextBox3, Keys.Control Or Keys.F)
         Assert.AreEqual("- Freight -", top.TextBox3.Text)
         Typed(top.TextBox83, "5")
         Typed(top.TextBox163, "10")
         top.TextBox1.Select()
-        Assert.AreEqual(Format(5.5, "c"), top.LabSellLabel.Text)
+        Assert.AreEqual("$5.50", top.LabSellLabel.Text)
         top.TextBox3.Select()
         Press(top.TextBox3, Keys.Control Or Keys.B)
         Assert.AreEqual("", Trim(ivlist0(3).partnum0))
@@ -207,7 +206,7 @@ Public Class ScreenTests
         Assert.AreEqual("HINGE-HD", Trim(ivlist0(3).partnum0))
         Press(top.TextBox1, Keys.Control Or Keys.Delete)
         Assert.AreEqual("BOLT-2", Trim(ivlist0(1).partnum0))
-        Assert.AreEqual(Format(55, "c"), top.InvTotLabel.Text)
+        Assert.AreEqual("$55.00", top.InvTotLabel.Text)
         top.WordRapCk.Checked = True
         top.TextBox4.Select()
         top.TextBox4.Text = New String("W"c, 50) & " LONGWORDS"

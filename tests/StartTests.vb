@@ -66,13 +66,13 @@ Public Class StartTests
         main.FromNumBox.Text = "1"
         main.toNumBox.Text = "9"
         main.TotBut.PerformClick()
-        Assert.AreEqual(Format(330 - 30 - 15, "currency"), main.TotCostLabel.Text)
-        Assert.AreEqual(Format(15, "currency"), main.TotMarkExLabel.Text)
-        Assert.AreEqual(Format(300, "currency"), main.ExTaxTotLabel.Text)
-        Assert.AreEqual(Format(30, "currency"), main.TaxTotLabel.Text)
-        Assert.AreEqual(Format(330, "currency"), main.InvTotLabel.Text)
-        Assert.AreEqual(Format(240, "currency"), main.PartPaidLabel.Text)
-        Assert.AreEqual(Format(90, "currency"), main.OStandingLabel.Text)
+        Assert.AreEqual("$285.00", main.TotCostLabel.Text)
+        Assert.AreEqual("$15.00", main.TotMarkExLabel.Text)
+        Assert.AreEqual("$300.00", main.ExTaxTotLabel.Text)
+        Assert.AreEqual("$30.00", main.TaxTotLabel.Text)
+        Assert.AreEqual("$330.00", main.InvTotLabel.Text)
+        Assert.AreEqual("$240.00", main.PartPaidLabel.Text)
+        Assert.AreEqual("$90.00", main.OStandingLabel.Text)
         main.Hide()
     End Sub
 

@@ -270,7 +270,7 @@ Public Class StockModeTests
         Assert.IsTrue(top.HotKeyPanel.Visible)
     End Sub
 
-    ''' <summary>Add Part, Edit Part and right click (PIN on a new order) save through partInputForm.</summary>
+    ''' <summary>Add Part, Edit Part and right click (PIN on a new order) save through partInputForm, empty boxes blank.</summary>
     <Test> Public Sub PartsAreAddedAndEditedInThePartFile()
         top.StockBut.PerformClick()
         EditPart(Sub(f) f.PartNumBox.Text = "PIPE-20")
@@ -297,6 +297,9 @@ Public Class StockModeTests
         Assert.IsTrue(AllAnswered())
         loadone("Parts.Pbf", 0, 1, 1, 416)
         Assert.AreEqual("Z9", Trim(partrec0.bin0))
+        top.reloadBut.PerformClick()
+        Assert.AreEqual(RGB(74, 74, 74), top.PartsList.Items(0).ForeColor)
+        Assert.AreEqual(-1, Array.IndexOf(File.ReadAllBytes("Parts.Pbf"), CByte(0)))
         loadone("Parts.Pbf", 0, 2, 1, 416)
         Assert.AreEqual("Nut M10 zinc", Trim(partrec0.partname0))
     End Sub
