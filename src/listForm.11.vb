@@ -479,8 +479,8 @@ Partial Public Class listForm
 
         ' An entered-book list that is blank, or starts with a null character, falls back to the
         ' current prefix. If that is also blank, both fall back to "A".
-        If (Trim(CompSetup0.ordprelist0) = "" Or Asc(CompSetup0.ordprelist0) = 0) Then CompSetup0.ordprelist0 = CompSetup0.ordprefix0
-        If (Trim(CompSetup0.ordprelist0) = "" Or Asc(CompSetup0.ordprelist0) = 0) Then
+        If (Trim(CompSetup0.ordprelist0) = "" OrElse Asc(CompSetup0.ordprelist0) = 0) Then CompSetup0.ordprelist0 = CompSetup0.ordprefix0
+        If (Trim(CompSetup0.ordprelist0) = "" OrElse Asc(CompSetup0.ordprelist0) = 0) Then
             CompSetup0.ordprelist0 = "A"
             CompSetup0.ordprefix0 = "A"
         End If
@@ -496,9 +496,9 @@ Partial Public Class listForm
         ' Turning the timer off here makes each tick a one-shot phone refresh.
         Timer1.Enabled = False
 
-        ' With no orders loaded, IvAray0 has no row for the focused item, so the phone boxes are
-        ' left alone.
-        If IvArayEndi > 0 Then
+        ' With no orders loaded, IvAray0 has no row for the focused item, and with no row focused
+        ' there is none to show, so the phone boxes are left alone.
+        If IvArayEndi > 0 And Listall.FocusedItem IsNot Nothing Then
             listallindex = Listall.FocusedItem.Index
             Mobbox.Text = Trim(IvAray0(listallindex + 1).MOB0)
             PHBox.Text = Trim(IvAray0(listallindex + 1).ph0)
@@ -598,7 +598,7 @@ Partial Public Class listForm
             Exit Sub
         End If
 
-        listallindex = Listall.FocusedItem.Index
+        listallindex = Listall.SelectedIndices(0)
         listallnum = listallindex + 1
         Dim myRecNum As Integer = Val(IvAray0(listallnum).recordnum0)
         Dim myBookPre As String = IvAray0(listallnum).IPre0

@@ -35,7 +35,7 @@ Partial Public Class listForm
             Exit Sub
         End If
 
-        listallindex = Listall.FocusedItem.Index
+        listallindex = Listall.SelectedIndices(0)
         ' ListView rows start at 0 but IvAray0 is used from 1, so the first row (index 0) maps to
         ' IvAray0(1).
         listallnum = listallindex + 1

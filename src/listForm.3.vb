@@ -243,6 +243,8 @@ Again:
             If doctype = 3 Then PrintlongformData(MyExpPrtWrapper)
             If doctype = 4 Then printlist(MyExpPrtWrapper)
             If doctype = 7 Then PrintTotalspage(MyExpPrtWrapper)
+            ' No page routine draws conditions (6) or a layout numbered 5, 8 or 9, so their page is the last.
+            If doctype = 5 Or doctype = 6 Or doctype > 7 Then pageNum = 0
             If pageNum > 0 Then
                 oGRAPHICS.EndPage()
                 oGRAPHICS.BeginPage()
@@ -279,6 +281,8 @@ Again:
         If doctype = 3 Then PrintlongformData(e)
         If doctype = 4 Then printlist(e)
         If doctype = 7 Then PrintTotalspage(e)
+        ' No page routine draws conditions (6) or a layout numbered 5, 8 or 9, so their page is the last.
+        If doctype = 5 Or doctype = 6 Or doctype > 7 Then pageNum = 0
         ' pageNum, set by the page routine, decides whether the print job asks for another page.
         If pageNum = 0 Then
             e.HasMorePages = False

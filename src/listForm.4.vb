@@ -29,6 +29,7 @@ Partial Public Class listForm
             Call PrintText(e, C, 83, T, False)
 
         End If
+        listage = ""
         If IvAray0(AC).Stat0 = "N" Then
             If IvAray0(AC).hiretag0 <> "O" Then
                 listage = " Order"

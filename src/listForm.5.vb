@@ -206,7 +206,7 @@ parts:
 
         PFontSize = 10
         Y = 385
-        Dim descWidth As Integer = 485
+        Dim descWidth As Integer = 470
 
         '**************************************
         'print loop 
@@ -288,7 +288,7 @@ parts:
 
                     ' The part number gets its own column only when it is narrower than 100. The
                     ' description then starts 100 further right and is 100 narrower, so it still
-                    ' ends at 565 (80 + 485 = 180 + 385).
+                    ' ends at the column divider at 550 (80 + 470 = 180 + 370).
                     If CompSetup0.OColumnPart0 = "1" And TextWidth(e, RTrim$(ivlist0(J).partnum0)) < 100 Then
 
                         PrintText(e, ivlist0(J).partnum0, 80, Y, True)

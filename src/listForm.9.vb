@@ -188,6 +188,8 @@ do1:
         If doctype = 1 Then PrintcutformData(Pgw)
         If doctype = 2 Then PrintsmallformData(Pgw)
         If doctype = 3 Then PrintlongformData(Pgw)
+        ' No layout routine draws a layout above 3, so its page is the last.
+        If doctype > 3 Then pageNum = 0
         If pageNum > 0 Then
             graphics.EndPage()
             graphics.BeginPage()

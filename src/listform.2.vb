@@ -6,8 +6,8 @@ Partial Public Class listForm
 
         ' A first character of code 0 counts as empty. It falls back to ordprefix0, then to "A"
         ' for both.
-        If Trim$(CompSetup0.ordprelist0) = "" Or Asc(CompSetup0.ordprelist0) = 0 Then CompSetup0.ordprelist0 = CompSetup0.ordprefix0
-        If Trim$(CompSetup0.ordprelist0) = "" Or Asc(CompSetup0.ordprelist0) = 0 Then
+        If Trim$(CompSetup0.ordprelist0) = "" OrElse Asc(CompSetup0.ordprelist0) = 0 Then CompSetup0.ordprelist0 = CompSetup0.ordprefix0
+        If Trim$(CompSetup0.ordprelist0) = "" OrElse Asc(CompSetup0.ordprelist0) = 0 Then
             CompSetup0.ordprelist0 = "A"
             CompSetup0.ordprefix0 = "A"
         End If
@@ -101,6 +101,7 @@ Partial Public Class listForm
         taglink = "    "
         ' A hiretag0 of "O" gives the "-OD" label and its own colour. "P" and "C" have no such
         ' variant.
+        listage = ""
         If IvAray0(e.ItemIndex + 1).Stat0 = "N" Then
             If IvAray0(e.ItemIndex + 1).hiretag0 <> "O" Then listage = "Order" : e.Item.ForeColor = Color.Navy _
                 Else listage = "Order-OD" : e.Item.ForeColor = Color.Firebrick
@@ -306,8 +307,8 @@ startSearch:
         If Asc(e.KeyChar) < 32 Or Asc(e.KeyChar) > 126 Then keysfind = "" : Exit Sub
 
         ' Typing searches by order number, so the sort is first switched to column 1 and the
-        ' focused order is kept selected.
-        If sort <> 1 Then
+        ' focused order is kept selected. A list with no focused row (an empty one) keeps its sort.
+        If sort <> 1 And Listall.FocusedItem IsNot Nothing Then
             Listall.Columns(sort).Text = Mid(Listall.Columns(sort).Text, 2, Len(Listall.Columns(sort).Text) - 1)
             sort = 1
             Listall.Columns(sort).Text = "*" & Listall.Columns(sort).Text

@@ -134,6 +134,12 @@ Public Class EmailTests
         StringAssert.Contains("NOTE: Your ORDER is Attached as a PDF File", b)
         StringAssert.Contains("filename=OrderA1.PDF", b)
         Assert.AreEqual("1", Record().sentEmail0)
+        ' A layout number that no page routine draws still ends its document, which is sent.
+        CompSetup0.ordLayout0 = "5"
+        OnDialog(Of utilform)(Sub(u) u.pdfMailBut.PerformClick())
+        OnDialog(Of EmailForm)(Sub(m) m.SendBut.PerformClick())
+        f.EmailBut.PerformClick()
+        Assert.AreEqual(2, Mails().Length)
         f.Hide()
     End Sub
 

@@ -197,6 +197,11 @@ Public Class ListTests
         Raise(L.Listall, "OnKeyPress", New KeyPressEventArgs("9"c))
         Assert.AreEqual("A4", L.Listall.FocusedItem.SubItems(1).Text)
         Assert.AreEqual("", keysfind)
+        ' Sorted on Total, a find that lists nothing, then a key typed into the empty list: a beep.
+        Raise(L.Listall, "OnColumnClick", New ColumnClickEventArgs(9))
+        Assert.AreEqual("", Listed(L, "nothing like it", L.OkTopBut))
+        Raise(L.Listall, "OnKeyPress", New KeyPressEventArgs("a"c))
+        Assert.AreEqual("", keysfind)
     End Sub
 
     <Test> Public Sub TaggedTotalsAndPhonesFollowTheHighlight()
@@ -227,6 +232,8 @@ Public Class ListTests
         Dim L As listForm = OpenList()
         Quick(L, L.AllBut)
         Pick(L, "B1")
+        ' Ctrl-clicking A1 twice leaves the focus rectangle on A1 and only B1 highlighted.
+        Row(L, "A1").Focused = True
         L.copyIvBut.PerformClick()
         Assert.IsTrue(Screen(Of ordTopForm)().Visible)
         loadOrder("A", 2)
@@ -288,12 +295,14 @@ Public Class ListTests
         Assert.AreEqual("R", IvTopRec0.Stat0)
     End Sub
 
-    ''' <summary>No PIN set: none asked, No keeps the order. PIN set: a wrong one stops; the right one, Yes and Yes delete it and take its stock back.</summary>
+    ''' <summary>No PIN set: none asked, No keeps the order. PIN set: a wrong one stops; the right one, Yes and Yes delete the highlighted order, not the focused one, and take its stock back.</summary>
     <Test> Public Sub DeleteOrderAfterPinAndConfirmation()
         Ord("A", 1, "N", 2, 100, 0, 3)
+        Ord("A", 2, "N", 3, 50)
         Dim L As listForm = OpenList()
         Quick(L, L.AllBut)
         Pick(L, "A1")
+        Row(L, "A2").Focused = True
         Answer("No")
         L.delInvBut.PerformClick()
         pinSetup0.pinChange0 = "1234"
@@ -313,6 +322,8 @@ Public Class ListTests
         loadone("Parts.Pbf", 0, 3, 1, 416)
         Assert.AreEqual(90, Val(partrec0.OnOrder0))
         Assert.AreEqual("Finalised", Row(L, "A1").SubItems(4).Text)
+        loadOrder("A", 2)
+        Assert.AreEqual("N", IvTopRec0.Stat0)
     End Sub
 
     <Test> Public Sub NewOrderOpensTheSupplierList()

@@ -124,6 +124,11 @@ Public Class PrintTests
             If layout <> 1 Then StringAssert.Contains("GarroNex", pg(0))
             StringAssert.Contains("$396.00", pg.Last())
         Next
+        ' A layout number that no page routine draws ends its print job after one page.
+        CompSetup0.ordLayout0 = "5" : CompSetup0.OxTwo0 = "0"
+        Choose(Function(f) f.printBut)
+        top.PrnBut.PerformClick()
+        Assert.AreEqual(1, Pages(Pdf(Printed()(0))).Length)
     End Sub
 
     ''' <summary>The setup's alignment moves the whole printed page right and down, 3.935 hundredths of an inch a step.</summary>
