@@ -253,7 +253,7 @@ skip1:
             typedIn = ""
             PartsList.Focus()
             Exit Sub
-        ElseIf Asc(e.KeyChar) = Keys.Enter And ScanCk.Checked = True Then
+        ElseIf Asc(e.KeyChar) = Keys.Enter And ScanCk.Checked = True And Not PartsList.FocusedItem Is Nothing Then
             plistindex = PartsList.FocusedItem.Index
             plistnum = plistindex + 1
             partrecnum = val(parttemp0(plistnum).recordNum0)
@@ -297,7 +297,7 @@ skip1:
                 Exit Sub
             End If
             keysfind = keysfind & e.KeyChar
-            If Mid(UCase(parttemp0(I).partnum0), 1, Len(keysfind)) <> UCase(keysfind) Then
+            If Mid(UCase(parttemp0(plistnum).partnum0), 1, Len(keysfind)) <> UCase(keysfind) Then
                 For I = 1 To temparayENDI
                     If Mid(UCase(parttemp0(I).partnum0), 1, Len(keysfind)) = UCase(keysfind) Then
                         plistnum = I
@@ -356,7 +356,7 @@ skip1:
         End If
         If ScanCk.Checked = False Then Exit Sub
 
-        If Asc(e.KeyChar) = Keys.Enter And ScanCk.Checked = True Then
+        If Asc(e.KeyChar) = Keys.Enter And ScanCk.Checked = True And Not PartsList.FocusedItem Is Nothing Then
             plistindex = PartsList.FocusedItem.Index
             plistnum = plistindex + 1
             partrecnum = val(parttemp0(plistnum).recordNum0)
@@ -374,6 +374,7 @@ skip1:
                 Exit Sub
             Else
                 If Not CompSetup0.Osoundoff0 = "1" Then
+                    On Error Resume Next
                     Dim player0 As New SoundPlayer("POSnot.WAV")
                     player0.Play()
                 End If
@@ -392,7 +393,7 @@ skip1:
             keysfind = keysfind & e.KeyChar
             ' Here KeyChar is not cleared, so the key still goes into the box while the list
             ' follows it.
-            If Mid(UCase(parttemp0(I).partnum0), 1, Len(keysfind)) <> UCase(keysfind) Then
+            If Mid(UCase(parttemp0(plistnum).partnum0), 1, Len(keysfind)) <> UCase(keysfind) Then
                 For I = 1 To temparayENDI
                     If Mid(UCase(parttemp0(I).partnum0), 1, Len(keysfind)) = UCase(keysfind) Then
                         plistnum = I

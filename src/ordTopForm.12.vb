@@ -197,7 +197,7 @@ SearchSame:
         'Search for Identicle Same parts 
         For J = 1 To 80
             ' A repeat must have the same record number (the linked one if set), the same file and
-            ' a line cost equal to the stored buy price. A line whose price was typed differently
+            ' a line cost equal to this entry's cost. A line whose price was typed differently
             ' is not merged.
             If Trim(partrec0.LinkPartrecnum0) <> "" Then
                 Rub = Trim(partrec0.LinkPartrecnum0)
@@ -206,7 +206,7 @@ SearchSame:
             End If
             If Trim(ivlist0(J).recordNum0) = Rub And _
                 Trim(UCase(ivlist0(J).FileName0)) = UCase(FILENAME) And _
-                Val(ivlist0(J).cost0) = Val(partrec0.buy0) Then
+                Val(ivlist0(J).cost0) = cost Then
                 If CompSetup0.Osoundoff0 <> "1" Then
                     On Error Resume Next
                     Dim player As New System.Media.SoundPlayer("posrep.wav")
@@ -236,6 +236,7 @@ SearchSame:
             Dim player As New System.Media.SoundPlayer("posdone.wav")
             player.Play()
         End If
+        On Error GoTo 0
 
 ' Only new lines are cleared; the ILCopy path keeps Qty0 so the quantity adds up.
 CopyIn:
@@ -412,7 +413,7 @@ SetNext:
             TEST = MsgBox("This Order is tagged as being edited by another user." & vbCr & _
             "Please check, if not press Yes to override tag.", _
              MsgBoxStyle.DefaultButton2 + MsgBoxStyle.YesNo + _
-             MsgBoxStyle.Critical + MsgBoxStyle.Question, "Networking Warning") = MsgBoxResult.No
+             MsgBoxStyle.Critical, "Networking Warning") = MsgBoxResult.No
             If TEST Then Exit Sub
             loadOrder(Pre, InvNumber)
             fillOrderBoxs()

@@ -328,10 +328,10 @@ Partial Public Class ordTopForm
         ' non-typing keys from wrapping.
         If partbox(Row).TextLength > lentext - 1 And CompSetup0.wordRAP0 = "1" And Asc(UCase(Mid$(partbox(Row).Text, I, 1))) = e.KeyData And Row < 80 Then
             ' The next line must be empty, or the moved word would overwrite it.
-            If Trim$(ivlist0(Row + 1).partnum0) <> "" Or Val(ivlist0(Row + 1).CurrQtyRecv0) <> 0 Or Val(ivlist0(Row + 1).cost0) <> 0 Then Beep() : Exit Sub
+            If Trim$(ivlist0(Row + 1).partnum0) <> "" Or Trim$(ivlist0(Row + 1).partname0) <> "" Or Val(ivlist0(Row + 1).CurrQtyRecv0) <> 0 Or Val(ivlist0(Row + 1).cost0) <> 0 Then Beep() : Exit Sub
             ' The last word moves down. For example, "BRAKE PAD SET" leaves "BRAKE PAD" and
             ' carries "SET" to the next line.
-            I = partbox(Row).Text.LastIndexOf(" ")
+            I = partbox(Row).Text.LastIndexOf(" ") : If I < 0 Then Beep() : Exit Sub
             Rub = Mid$(partbox(Row).Text, I + 2, partbox(Row).TextLength - (I + 1))
             partbox(Row).Text = Mid$(partbox(Row).Text, 1, I)
             If Row < 80 Then partbox(Row + 1).Focus()

@@ -368,6 +368,7 @@ Partial Public Class ordTopForm
                 partbox(Row).Text = RTrim(ivlist0(Row).partnum0 & ivlist0(Row).partname0)
                 partbox(Row).MaxLength = 60
             End If
+            partbox(Row).SelectAll()
         End If
     End Sub
     ''' <summary>

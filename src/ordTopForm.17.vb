@@ -483,7 +483,7 @@ Partial Public Class ordTopForm
         ' A lock tag of "1" needs two confirmations: Yes in the warning, then typing OK in any
         ' case. Either refusal stops the print.
         If IvTopRec0.locktag0 = "1" Then
-            If MsgBox("This Order is tagged as being edited by another user." & Chr(13) & "Please check, if not press Yes to override tag.", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.Question + MsgBoxStyle.DefaultButton2, "Networking Warning") = MsgBoxResult.No Then
+            If MsgBox("This Order is tagged as being edited by another user." & Chr(13) & "Please check, if not press Yes to override tag.", MsgBoxStyle.YesNo + MsgBoxStyle.Critical + MsgBoxStyle.DefaultButton2, "Networking Warning") = MsgBoxResult.No Then
                 Exit Sub
             End If
             If UCase(InputBox("Type 'OK' to Enter Network Locked Order", " Network Locked Order")) <> "OK" Then

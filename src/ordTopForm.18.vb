@@ -237,8 +237,8 @@ no:
         Rub = UCase(Trim(Rub))
         Pre5 = Mid$(Rub, 1, 1)
         InvNumber5 = Val(Mid$(Rub, 2, Len(Rub) - 1))
-        ' This overwrites InvEndi with the source book's count; PasFile reloads the current book's
-        ' count before returning.
+        ' This overwrites InvEndi with the source book's count; PasFile and the saved copy reload
+        ' the current book's count.
         loadone(Pre5 & "OrdTop.iv4", InvEndi, 1, 0, IvTopLn)
         If InvEndi = 0 Then GoTo PasFile
         If (InvNumber5 < 1 Or InvNumber5 > InvEndi) Then GoTo PasFile
@@ -271,6 +271,7 @@ no:
         IvTopRec0.sentEmail0 = "0"
         IvTopRec0.printStat0 = "0"
         saveOrder(Pre, InvNumber)
+        loadone(Pre & "OrdTop.iv4", InvEndi, 1, 0, IvTopLn)
 
         newinvtag = 1
         fillOrderBoxs()
@@ -454,7 +455,7 @@ PasFile:
         ' The test needs a position greater than 1 because InStr with an empty search string
         ' returns 1. An empty extension is therefore rejected, and "pump.jpg" gives "JPG" at
         ' position 6.
-        If InStr("-GIF-JPG-JPEG-BMP-WMF-PNG-ICO", ty) > 1 Then
+        If InStr("-GIF-JPG-JPEG-BMP-WMF-PNG-ICO", ty) > 1 And IO.File.Exists(DataPath("Pictures\" & Trim(parttemp0(plistnum).partpict0))) Then
             PictureBox1.ImageLocation = DataPath("Pictures\" & Trim(parttemp0(plistnum).partpict0))
             PictureBox1.Load()
             picturePanel.Top = 66

@@ -18,7 +18,7 @@ Partial Public Class ordTopForm
 				MsgBox("Zero Total Orders can not be Filled to Creditors Or ledger . ", MsgBoxStyle.Critical, "Orders")
 			Else
 				If IvTopRec0.locktag0 = "1" Then
-					If MsgBox("This Order is tagged as being edited by another user." & vbCr & "Please check, if not press Yes to override tag.", MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Networking Warning") = MsgBoxResult.No Then
+					If MsgBox("This Order is tagged as being edited by another user." & vbCr & "Please check, if not press Yes to override tag.", MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Networking Warning") = MsgBoxResult.No Then
 						Exit Sub
 					End If
 					' The record is read again after an override, so the lock is set on the latest
@@ -94,8 +94,8 @@ Partial Public Class ordTopForm
 				If Not sum = 0 Then
 					If MsgBox("Do you wish to add Freight to parts Cost", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Freight") = vbYes Then
 						' Freight is spread per received unit and rounded to cents. For example,
-						' 30 over 12 units gives 2.50.
-						sum = Val(Format(sum / subtot, "0.00"))
+						' 30 over 12 units gives 2.50; with no part units received none is added.
+						If subtot <> 0 Then sum = Val(Format(sum / subtot, "0.00")) Else sum = 0
 					Else
 						sum = 0
 					End If
@@ -141,7 +141,7 @@ Partial Public Class ordTopForm
 				MsgBox("Zero Total Orders can not be Filled to Creditors Or ledger . ", MsgBoxStyle.Critical, "Orders")
 			Else
 				If IvTopRec0.locktag0 = "1" Then
-					If MsgBox("This Order is tagged as being edited by another user." & vbCr & "Please check, if not press Yes to override tag.", MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Networking Warning") = MsgBoxResult.No Then
+					If MsgBox("This Order is tagged as being edited by another user." & vbCr & "Please check, if not press Yes to override tag.", MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Critical + MsgBoxStyle.YesNo, "Networking Warning") = MsgBoxResult.No Then
 						Exit Sub
 					End If
 					loadone(Pre & "OrdTop.iv4", InvEndi, InvNumber, 20, IvTopLn)
@@ -192,7 +192,7 @@ Partial Public Class ordTopForm
 
 				If Not sum = 0 Then
 					If MsgBox("Do you wish to add Freight to parts Cost", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Freight") = vbYes Then
-						sum = Val(Format(sum / subtot, "0.00"))
+						If subtot <> 0 Then sum = Val(Format(sum / subtot, "0.00")) Else sum = 0
 					Else
 						sum = 0
 					End If

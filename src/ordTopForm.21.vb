@@ -212,7 +212,7 @@ EndMail:
                For I = 1 To temparayENDI
                    If Mid(UCase(parttemp0(I).partnum0), 1, Len(keysfind)) = UCase(keysfind) Then plistnum = I : Exit For
                Next I
-               If I = temparayENDI + 1 Then Beep() : MsgBox("not found", , ) : keysfind = "" : Exit Sub
+               If I = temparayENDI + 1 Then Beep() : MsgBox("not found", , ) : keysfind = "" : GoTo Defaults
                ' plistnum counts parttemp0 from 1, but ListView items count from 0, so the index
                ' is one less.
                plistindex = plistnum - 1
@@ -232,6 +232,7 @@ EndMail:
 
            ' The key's ask and find options apply to this one press only. Afterwards the boxes
            ' return to the company defaults.
+Defaults:
            If CompSetup0.OAskQut0 = "1" Then askQutCk.Checked = True Else askQutCk.Checked = False
            If CompSetup0.OAskPrice0 = "1" Then AskPriceCk.Checked = True Else AskPriceCk.Checked = False
            If CompSetup0.findpartnum0 = "1" Then partnumCk.Checked = True Else partnumCk.Checked = False
@@ -343,7 +344,7 @@ EndMail:
 
    Private Sub PartsList_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles PartsList.KeyDown
        If e.KeyData = Keys.Left Or e.KeyData = Keys.Right Then
-           If ScanCk.Checked = True Then
+           If ScanCk.Checked = True And Not PartsList.FocusedItem Is Nothing Then
                ' The focused ListView index is 0-based and parttemp0 is 1-based, so 1 is added.
                plistindex = PartsList.FocusedItem.Index
                plistnum = plistindex + 1
@@ -365,7 +366,7 @@ EndMail:
    End Sub
 
    Private Sub ScanBox_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ScanBox.Enter
-       If sort <> 1 And ScanCk.Checked = True Then
+       If sort <> 1 And ScanCk.Checked = True And Not PartsList.FocusedItem Is Nothing Then
            ' Removes the leading "*" from the old sort column header. Scan mode always sorts on
            ' column 1, marked with "*".
            PartsList.Columns(sort).Text = Mid(PartsList.Columns(sort).Text, 2, Len(PartsList.Columns(sort).Text) - 1)

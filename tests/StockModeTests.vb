@@ -68,6 +68,9 @@ Public Class StockModeTests
 
     ''' <summary>Stock, F3 and Ctrl+S enter stock mode, Esc and Exit leave it; colours, sort, details, size.</summary>
     <Test> Public Sub StockModeListsPartsWithColoursAndDetails()
+        SaveSampleOrder("A", 2, "N", "Cash Purchases", 0)
+        IvTopRec0.Actnum0 = "00001" : saveOrder("A", 2)
+        Press(top, Keys.Control Or Keys.Right)
         top.StockBut.PerformClick()
         Assert.IsTrue(top.FindOPTPanel.Visible And Not top.EditTopPanel.Visible)
         Assert.AreEqual(RGB(241, 221, 158), top.BackColor)
@@ -80,6 +83,12 @@ Public Class StockModeTests
         Assert.AreEqual({"30", "10", "", "A2", "10", "0", Format(Now, "dd-MM-yyyy")}, {top.stocklabel.Text, top.BOrderLabel.Text, top.onOrderLabel.Text, top.binLabel.Text, top.packLabel.Text, top.reorderLabel.Text, top.DateLabel.Text})
         Raise(top.PartsList, "OnColumnClick", New ColumnClickEventArgs(2))
         Assert.AreEqual({"BOLT-M10", "CABLE-2.5TE", "HINGE-HD", "GATE-KIT", "SW-1G", "NUT-M10", "TIMBER-SO", "WASH-M10"}, Listed())
+        top.TSuppCk.Select()
+        Raise(top.TSuppCk, "OnClick", EventArgs.Empty)
+        Assert.AreEqual(0, Listed().Length)
+        top.ScanBox.Text = "BOLT-M10"
+        Key(top.ScanBox, ChrW(13))
+        Raise(top.AllSuppCk, "OnClick", EventArgs.Empty)
         Raise(top.PartsList, "OnColumnClick", New ColumnClickEventArgs(1))
         Press(top, Keys.Control Or Keys.Down)
         Assert.AreEqual(616, top.StockPanel.Height)
@@ -164,6 +173,11 @@ Public Class StockModeTests
         Raise(top.ScanBox, "OnClick", EventArgs.Empty)
         Key(top.ScanBox, "n"c)
         Assert.AreEqual(4, top.PartsList.FocusedItem.Index)
+        top.PartsList.Select()
+        KeyStroke(top.PartsList, "Down")
+        Pump(500)
+        Key(top.PartsList, "u"c)
+        Assert.AreEqual(4, top.PartsList.FocusedItem.Index)
         top.ScanBox.Text = "NUT-M10"
         Key(top.ScanBox, ChrW(13))
         Assert.AreEqual({"NUT-M10", "Nut M10 galvanised", "0.12", "10", "1"}, LineOf(2))
@@ -185,6 +199,10 @@ Public Class StockModeTests
         Assert.AreEqual({"HINGE-HD", "1", "NUT-M10", "8"}, {LineOf(5)(0), LineOf(5)(4), LineOf(6)(0), LineOf(6)(4)})
         StringAssert.StartsWith(">BUILD END<", LineOf(7)(1))
         Assert.AreEqual("", LineOf(8)(0))
+        top.AskPriceCk.Checked = True
+        Input("0.5")
+        Pick("BOLT-M10")
+        Assert.AreEqual({"0.45", "HH-B1050", "0.5"}, {LineOf(1)(2), LineOf(8)(0), LineOf(8)(2)})
     End Sub
 
     ''' <summary>Quantity and cost asked when the part or a tick says so; too big, empty, full, supplied.</summary>
@@ -340,6 +358,9 @@ Public Class StockModeTests
         top.picBut.PerformClick()
         Assert.AreEqual(top.Width - 20, top.picturePanel.Width)
         top.exPicbut.PerformClick()
+        Assert.IsFalse(top.picturePanel.Visible)
+        File.Delete(Path.Combine("Pictures", "cable.jpg"))
+        top.showPictBut.PerformClick()
         Assert.IsFalse(top.picturePanel.Visible)
     End Sub
 
