@@ -213,6 +213,7 @@ Public Class ScreenTests
         Raise(top.TextBox4, "OnKeyUp", New KeyEventArgs(Keys.S))
         Assert.AreEqual("LONGWORDS", top.TextBox5.Text)
         Assert.AreEqual(New String("W"c, 50), top.TextBox4.Text)
+        ' No wrap onto a line holding only a description, nor of one word with no space.
         Typed(top.TextBox7, Space(15) & "Fixings")
         Typed(top.TextBox6, New String("W"c, 50) & " LONGWORDS")
         Raise(top.TextBox6, "OnKeyUp", New KeyEventArgs(Keys.S))

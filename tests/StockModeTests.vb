@@ -68,6 +68,7 @@ Public Class StockModeTests
 
     ''' <summary>Stock, F3 and Ctrl+S enter stock mode, Esc and Exit leave it; colours, sort, details, size.</summary>
     <Test> Public Sub StockModeListsPartsWithColoursAndDetails()
+        ' On order A2, of Cash Purchases, the parts of this supplier only are none.
         SaveSampleOrder("A", 2, "N", "Cash Purchases", 0)
         IvTopRec0.Actnum0 = "00001" : saveOrder("A", 2)
         Press(top, Keys.Control Or Keys.Right)
@@ -83,6 +84,7 @@ Public Class StockModeTests
         Assert.AreEqual({"30", "10", "", "A2", "10", "0", Format(Now, "dd-MM-yyyy")}, {top.stocklabel.Text, top.BOrderLabel.Text, top.onOrderLabel.Text, top.binLabel.Text, top.packLabel.Text, top.reorderLabel.Text, top.DateLabel.Text})
         Raise(top.PartsList, "OnColumnClick", New ColumnClickEventArgs(2))
         Assert.AreEqual({"BOLT-M10", "CABLE-2.5TE", "HINGE-HD", "GATE-KIT", "SW-1G", "NUT-M10", "TIMBER-SO", "WASH-M10"}, Listed())
+        ' Scanning into that empty list, then back to all suppliers.
         top.TSuppCk.Select()
         Raise(top.TSuppCk, "OnClick", EventArgs.Empty)
         Assert.AreEqual(0, Listed().Length)
@@ -173,6 +175,7 @@ Public Class StockModeTests
         Raise(top.ScanBox, "OnClick", EventArgs.Empty)
         Key(top.ScanBox, "n"c)
         Assert.AreEqual(4, top.PartsList.FocusedItem.Index)
+        ' The arrow moves off NUT-M10; typing on ("nu") finds it again.
         top.PartsList.Select()
         KeyStroke(top.PartsList, "Down")
         Pump(500)
@@ -199,6 +202,7 @@ Public Class StockModeTests
         Assert.AreEqual({"HINGE-HD", "1", "NUT-M10", "8"}, {LineOf(5)(0), LineOf(5)(4), LineOf(6)(0), LineOf(6)(4)})
         StringAssert.StartsWith(">BUILD END<", LineOf(7)(1))
         Assert.AreEqual("", LineOf(8)(0))
+        ' Bolts again at a typed price: a line of their own, the first keeps its price.
         top.AskPriceCk.Checked = True
         Input("0.5")
         Pick("BOLT-M10")
@@ -359,6 +363,7 @@ Public Class StockModeTests
         Assert.AreEqual(top.Width - 20, top.picturePanel.Width)
         top.exPicbut.PerformClick()
         Assert.IsFalse(top.picturePanel.Visible)
+        ' A picture file that is gone shows nothing.
         File.Delete(Path.Combine("Pictures", "cable.jpg"))
         top.showPictBut.PerformClick()
         Assert.IsFalse(top.picturePanel.Visible)
