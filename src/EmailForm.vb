@@ -123,7 +123,7 @@ Public Class EmailForm
                 Dim f As String = LocalPath(Trim(a))
                 If Not File.Exists(f) Then
                     Rub = "attachment " & a
-                    mail.Dispose()
+                    Release(mail)
                     Return EmailModError.AttachmentMissing
                 End If
                 mail.Attachments.Add(New Attachment(f))
@@ -140,10 +140,18 @@ Public Class EmailForm
             Rub &= ")"
             Return EmailModError.SendFailed
         Finally
-            mail.Dispose()
+            Release(mail)
         End Try
         Return EmailModError.None
     End Function
+
+    ''' <summary>Disposes the mail and its attachments (Mono's MailMessage.Dispose leaves their files open).</summary>
+    Private Sub Release(ByVal mail As MailMessage)
+        For Each a As Attachment In mail.Attachments
+            a.Dispose()
+        Next
+        mail.Dispose()
+    End Sub
 
     ''' <summary>
     ''' Hands the mail to Outlook and sends it: mMessage (HTML) above mHTML. Of several addresses

@@ -17,6 +17,14 @@ Public Module Driver
         For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
             open.Dispose()
         Next
+        ' The old default instances go, and their fonts are freed here rather than on the finalizer
+        ' thread while the next test draws (Mono's libgdiplus frees fonts unsafely across threads).
+        Dim forms As Object = MyForms()
+        For Each p As Reflection.PropertyInfo In forms.GetType().GetProperties()
+            If GetType(Form).IsAssignableFrom(p.PropertyType) Then p.SetValue(forms, Nothing, Nothing)
+        Next
+        GC.Collect()
+        GC.WaitForPendingFinalizers()
         Folder = Path.Combine(Path.GetTempPath(), "ordtest-" & Guid.NewGuid().ToString("N").Substring(0, 8))
         Directory.CreateDirectory(Folder)
         For Each wav As String In Directory.GetFiles(Path.Combine(RepoRoot(), "company"))
@@ -62,9 +70,14 @@ Public Module Driver
 
     ''' <summary>The program's default instance of a form (what its code calls ordTopForm, listForm ...).</summary>
     Public Function Screen(Of T As Form)() As T
-        Dim project As Type = GetType(ordForm).Assembly.GetType("Order.My.MyProject")
-        Dim forms As Object = project.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing, Nothing)
+        Dim forms As Object = MyForms()
         Return forms.GetType().GetProperty(GetType(T).Name).GetValue(forms, Nothing)
+    End Function
+
+    ''' <summary>The program's My.Forms, which holds its default form instances.</summary>
+    Private Function MyForms() As Object
+        Dim project As Type = GetType(ordForm).Assembly.GetType("Order.My.MyProject")
+        Return project.GetProperty("Forms", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing, Nothing)
     End Function
 
     ''' <summary>Answers the next message box with the button whose caption is given ("OK", "Yes", "No", "Cancel").</summary>
