@@ -1,7 +1,7 @@
 Imports System.Net
 Imports System.Net.Sockets
 
-''' <summary>Issue H: orders and letters e-mailed through the mail-server and Outlook stand-ins.</summary>
+''' <summary>Orders and letters e-mailed through the mail-server and Outlook stand-ins.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class EmailTests
 

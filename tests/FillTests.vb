@@ -1,4 +1,4 @@
-''' <summary>Issue F: stock figures of order lines, status changes and fills.</summary>
+''' <summary>Stock figures of order lines, status changes and fills.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class FillTests
 

@@ -1,7 +1,7 @@
 Imports System.Reflection
 Imports System.Drawing
 
-''' <summary>Issue C: the order list's jobs, opened from the main window's Order List button.</summary>
+''' <summary>The order list's jobs, opened from the main window's Order List button.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class ListTests
 

@@ -1,4 +1,4 @@
-''' <summary>Issue I: supplier notes, spelling, documents, dialing and help.</summary>
+''' <summary>Supplier notes, spelling, documents, dialing and help.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class MiscTests
 

@@ -1,6 +1,6 @@
 Imports System.Text.RegularExpressions
 
-''' <summary>Issue G: printing (to the CUPS PDF queue, read back from ~/PDF), preview and export.</summary>
+''' <summary>Printing (to the CUPS PDF queue, read back from ~/PDF), preview and export.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class PrintTests
 

@@ -1,4 +1,4 @@
-''' <summary>Issue B: the order list and the order screen, opened from the main window.</summary>
+''' <summary>The order list and the order screen, opened from the main window.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class ScreenTests
 

@@ -1,4 +1,4 @@
-''' <summary>Issue A: the program starts and its main window adds up orders.</summary>
+''' <summary>The program starts and its main window adds up orders.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class StartTests
 

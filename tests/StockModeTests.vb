@@ -1,5 +1,5 @@
 Imports System.Drawing
-''' <summary>Issue E: stock mode, picking parts from the part file onto an order.</summary>
+''' <summary>Stock mode, picking parts from the part file onto an order.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class StockModeTests
 

@@ -1,4 +1,4 @@
-''' <summary>Issue D: new orders from the supplier list, replace supplier, service mark, stock book.</summary>
+''' <summary>New orders from the supplier list, replace supplier, service mark, stock book.</summary>
 <TestFixture, Apartment(Threading.ApartmentState.STA)>
 Public Class SupplierTests
 
