@@ -133,6 +133,666 @@ Partial Public Class ordTopForm
     Friend WithEvents Label100 As System.Windows.Forms.Label
     Friend WithEvents Label102 As System.Windows.Forms.Label
     Friend WithEvents Label112 As System.Windows.Forms.Label
+    Friend WithEvents invBotPanel As System.Windows.Forms.Panel
+    Friend WithEvents FormExitBut As System.Windows.Forms.Button
+    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox81 As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents TextBox40 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox21 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox22 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox23 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox24 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox25 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox26 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox27 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox28 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox29 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox30 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox31 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox32 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox33 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox34 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox35 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox36 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox37 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox38 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox39 As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+#Region "Component Objects"
+    ''' <summary>
+    ''' These 22 boxes, TextBox197 through TextBox218, are declared WithEvents so a Handles clause
+    ''' can name them. Assigning a different TextBox to one of these fields moves its Handles-bound
+    ''' handlers to the new box. Without WithEvents, any such clause fails to compile and handlers
+    ''' must be attached with AddHandler.
+    ''' </summary>
+    Friend WithEvents TextBox197 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox198 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox199 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox200 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox201 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox202 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox203 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox204 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox205 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox206 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox207 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox208 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox209 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox210 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox211 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox212 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox213 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox214 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox215 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox216 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox217 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox218 As System.Windows.Forms.TextBox
+
+#End Region
+#Region "Class Level Variables"
+#End Region
+#Region "Procedures"
+
+#End Region
+    Friend WithEvents TextBox219 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox220 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox241 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox261 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox262 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox263 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox264 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox265 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox266 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox267 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox268 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox269 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox270 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox271 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox272 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox273 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox274 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox275 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox276 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox277 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox278 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox279 As System.Windows.Forms.TextBox
+    ''' <summary>
+    ''' WithEvents lets handlers bind with Handles clauses. Assigning a new control to one of these
+    ''' fields moves its handlers to the new control, and dropping WithEvents breaks every Handles
+    ''' clause that names the field.
+    ''' </summary>
+    Friend WithEvents toplabel As System.Windows.Forms.Label
+    Friend WithEvents botpanel As System.Windows.Forms.Panel
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents helpbox As System.Windows.Forms.Label
+    Friend WithEvents Panel3 As System.Windows.Forms.Panel
+    Friend WithEvents viewBut As System.Windows.Forms.Button
+    Friend WithEvents editBut As System.Windows.Forms.Button
+    Friend WithEvents StockBut As System.Windows.Forms.Button
+    Friend WithEvents EditTopPanel As System.Windows.Forms.Panel
+    Friend WithEvents Label87 As System.Windows.Forms.Label
+    Friend WithEvents Label88 As System.Windows.Forms.Label
+    Friend WithEvents ListSizeSmBut As System.Windows.Forms.Button
+    Friend WithEvents ScanBox As System.Windows.Forms.TextBox
+    Friend WithEvents OkScanBut As System.Windows.Forms.Button
+    Friend WithEvents Label85 As System.Windows.Forms.Label
+    Friend WithEvents Label86 As System.Windows.Forms.Label
+    ''' <summary>
+    ''' RadioButtons clear each other only when they share a parent container, so moving one to
+    ''' another panel lets both stay checked.
+    ''' </summary>
+    Friend WithEvents FindCk As System.Windows.Forms.RadioButton
+    Friend WithEvents ScanCk As System.Windows.Forms.RadioButton
+    Friend WithEvents PartsList As System.Windows.Forms.ListView
+    Friend WithEvents recnum As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Part As System.Windows.Forms.ColumnHeader
+    Friend WithEvents des As System.Windows.Forms.ColumnHeader
+    Friend WithEvents Price As System.Windows.Forms.ColumnHeader
+    Friend WithEvents catalogue As System.Windows.Forms.ColumnHeader
+    Friend WithEvents ListSizeLgBut As System.Windows.Forms.Button
+    Friend WithEvents Label90 As System.Windows.Forms.Label
+    Friend WithEvents fileBox As System.Windows.Forms.TextBox
+    Friend WithEvents RefindCK As System.Windows.Forms.RadioButton
+    ''' <summary>
+    ''' These are CheckBoxes, so any number of them can be checked at once.
+    ''' </summary>
+    Friend WithEvents partnumCk As System.Windows.Forms.CheckBox
+    Friend WithEvents descripCk As System.Windows.Forms.CheckBox
+    Friend WithEvents catalogCk As System.Windows.Forms.CheckBox
+    Friend WithEvents groupCk As System.Windows.Forms.CheckBox
+    Friend WithEvents noteCk As System.Windows.Forms.CheckBox
+    ''' <summary>
+    ''' This type comes from the VB6 compatibility assembly, so that reference must stay in the
+    ''' project.
+    ''' </summary>
+    Friend WithEvents FileListBox As Microsoft.VisualBasic.Compatibility.VB6.FileListBox
+    Friend WithEvents StockPanel As System.Windows.Forms.Panel
+    Friend WithEvents StatPanel As System.Windows.Forms.Panel
+    Friend WithEvents FilledCk As System.Windows.Forms.RadioButton
+    Friend WithEvents OrdCk As System.Windows.Forms.RadioButton
+    Friend WithEvents Label92 As System.Windows.Forms.Label
+    Friend WithEvents firstBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label89 As System.Windows.Forms.Label
+    Friend WithEvents TextBox280 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox281 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox282 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox283 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox284 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox285 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox286 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox287 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox288 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox289 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox290 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox291 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox292 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox293 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox294 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox295 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox296 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox297 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox298 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox299 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox300 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox321 As System.Windows.Forms.TextBox
+  ''' <summary>
+  ''' WithEvents lets handlers in this class attach through Handles clauses. Assigning a new TextBox
+  ''' to one of these fields moves those handlers to the new box and unhooks the old one.
+  ''' </summary>
+  Friend WithEvents TextBox302 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox303 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox304 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox305 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox306 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox307 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox308 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox309 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox310 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox311 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox312 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox313 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox314 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox315 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox316 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox317 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox318 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox319 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox320 As System.Windows.Forms.TextBox
+  ''' <summary>
+  ''' Renaming or removing any of these fields stops every Handles clause naming it from compiling.
+  ''' </summary>
+  Friend WithEvents TextBox224 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox225 As System.Windows.Forms.TextBox
+  Friend WithEvents TextBox226 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox361 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox362 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox363 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox364 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox365 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox366 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox367 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox368 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox369 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox370 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox371 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox372 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox373 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox374 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox375 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox376 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox377 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox378 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox379 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox380 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox341 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox342 As System.Windows.Forms.TextBox
+    ''' <summary>
+    ''' WithEvents is required for any Handles clause naming these boxes to compile; assigning a new
+    ''' box to a field moves its Handles-bound handlers from the old box to the new one.
+    ''' </summary>
+    Friend WithEvents TextBox227 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox228 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox229 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox230 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox231 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox232 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox233 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox234 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox235 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox236 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox237 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox238 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox239 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox240 As System.Windows.Forms.TextBox
+    ''' <summary>
+    ''' Declarations are not in numeric order, so find a box by its name rather than by counting
+    ''' lines.
+    ''' </summary>
+    Friend WithEvents TextBox221 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox222 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox223 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox141 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox142 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox143 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox144 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox343 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox344 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox345 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox346 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox347 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox348 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox349 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox350 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox351 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox352 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox353 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox354 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox355 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox356 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox357 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox358 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox359 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox360 As System.Windows.Forms.TextBox
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents namebox As System.Windows.Forms.TextBox
+    Friend WithEvents toppanel As System.Windows.Forms.Panel
+    Friend WithEvents topbutpanel As System.Windows.Forms.Panel
+    Friend WithEvents helpBut As System.Windows.Forms.Button
+    Friend WithEvents tmaxbut As System.Windows.Forms.Button
+    Friend WithEvents texitbut As System.Windows.Forms.Button
+    Friend WithEvents Tminbut As System.Windows.Forms.Button
+    ''' <summary>
+    ''' WithEvents lets methods with a Handles clause on these fields get the box's events.
+    ''' Assigning a new TextBox to a field moves those handlers to the new box and detaches them
+    ''' from the old one.
+    ''' </summary>
+    Friend WithEvents TextBox145 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox146 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox147 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox148 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox149 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox150 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox151 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox152 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox153 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox154 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox155 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox156 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox157 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox158 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox159 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox160 As System.Windows.Forms.TextBox
+    ''' <summary>
+    ''' Declaration order does not matter for event wiring. Handles clauses bind by field name, so
+    ''' renaming a field means renaming it in every Handles clause too.
+    ''' </summary>
+    Friend WithEvents TextBox61 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox62 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox63 As System.Windows.Forms.TextBox
+    Friend WithEvents contactBox As System.Windows.Forms.TextBox
+    Friend WithEvents RetDoneCk As System.Windows.Forms.RadioButton
+    Friend WithEvents Label95 As System.Windows.Forms.Label
+    Friend WithEvents PhBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label94 As System.Windows.Forms.Label
+    Friend WithEvents CityBox As System.Windows.Forms.TextBox
+    Friend WithEvents addBox As System.Windows.Forms.TextBox
+    Friend WithEvents PostBox As System.Windows.Forms.TextBox
+    Friend WithEvents MobBox As System.Windows.Forms.TextBox
+    Friend WithEvents FaxBox As System.Windows.Forms.TextBox
+    Friend WithEvents addPanel As System.Windows.Forms.Panel
+    Friend WithEvents MainAddCk As System.Windows.Forms.RadioButton
+    Friend WithEvents DeliveryCk As System.Windows.Forms.RadioButton
+    Friend WithEvents Label93 As System.Windows.Forms.Label
+    Friend WithEvents Label97 As System.Windows.Forms.Label
+    Friend WithEvents Label96 As System.Windows.Forms.Label
+    Friend WithEvents JobL As System.Windows.Forms.Label
+    Friend WithEvents OrdBox As System.Windows.Forms.TextBox
+    Friend WithEvents CodeBox As System.Windows.Forms.TextBox
+    Friend WithEvents SpareBox As System.Windows.Forms.TextBox
+    Friend WithEvents OrderL As System.Windows.Forms.Label
+    Friend WithEvents SpareL As System.Windows.Forms.Label
+    Friend WithEvents CodeL As System.Windows.Forms.Label
+    Friend WithEvents CrDateBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label104 As System.Windows.Forms.Label
+    Friend WithEvents STaxBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label103 As System.Windows.Forms.Label
+    Friend WithEvents jobBox As System.Windows.Forms.TextBox
+    Friend WithEvents TermBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label106 As System.Windows.Forms.Label
+    Friend WithEvents AgeBox As System.Windows.Forms.TextBox
+    Friend WithEvents Label105 As System.Windows.Forms.Label
+    Friend WithEvents Label108 As System.Windows.Forms.Label
+    Friend WithEvents Label110 As System.Windows.Forms.Label
+    Friend WithEvents YearBox As System.Windows.Forms.TextBox
+    Friend WithEvents MonBox As System.Windows.Forms.TextBox
+    Friend WithEvents DayBox As System.Windows.Forms.TextBox
+#Region " Windows Form Designer generated code "
+
+    ''' <summary>
+    ''' WithEvents lets methods with Handles clauses on these fields receive the boxes' events.
+    ''' Assigning a different TextBox to a field moves those handlers to the new control, and
+    ''' setting a field to Nothing detaches them, so replace a box through its field.
+    ''' </summary>
+    Friend WithEvents TextBox247 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox248 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox249 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox250 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox251 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox252 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox253 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox254 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox255 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox256 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox257 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox258 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox259 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox260 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox20 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox19 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox18 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox17 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox16 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox15 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox14 As System.Windows.Forms.TextBox
+#End Region
+    Friend WithEvents StaffBox As System.Windows.Forms.TextBox
+    Friend WithEvents salespL As System.Windows.Forms.Label
+    Friend WithEvents TextBox381 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox382 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox383 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox384 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox385 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox386 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox387 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox388 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox389 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox390 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox391 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox392 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox393 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox394 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox395 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox396 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox397 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox398 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox399 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox400 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox301 As System.Windows.Forms.TextBox
+	''' <summary>
+	''' WithEvents lets handler methods bind to these controls through Handles clauses. Assigning a
+	''' new control to one of these fields moves its handlers to that control, so a replacement
+	''' control must be assigned through the field to keep its handlers.
+	''' </summary>
+	Friend WithEvents m1 As System.Windows.Forms.Button
+	Friend WithEvents HotkeyExit As System.Windows.Forms.Button
+	Friend WithEvents b7 As System.Windows.Forms.Button
+	Friend WithEvents b6 As System.Windows.Forms.Button
+	Friend WithEvents b5 As System.Windows.Forms.Button
+	Friend WithEvents b4 As System.Windows.Forms.Button
+	Friend WithEvents b3 As System.Windows.Forms.Button
+	Friend WithEvents b2 As System.Windows.Forms.Button
+	Friend WithEvents b33 As System.Windows.Forms.Button
+	Friend WithEvents b25 As System.Windows.Forms.Button
+	Friend WithEvents b17 As System.Windows.Forms.Button
+	Friend WithEvents b9 As System.Windows.Forms.Button
+	Friend WithEvents b1 As System.Windows.Forms.Button
+    Friend WithEvents hotkeyBut As System.Windows.Forms.Button
+    Friend WithEvents hotkeyCk As System.Windows.Forms.CheckBox
+    Friend WithEvents Label137 As System.Windows.Forms.Label
+    Friend WithEvents PEditBut As System.Windows.Forms.Button
+    Friend WithEvents PAddBut As System.Windows.Forms.Button
+    Friend WithEvents salesBut As System.Windows.Forms.Button
+    Friend WithEvents ActLable As System.Windows.Forms.Label
+    Friend WithEvents TextBox324 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox325 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox326 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox327 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox328 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox329 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox330 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox331 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox332 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox333 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox334 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox335 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox336 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox337 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox338 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox339 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox340 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox242 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox243 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox244 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox245 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox246 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox13 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox12 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox11 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox10 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox9 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox8 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox7 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox6 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox5 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox4 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox3 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox162 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox163 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox164 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox165 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox166 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox167 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox168 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox169 As System.Windows.Forms.TextBox
+    Friend WithEvents InvDnBut As System.Windows.Forms.Button
+    Friend WithEvents InvUpBut As System.Windows.Forms.Button
+    Friend WithEvents NewBut As System.Windows.Forms.Button
+    Friend WithEvents copyBut As System.Windows.Forms.Button
+    Friend WithEvents invDocVBut As System.Windows.Forms.Button
+    Friend WithEvents loadoldBut As System.Windows.Forms.Button
+    Friend WithEvents EmailBut As System.Windows.Forms.Button
+    Friend WithEvents PayInvBut As System.Windows.Forms.Button
+    Friend WithEvents viewTotBut As System.Windows.Forms.Button
+    Friend WithEvents PartFillBut As System.Windows.Forms.Button
+    Friend WithEvents PrnBut As System.Windows.Forms.Button
+    Friend WithEvents Label134 As System.Windows.Forms.Label
+    Friend WithEvents ReturnBut As System.Windows.Forms.Button
+    Friend WithEvents Label135 As System.Windows.Forms.Label
+    Friend WithEvents AccDocBut As System.Windows.Forms.Button
+    Friend WithEvents ServiceBut As System.Windows.Forms.Button
+    Friend WithEvents stock2But As System.Windows.Forms.Button
+    Friend WithEvents wrapBut As System.Windows.Forms.Button
+    Friend WithEvents partpayBut As System.Windows.Forms.Button
+    Friend WithEvents replaceBut As System.Windows.Forms.Button
+    Friend WithEvents emailsaveBut As System.Windows.Forms.Button
+    Friend WithEvents VTotBut As System.Windows.Forms.Button
+    Friend WithEvents InvDocBut As System.Windows.Forms.Button
+    Friend WithEvents Label136 As System.Windows.Forms.Label
+    Friend WithEvents FindOPTPanel As System.Windows.Forms.Panel
+    Friend WithEvents AskPriceCk As System.Windows.Forms.CheckBox
+    Friend WithEvents askQutCk As System.Windows.Forms.CheckBox
+    Friend WithEvents allPartsOpt As System.Windows.Forms.RadioButton
+    Friend WithEvents Label139 As System.Windows.Forms.Label
+    Friend WithEvents SaveBut As System.Windows.Forms.Button
+    Friend WithEvents prnSavBut As System.Windows.Forms.Button
+    Friend WithEvents Label140 As System.Windows.Forms.Label
+    Friend WithEvents SavefindsetBut As System.Windows.Forms.Button
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents stocklabel As System.Windows.Forms.Label
+    Friend WithEvents Label113 As System.Windows.Forms.Label
+    Friend WithEvents BOrderLabel As System.Windows.Forms.Label
+    Friend WithEvents Label119 As System.Windows.Forms.Label
+    Friend WithEvents Label117 As System.Windows.Forms.Label
+    Friend WithEvents binLabel As System.Windows.Forms.Label
+    Friend WithEvents Label143 As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents loadStockbookBut As System.Windows.Forms.Button
+    Friend WithEvents ExitStockBut As System.Windows.Forms.Button
+    Friend WithEvents Label109 As System.Windows.Forms.Label
+    Friend WithEvents Label114 As System.Windows.Forms.Label
+    Friend WithEvents Label116 As System.Windows.Forms.Label
+    Friend WithEvents Label118 As System.Windows.Forms.Label
+    Friend WithEvents Label120 As System.Windows.Forms.Label
+    Friend WithEvents Label138 As System.Windows.Forms.Label
+    Friend WithEvents reloadBut As System.Windows.Forms.Button
+    Friend WithEvents TypeLabel As System.Windows.Forms.Label
+    Friend WithEvents Notepanel As System.Windows.Forms.Panel
+    Friend WithEvents Label142 As System.Windows.Forms.Label
+    Friend WithEvents Label146 As System.Windows.Forms.Label
+    Friend WithEvents Label145 As System.Windows.Forms.Label
+    Friend WithEvents Label144 As System.Windows.Forms.Label
+    Friend WithEvents Label147 As System.Windows.Forms.Label
+    Friend WithEvents noteexitBut As System.Windows.Forms.Button
+    Friend WithEvents NotesBox As System.Windows.Forms.TextBox
+    Friend WithEvents showPictBut As System.Windows.Forms.Button
+    Friend WithEvents picturePanel As System.Windows.Forms.Panel
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents PicttopPanel As System.Windows.Forms.Panel
+    Friend WithEvents picBut As System.Windows.Forms.Button
+    Friend WithEvents upPicBut As System.Windows.Forms.Button
+    Friend WithEvents maxpicBut As System.Windows.Forms.Button
+    Friend WithEvents dnpicbut As System.Windows.Forms.Button
+    Friend WithEvents exPicbut As System.Windows.Forms.Button
+    Friend WithEvents Label148 As System.Windows.Forms.Label
+    Friend WithEvents spellBut As System.Windows.Forms.Button
+    Friend WithEvents noteBut As System.Windows.Forms.Button
+    Friend WithEvents Label149 As System.Windows.Forms.Label
+    Friend WithEvents C1Spell1 As C1.Win.C1Spell.C1Spell
+    Friend WithEvents spellnoteBut As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents CEmailBut As System.Windows.Forms.Button
+    Friend WithEvents pay2but As System.Windows.Forms.Button
+    Friend WithEvents listfullCk As System.Windows.Forms.CheckBox
+    Friend WithEvents scanbackCk As System.Windows.Forms.CheckBox
+    Friend WithEvents ReturnCk As System.Windows.Forms.RadioButton
+    Friend WithEvents Label121 As System.Windows.Forms.Label
+    Friend WithEvents BkOrderOpt As System.Windows.Forms.RadioButton
+    Friend WithEvents ReOderOpt As System.Windows.Forms.RadioButton
+    Friend WithEvents AllSuppCk As System.Windows.Forms.CheckBox
+    Friend WithEvents TSuppCk As System.Windows.Forms.CheckBox
+    Friend WithEvents Label115 As System.Windows.Forms.Label
+    Friend WithEvents DateLabel As System.Windows.Forms.Label
+    Friend WithEvents reorderLabel As System.Windows.Forms.Label
+    Friend WithEvents Label128 As System.Windows.Forms.Label
+    Friend WithEvents onOrderLabel As System.Windows.Forms.Label
+    Friend WithEvents emailPanel As System.Windows.Forms.Panel
+    Friend WithEvents Label141 As System.Windows.Forms.Label
+    Friend WithEvents OrPan As System.Windows.Forms.Panel
+    Friend WithEvents BrPan As System.Windows.Forms.Panel
+    Friend WithEvents GrPan As System.Windows.Forms.Panel
+    Friend WithEvents collateCk As System.Windows.Forms.CheckBox
+    Friend WithEvents Label84 As System.Windows.Forms.Label
+    Friend WithEvents Label150 As System.Windows.Forms.Label
+    Friend WithEvents packLabel As System.Windows.Forms.Label
+    Friend WithEvents Label151 As System.Windows.Forms.Label
+    Friend WithEvents AllBut As System.Windows.Forms.Button
+    Friend WithEvents SuppCk As System.Windows.Forms.RadioButton
+    Friend WithEvents PAck As System.Windows.Forms.RadioButton
+    Friend WithEvents Label107 As System.Windows.Forms.Label
+    Friend WithEvents HotKeyPanel As System.Windows.Forms.Panel
+    Friend WithEvents b40 As System.Windows.Forms.Button
+    Friend WithEvents b39 As System.Windows.Forms.Button
+    Friend WithEvents b38 As System.Windows.Forms.Button
+    Friend WithEvents b37 As System.Windows.Forms.Button
+    Friend WithEvents b36 As System.Windows.Forms.Button
+    Friend WithEvents b35 As System.Windows.Forms.Button
+    Friend WithEvents b34 As System.Windows.Forms.Button
+    Friend WithEvents b32 As System.Windows.Forms.Button
+    Friend WithEvents b31 As System.Windows.Forms.Button
+    Friend WithEvents b30 As System.Windows.Forms.Button
+    Friend WithEvents b29 As System.Windows.Forms.Button
+    Friend WithEvents b28 As System.Windows.Forms.Button
+    Friend WithEvents b27 As System.Windows.Forms.Button
+    Friend WithEvents b26 As System.Windows.Forms.Button
+    Friend WithEvents b24 As System.Windows.Forms.Button
+    Friend WithEvents b23 As System.Windows.Forms.Button
+    Friend WithEvents b22 As System.Windows.Forms.Button
+    Friend WithEvents b21 As System.Windows.Forms.Button
+    Friend WithEvents b20 As System.Windows.Forms.Button
+    Friend WithEvents b19 As System.Windows.Forms.Button
+    Friend WithEvents b18 As System.Windows.Forms.Button
+    Friend WithEvents b16 As System.Windows.Forms.Button
+    Friend WithEvents b15 As System.Windows.Forms.Button
+    Friend WithEvents b14 As System.Windows.Forms.Button
+    Friend WithEvents b13 As System.Windows.Forms.Button
+    Friend WithEvents b12 As System.Windows.Forms.Button
+    Friend WithEvents b11 As System.Windows.Forms.Button
+    Friend WithEvents b10 As System.Windows.Forms.Button
+    Friend WithEvents b8 As System.Windows.Forms.Button
+    Friend WithEvents m4 As System.Windows.Forms.Button
+    Friend WithEvents m3 As System.Windows.Forms.Button
+    Friend WithEvents m2 As System.Windows.Forms.Button
 
     Private tabNo As Integer
 
