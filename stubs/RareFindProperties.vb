@@ -1,5 +1,5 @@
 ' Stands in for the RareFind DigitalDocumentCreation export library (third-party, not available):
-' the export formats and the property classes that listForm.Designer.vb and listForm.3.vb set.
+' the export formats and the property classes that listForm.Designer.vb and listForm.PrintJob.vb set.
 Namespace RareFind.DigitalDocumentCreation
     Public Enum DocumentFormats
         TXT
@@ -147,6 +147,6 @@ Namespace RareFind.DigitalDocumentCreation.XMLDocument
     End Class
 End Namespace
 
-' ordTopForm.14.vb imports DigitalDocument and uses nothing from it.
+' ordTopForm.TotalsAndPartColumn.vb imports DigitalDocument and uses nothing from it.
 Public Module DigitalDocument
 End Module
