@@ -6,8 +6,8 @@ Partial Public Class listForm
     Public Function GetHTMLMessage() As String
 
         Dim HTM As New HTMLProducer.HTMLMake
-        Dim Cutofdate As Double
-        Dim OrdType As String
+        Dim dueDay As Double
+        Dim status As String
         ' Any runtime error below skips to the next statement, so a partial HTML body is still
         ' returned instead of an exception.
         On Error Resume Next
@@ -46,11 +46,11 @@ Partial Public Class listForm
         HTM.ColumnHeaderWidths(New Integer() {25, 50, 25})
         HTM.ColumnHeaderAlignments(New HTMLProducer.HTMLColumnAlignment() {HTMLProducer.HTMLColumnAlignment.Center, HTMLProducer.HTMLColumnAlignment.Center, HTMLProducer.HTMLColumnAlignment.Center})
 
-        OrdType = " "
-        ' OrdType starts as a single space and is used as the title and as the prefix of the
+        status = " "
+        ' status starts as a single space and is used as the title and as the prefix of the
         ' number, date and total labels below.
-        OrderStatus(OrdType)
-        HTM.TableHeaderCaptions(New String() {" ", HTM.HTMLSpecialFontString(OrdType, "Arial", 4, HTMLProducer.HTMLFontStyle.Strong), " "})
+        OrderStatus(status)
+        HTM.TableHeaderCaptions(New String() {" ", HTM.HTMLSpecialFontString(status, "Arial", 4, HTMLProducer.HTMLFontStyle.Strong), " "})
 
         HTM.EndTable()
         HTM.FontSize() = 1
@@ -63,14 +63,14 @@ Partial Public Class listForm
         HTM.ColumnHeaderWidths(New Integer() {5, 50, 25, 20})
         HTM.ColumnHeaderAlignments(New HTMLProducer.HTMLColumnAlignment() {HTMLProducer.HTMLColumnAlignment.Left, HTMLProducer.HTMLColumnAlignment.Left, HTMLProducer.HTMLColumnAlignment.Right, HTMLProducer.HTMLColumnAlignment.Left})
         HTM.TableAddInlineRow(New String() {"To:", _
-        "  ", OrdType & " No.= ", IvTopRec0.IPre0 & Trim(IvTopRec0.recordnum0)})
+        "  ", status & " No.= ", IvTopRec0.IPre0 & Trim(IvTopRec0.recordnum0)})
         If Trim(IvTopRec0.first0) = "" Then
             Rub = Trim(IvTopRec0.name0)
         Else
             Rub = Trim(IvTopRec0.first0) & "  " & Trim(IvTopRec0.name0)
         End If
         HTM.TableAddInlineRow(New String() {" ", _
-                    Rub, OrdType & " Date = ", IvTopRec0.IDay0 & datedash0 & IvTopRec0.IMonth0 & datedash0 & IvTopRec0.IYear0})
+                    Rub, status & " Date = ", IvTopRec0.IDay0 & datedash0 & IvTopRec0.IMonth0 & datedash0 & IvTopRec0.IYear0})
         If Trim(custrec0.credact0) <> "" Then
 
             HTM.TableAddInlineRow(New String() {" ", Trim(IvTopRec0.contact0), _
@@ -201,15 +201,15 @@ Partial Public Class listForm
             ' This is a rough day count of 360-day years and 30-day months. For example, year
             ' 2023, month 5, term 30 and day 10 give 728280 + 150 + 30 + 10 = 728470. todaynumber
             ' must use the same scale for the comparison to hold.
-            Cutofdate = Val(IvTopRec0.IYear0) * 360 + Val(IvTopRec0.IMonth0) * 30 + Val(IvTopRec0.term0)
+            dueDay = Val(IvTopRec0.IYear0) * 360 + Val(IvTopRec0.IMonth0) * 30 + Val(IvTopRec0.term0)
             ' Under "M" terms the count starts from the end of the order month rather than the
             ' order day.
             If IvTopRec0.md0 = "M" Then
-                Cutofdate = Cutofdate + 30
+                dueDay = dueDay + 30
             Else
-                Cutofdate = Cutofdate + Val(IvTopRec0.IDay0)
+                dueDay = dueDay + Val(IvTopRec0.IDay0)
             End If
-            If todaynumber > Cutofdate Then
+            If todaynumber > dueDay Then
                 If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then A = BCaseF(CompSetup0.OrdOverDueNote0)
             Else
                 If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then A = BCaseF(CompSetup0.notfillNote0)
@@ -286,7 +286,7 @@ Partial Public Class listForm
             ' PartPaid0 is zero in this branch, so this equals the full total.
             If printToT = 6 Then Rub = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency")
             HTM.TableAddInlineRow(New String() {HTM.HTMLSpecialFontString(A, "", 2, HTMLProducer.HTMLFontStyle.Strong), _
-            OrdType & " Total =", HTM.HTMLSpecialFontString(Rub, "", 2, HTMLProducer.HTMLFontStyle.Strong)})
+            status & " Total =", HTM.HTMLSpecialFontString(Rub, "", 2, HTMLProducer.HTMLFontStyle.Strong)})
 
         End If
         HTM.EndTable()

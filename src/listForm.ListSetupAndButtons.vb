@@ -45,9 +45,9 @@ Partial Public Class listForm
         ' The narrow 1% columns on each side keep the red note centred in the 98% middle column.
         ho.ColumnHeaderWidths(New Integer() {1, 98, 1})
         ho.ColumnHeaderAlignments(New HTMLProducer.HTMLColumnAlignment() {HTMLProducer.HTMLColumnAlignment.Center, HTMLProducer.HTMLColumnAlignment.Center, HTMLProducer.HTMLColumnAlignment.Center})
-        Dim w1 As String
-        w1 = " "
-        OrderStatus(w1)
+        Dim status As String
+        status = " "
+        OrderStatus(status)
 
 
         ho.TableHeaderCaptions(New String() {"", ho.HTMLSpecialFontString("<font color=#ff0000 > NOTE: Your " & Rub & " is Attached as a PDF File", "Arial", 3, HTMLProducer.HTMLFontStyle.Strong), ""})

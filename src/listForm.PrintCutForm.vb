@@ -12,11 +12,11 @@ Partial Public Class listForm
     ''' drawn when their setting is 1, or always when exportboxs is 1.
     ''' </summary>
     Sub PrintcutformData(ByVal e As Object)
-        Dim purT$ = " "
-        Dim QT%, T%, I%
-        Dim RV#, J%
+        Dim status$ = " "
+        Dim top%, w%, I%
+        Dim dueDay#, J%
         Dim kk As Boolean
-        Dim drnote$
+        Dim txt$
         If Val(CompSetup0.OprintLhead0) = 1 Or exportboxs = 1 Then
             PrintLetterhead(e)
         End If
@@ -26,17 +26,17 @@ Partial Public Class listForm
 
         PFontName = "Times New Roman" : PFontSize = 16
         PFontBold = True : PFontItalic = False : PFontUnderline = False : PForeColor = Color.Black
-        OrderStatus(purT)
+        OrderStatus(status)
         ' The heading is measured after the 16 pt bold font is set, so the centring matches the
         ' printed size.
-        T = TextWidth(e, Rub)
+        w = TextWidth(e, Rub)
         ' Centres Rub in a 250-unit area at the HEAD0(1) origin. A width of 150 gives an offset of
         ' (250 - 150) / 2 = 50.
-        PrintText(e, Rub, Val(HEAD0(1).width0) + (250 - T) / 2, CInt(Val(HEAD0(1).height0)) + 5, True)
+        PrintText(e, Rub, Val(HEAD0(1).width0) + (250 - w) / 2, CInt(Val(HEAD0(1).height0)) + 5, True)
         ' Q is reset to 690 before the body is printed. If it is 0 afterwards, the page count
         ' advances, a carry-forward line is printed, and nothing else on this page is drawn.
         Q = 690
-        printOrderbody(e, purT, Q)
+        printOrderbody(e, status, Q)
         If Q = 0 Then
             pageNum = pageNum + 1
             PFontSize = 10
@@ -51,32 +51,32 @@ Partial Public Class listForm
         ElseIf Not printToT = 6 Then
         Else
             PFontSize = 11
-            QT = 725
-            drnote = taxL + " Total"
-            PrintText(e, drnote, 625, QT, False)
-            drnote = Format(Val(IvTopRec0.invtaxtot0), "currency")
-            PrintText(e, drnote, 625 + 143, QT, False)
-            QT = QT + 15
-            drnote = "Total With " & taxL
-            PrintText(e, drnote, 625, QT, False)
-            drnote = Format(Val(IvTopRec0.invTotal0), "currency")
-            PrintText(e, drnote, 625 + 143, QT, False)
-            QT = 775
-            drnote = "Ex-" & taxL & " Total"
-            PrintText(e, drnote, 625, QT, False)
-            drnote = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.invtaxtot0), "currency")
-            PrintText(e, drnote, 625 + 143, QT, False)
-            QT = QT + 19
-            drnote = taxL & " Total"
-            PrintText(e, drnote, 625, QT, False)
-            drnote = Format(Val(IvTopRec0.invtaxtot0), "currency")
-            PrintText(e, drnote, 625 + 143, QT, False)
-            QT = QT + 19
-            drnote = "Total With " & taxL
-            PrintText(e, drnote, 625, QT, False)
-            drnote = Format(Val(IvTopRec0.invTotal0), "currency")
-            PrintText(e, drnote, 625 + 143, QT, False)
-            QT = QT + 19
+            top = 725
+            txt = taxL + " Total"
+            PrintText(e, txt, 625, top, False)
+            txt = Format(Val(IvTopRec0.invtaxtot0), "currency")
+            PrintText(e, txt, 625 + 143, top, False)
+            top = top + 15
+            txt = "Total With " & taxL
+            PrintText(e, txt, 625, top, False)
+            txt = Format(Val(IvTopRec0.invTotal0), "currency")
+            PrintText(e, txt, 625 + 143, top, False)
+            top = 775
+            txt = "Ex-" & taxL & " Total"
+            PrintText(e, txt, 625, top, False)
+            txt = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.invtaxtot0), "currency")
+            PrintText(e, txt, 625 + 143, top, False)
+            top = top + 19
+            txt = taxL & " Total"
+            PrintText(e, txt, 625, top, False)
+            txt = Format(Val(IvTopRec0.invtaxtot0), "currency")
+            PrintText(e, txt, 625 + 143, top, False)
+            top = top + 19
+            txt = "Total With " & taxL
+            PrintText(e, txt, 625, top, False)
+            txt = Format(Val(IvTopRec0.invTotal0), "currency")
+            PrintText(e, txt, 625 + 143, top, False)
+            top = top + 19
             ' The paid or credited lines appear when any part payment exists or the status is P or
             ' C.
             If Val(IvTopRec0.PartPaid0) <> 0 Or IvTopRec0.Stat0 = "P" Or IvTopRec0.Stat0 = "C" Then
@@ -84,80 +84,80 @@ Partial Public Class listForm
                 ' amount is printed as zero whatever PartPaid holds.
                 If IvTopRec0.Stat0 = "P" Or IvTopRec0.Stat0 = "C" Then
                     If IvTopRec0.Stat0 = "P" Then
-                        drnote = "Filled Amount"
-                        PrintText(e, drnote, 625, QT, False)
+                        txt = "Filled Amount"
+                        PrintText(e, txt, 625, top, False)
                     End If
                     If IvTopRec0.Stat0 = "C" Then
-                        drnote = "Credited Amount"
-                        PrintText(e, drnote, 625, QT, False)
+                        txt = "Credited Amount"
+                        PrintText(e, txt, 625, top, False)
                     End If
-                    drnote = Format(Val(IvTopRec0.invTotal0), "currency")
-                    PrintText(e, drnote, 625 + 143, QT, False)
-                    QT = 860
-                    drnote = "Outstanding Total "
-                    PrintText(e, drnote, 625, QT, False)
-                    drnote = Format(0, "currency")
-                    PrintText(e, drnote, 625 + 143, QT, False)
+                    txt = Format(Val(IvTopRec0.invTotal0), "currency")
+                    PrintText(e, txt, 625 + 143, top, False)
+                    top = 860
+                    txt = "Outstanding Total "
+                    PrintText(e, txt, 625, top, False)
+                    txt = Format(0, "currency")
+                    PrintText(e, txt, 625 + 143, top, False)
                 Else
                     If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then
-                        drnote = "Filled Amount"
-                        PrintText(e, drnote, 625, QT, False)
+                        txt = "Filled Amount"
+                        PrintText(e, txt, 625, top, False)
                     End If
                     If IvTopRec0.Stat0 = "R" Then
-                        drnote = "Credited Amount"
-                        PrintText(e, drnote, 625, QT, False)
+                        txt = "Credited Amount"
+                        PrintText(e, txt, 625, top, False)
                     End If
-                    drnote = Format(Val(IvTopRec0.PartPaid0), "currency")
-                    PrintText(e, drnote, 625 + 143, QT, False)
-                    QT = 860
+                    txt = Format(Val(IvTopRec0.PartPaid0), "currency")
+                    PrintText(e, txt, 625 + 143, top, False)
+                    top = 860
                     ' The remainder is the total minus PartPaid. A total of 500 with 200 part paid
                     ' prints 300.
                     If InStr("NRD", IvTopRec0.Stat0) > 0 Then
-                        drnote = "Outstanding Total "
-                        PrintText(e, drnote, 625, QT, False)
+                        txt = "Outstanding Total "
+                        PrintText(e, txt, 625, top, False)
                     Else
-                        drnote = purT & " Total "
-                        PrintText(e, drnote, 625, QT, False)
+                        txt = status & " Total "
+                        PrintText(e, txt, 625, top, False)
                     End If
-                    drnote = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency")
-                    PrintText(e, drnote, 625 + 143, QT, False)
+                    txt = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency")
+                    PrintText(e, txt, 625 + 143, top, False)
                 End If
             Else
-                QT = 860
-                drnote = purT & " Total "
-                PrintText(e, drnote, 625, QT, False)
-                drnote = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency")
-                PrintText(e, drnote, 625 + 143, QT, False)
+                top = 860
+                txt = status & " Total "
+                PrintText(e, txt, 625, top, False)
+                txt = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency")
+                PrintText(e, txt, 625 + 143, top, False)
             End If
         End If
         PFontSize = 10
-        QT = 775
+        top = 775
         If CompSetup0.OPrintSpare0 = "1" And Not Trim(IvTopRec0.spare10) = "" Then
             ' Centres the text in a 140-unit box. A width of 60 gives an offset of 40, so it
             ' prints at x = 55.
-            T = (140 - TextWidth(e, Trim(AllSetup0.OrdSpareName0))) / 2
-            PrintText(e, Trim(AllSetup0.OrdSpareName0), 15 + T, QT, True)
-            T = (140 - TextWidth(e, Trim(IvTopRec0.spare10))) / 2
-            PrintText(e, Trim(IvTopRec0.spare10), 15 + T, QT + 16, True)
+            w = (140 - TextWidth(e, Trim(AllSetup0.OrdSpareName0))) / 2
+            PrintText(e, Trim(AllSetup0.OrdSpareName0), 15 + w, top, True)
+            w = (140 - TextWidth(e, Trim(IvTopRec0.spare10))) / 2
+            PrintText(e, Trim(IvTopRec0.spare10), 15 + w, top + 16, True)
         End If
         If CompSetup0.OPrintCode0 = "1" And Not Trim(IvTopRec0.code0) = "" Then
-            T = (140 - TextWidth(e, Trim(AllSetup0.OrdCodeName0))) / 2
-            PrintText(e, Trim(AllSetup0.OrdCodeName0), 160 + T, QT, True)
-            T = (140 - TextWidth(e, Trim(IvTopRec0.code0))) / 2
-            PrintText(e, Trim(IvTopRec0.code0), 160 + T, QT + 16, True)
+            w = (140 - TextWidth(e, Trim(AllSetup0.OrdCodeName0))) / 2
+            PrintText(e, Trim(AllSetup0.OrdCodeName0), 160 + w, top, True)
+            w = (140 - TextWidth(e, Trim(IvTopRec0.code0))) / 2
+            PrintText(e, Trim(IvTopRec0.code0), 160 + w, top + 16, True)
         End If
-        QT = 815
+        top = 815
         PFontSize = 10
-        PrintText(e, purT & " No. = " & IvTopRec0.IPre0 & Trim(IvTopRec0.recordnum0) & _
-                       "  :   Supplier No. = " & Trim(IvTopRec0.Actnum0), 18, QT, True)
-        PrintText(e, "Supplier Name = " & IvTopRec0.name0, 18, QT + 15, True)
+        PrintText(e, status & " No. = " & IvTopRec0.IPre0 & Trim(IvTopRec0.recordnum0) & _
+                       "  :   Supplier No. = " & Trim(IvTopRec0.Actnum0), 18, top, True)
+        PrintText(e, "Supplier Name = " & IvTopRec0.name0, 18, top + 15, True)
 
         TextLongprint(e, CompSetup0.ordnote10, 300, 470, 1005, 3, 12, 0)
         TextLongprint(e, CompSetup0.ordnote20, 300, 470, 1045, 3, 12, 0)
 
 
         PFontBold = True
-        QT = 846
+        top = 846
         PFontSize = 10
         PFontBold = True
         If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then
@@ -178,42 +178,42 @@ Partial Public Class listForm
             ' The due day is counted with 360-day years and 30-day months. Year 10, month 3, term
             ' 30 and day 5 gives 3600 + 90 + 30 + 5 = 3725. It is compared with todaynumber, so
             ' both must use this scale.
-            RV = Val(IvTopRec0.IYear0) * 360 + Val(IvTopRec0.IMonth0) * 30 + Val(IvTopRec0.term0)
+            dueDay = Val(IvTopRec0.IYear0) * 360 + Val(IvTopRec0.IMonth0) * 30 + Val(IvTopRec0.term0)
             ' With md0 = "M", a flat 30 days is added in place of the document day.
             If IvTopRec0.md0 = "M" Then
-                RV = RV + 30
+                dueDay = dueDay + 30
             Else
-                RV = RV + Val(IvTopRec0.IDay0)
+                dueDay = dueDay + Val(IvTopRec0.IDay0)
             End If
-            If todaynumber > RV Then
+            If todaynumber > dueDay Then
                 If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then
-                    TextLongprint(e, CompSetup0.OrdOverDueNote0, 425, 18, QT, 2, 12, 0)
+                    TextLongprint(e, CompSetup0.OrdOverDueNote0, 425, 18, top, 2, 12, 0)
                 End If
             Else
                 If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then
-                    TextLongprint(e, CompSetup0.notfillNote0, 425, 18, QT, 2, 12, 0)
+                    TextLongprint(e, CompSetup0.notfillNote0, 425, 18, top, 2, 12, 0)
                 End If
             End If
         End If
 
         If IvTopRec0.Stat0 = "P" Then
-            TextLongprint(e, CompSetup0.FilledNote0, 425, 18, QT, 2, 12, 0)
+            TextLongprint(e, CompSetup0.FilledNote0, 425, 18, top, 2, 12, 0)
         End If
         If IvTopRec0.Stat0 = "Q" Then
-            TextLongprint(e, "NOTE: This is NOT an Order, only a Price and Availability request. ", 425, 18, QT, 2, 12, 0)
+            TextLongprint(e, "NOTE: This is NOT an Order, only a Price and Availability request. ", 425, 18, top, 2, 12, 0)
         End If
 
         PFontBold = False
         PFontSize = 12 : PFontName = "Times New Roman"
         PFontBold = False : PFontItalic = False
-        QT = 1000
-        PrintText(e, "To:", 65, QT, True)
-        QT = QT + 18
-        PrintText(e, Trim(HEAD0(1).textdata0), 100, QT, True)
-        QT = QT + 18
-        PrintText(e, Trim(HEAD0(2).textdata0), 100, QT, True)
-        QT = QT + 18
-        PrintText(e, Trim(HEAD0(3).textdata0), 100, QT, True)
+        top = 1000
+        PrintText(e, "To:", 65, top, True)
+        top = top + 18
+        PrintText(e, Trim(HEAD0(1).textdata0), 100, top, True)
+        top = top + 18
+        PrintText(e, Trim(HEAD0(2).textdata0), 100, top, True)
+        top = top + 18
+        PrintText(e, Trim(HEAD0(3).textdata0), 100, top, True)
 
         ' pageNum is cleared only after a complete page with totals.
         pageNum = 0

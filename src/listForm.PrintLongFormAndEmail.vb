@@ -11,7 +11,7 @@ Partial Public Class listForm
 
     Public Sub PrintlongformData(ByVal e As Object)
         Dim status As String = " "
-        Dim PB As String
+        Dim txt As String
         If Val(CompSetup0.OprintLhead0) = 1 Or exportboxs = 1 Then PrintLetterhead(e)
         If Val(CompSetup0.OprintBox0) = 1 Or exportboxs = 1 Then PrintlongformBoxs(e)
         PFontName = "Times New Roman" : PFontSize = 16 : PFontBold = True : PFontItalic = False : PFontUnderline = False : PForeColor = Color.Black
@@ -22,7 +22,7 @@ Partial Public Class listForm
         printOrderbody(e, status, Q)
         ' When Q comes back as 0, the body did not leave room for totals. Raising pageNum makes
         ' the export loop start another page and call this method again.
-        If Q = 0 Then pageNum = pageNum + 1 : PB = "TOTAL ON NEXT PAGE" : PrintText(e, PB, 470, 1090, True) : Exit Sub
+        If Q = 0 Then pageNum = pageNum + 1 : txt = "TOTAL ON NEXT PAGE" : PrintText(e, txt, 470, 1090, True) : Exit Sub
         ' P = 1 ends the page without totals. Setting pageNum to 0 here also stops the export
         ' loop.
         If P = 1 Then PFontSize = 10 : PFontName = "Times New Roman" : PFontBold = False : PFontItalic = False : pageNum = 0 : Exit Sub
@@ -31,55 +31,55 @@ Partial Public Class listForm
         If printToT = 6 Then
             PFontSize = 12
             Dim top As Integer = 1005
-            PB = "Ex-" & taxL & " Total"
-            PrintText(e, PB, 625, top)
+            txt = "Ex-" & taxL & " Total"
+            PrintText(e, txt, 625, top)
             ' The ex-tax figure is derived, not stored. For example, an invTotal of 110 with
             ' invtaxtot 10 prints 100.
-            PB = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.invtaxtot0), "currency")
-            PrintText(e, PB, 768, top) : top = top + 19
-            PB = taxL & " Total"
-            PrintText(e, PB, 625, top)
-            PB = Format(Val(IvTopRec0.invtaxtot0), "currency")
-            PrintText(e, PB, 768, top) : top = top + 19
-            PB = "Total With " & taxL
-            PrintText(e, PB, 625, top)
-            PB = Format(Val(IvTopRec0.invTotal0), "currency")
-            PrintText(e, PB, 768, top) : top = top + 19
+            txt = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.invtaxtot0), "currency")
+            PrintText(e, txt, 768, top) : top = top + 19
+            txt = taxL & " Total"
+            PrintText(e, txt, 625, top)
+            txt = Format(Val(IvTopRec0.invtaxtot0), "currency")
+            PrintText(e, txt, 768, top) : top = top + 19
+            txt = "Total With " & taxL
+            PrintText(e, txt, 625, top)
+            txt = Format(Val(IvTopRec0.invTotal0), "currency")
+            PrintText(e, txt, 768, top) : top = top + 19
             If Val(IvTopRec0.PartPaid0) <> 0 Or IvTopRec0.Stat0 = "P" Or IvTopRec0.Stat0 = "C" Then
-                ' P and C mean the whole total was filled or credited, so the outstanding amount
+                ' P and dueDay mean the whole total was filled or credited, so the outstanding amount
                 ' is always printed as 0.
                 If IvTopRec0.Stat0 = "P" Or IvTopRec0.Stat0 = "C" Then
-                    If IvTopRec0.Stat0 = "P" Then PB = "Filled Amount" : PrintText(e, PB, 625, top)
-                    If IvTopRec0.Stat0 = "C" Then PB = "Credited Amount" : PrintText(e, PB, 625, top)
-                    PB = Format(Val(IvTopRec0.invTotal0), "currency")
-                    PrintText(e, PB, 768, top) : top = top + 27
-                    PB = "Outstanding Total " : PrintText(e, PB, 625, top)
-                    PB = Format(0, "currency") : PrintText(e, PB, 768, top)
+                    If IvTopRec0.Stat0 = "P" Then txt = "Filled Amount" : PrintText(e, txt, 625, top)
+                    If IvTopRec0.Stat0 = "C" Then txt = "Credited Amount" : PrintText(e, txt, 625, top)
+                    txt = Format(Val(IvTopRec0.invTotal0), "currency")
+                    PrintText(e, txt, 768, top) : top = top + 27
+                    txt = "Outstanding Total " : PrintText(e, txt, 625, top)
+                    txt = Format(0, "currency") : PrintText(e, txt, 768, top)
                 Else
-                    If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then PB = "Filled Amount" : PrintText(e, PB, 625, top)
-                    If IvTopRec0.Stat0 = "R" Then PB = "Credited Amount" : PrintText(e, PB, 625, top)
+                    If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then txt = "Filled Amount" : PrintText(e, txt, 625, top)
+                    If IvTopRec0.Stat0 = "R" Then txt = "Credited Amount" : PrintText(e, txt, 625, top)
                     ' For a part payment the outstanding amount is invTotal less PartPaid. For
                     ' example, 110 with 40 paid prints 70.
-                    PB = Format(Val(IvTopRec0.PartPaid0), "currency")
-                    PrintText(e, PB, 768, top) : top = top + 27
+                    txt = Format(Val(IvTopRec0.PartPaid0), "currency")
+                    PrintText(e, txt, 768, top) : top = top + 27
                     If InStr("NRD", IvTopRec0.Stat0) > 0 Then
-                        PB = "Outstanding Total "
+                        txt = "Outstanding Total "
                     Else
-                        PB = status & " Total "
+                        txt = status & " Total "
                     End If
-                    PrintText(e, PB, 625, top)
-                    PB = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency")
-                    PrintText(e, PB, 768, top)
+                    PrintText(e, txt, 625, top)
+                    txt = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency")
+                    PrintText(e, txt, 768, top)
                 End If
             Else
                 ' This skips the row the paid branches use for the filled or credited amount, so
                 ' the last total sits at the same height either way. From a top of 1005, the three
                 ' tax rows end at 1062 and the total lands at 1089.
                 top = top + 27
-                PB = status & " Total "
-                PrintText(e, PB, 625, top)
-                PB = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency")
-                PrintText(e, PB, 768, top)
+                txt = status & " Total "
+                PrintText(e, txt, 625, top)
+                txt = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency")
+                PrintText(e, txt, 768, top)
             End If
         End If
       
@@ -97,25 +97,25 @@ Partial Public Class listForm
         End If
         PFontBold = True
         ' User0 is indexed by Val(Staff0), so an empty or non-numeric staff field selects entry 0.
-        If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then PB = "Goods  Ordered By - " & Trim(User0(Val(IvTopRec0.Staff0)).username0) & "  :  Signature." : PrintText(e, PB, 30, 983, True)
-        If IvTopRec0.Stat0 = "Q" Then PB = "P & A  is Requested By - " & Trim(User0(Val(IvTopRec0.Staff0)).username0) : PrintText(e, PB, 30, 983, True)
-        If IvTopRec0.Stat0 = "R" Then PB = "Goods  Returned By - " & Trim(User0(Val(IvTopRec0.Staff0)).username0) : PrintText(e, PB, 30, 983, True) : PFontBold = False
+        If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then txt = "Goods  Ordered By - " & Trim(User0(Val(IvTopRec0.Staff0)).username0) & "  :  Signature." : PrintText(e, txt, 30, 983, True)
+        If IvTopRec0.Stat0 = "Q" Then txt = "P & A  is Requested By - " & Trim(User0(Val(IvTopRec0.Staff0)).username0) : PrintText(e, txt, 30, 983, True)
+        If IvTopRec0.Stat0 = "R" Then txt = "Goods  Returned By - " & Trim(User0(Val(IvTopRec0.Staff0)).username0) : PrintText(e, txt, 30, 983, True) : PFontBold = False
         top1 = 1041 : PFontSize = 10
         TextLongprint(e, CompSetup0.ordnote10, 425, 18, top1, 2, 12, 0)
         top1 = 1066 : PFontSize = 10
         TextLongprint(e, CompSetup0.ordnote20, 425, 18, top1, 2, 12, 0)
      
         PFontBold = True
-        Dim C As Double
+        Dim dueDay As Double
         top1 = 1092
         PFontSize = 10
         If InStr("ND", IvTopRec0.Stat0) > 0 Then
             ' The due day uses 360-day years and 30-day months. For example, year 24, month 3,
             ' term 30 and day 15 give 8640 + 90 + 30 + 15 = 8775. With md0 "M", 30 replaces the
             ' day. todaynumber has to be on the same scale for the comparison to mean anything.
-            C = Val(IvTopRec0.IYear0) * 360 + Val(IvTopRec0.IMonth0) * 30 + Val(IvTopRec0.term0)
-            If IvTopRec0.md0 = "M" Then C = C + 30 Else C = C + Val(IvTopRec0.IDay0)
-            If todaynumber > C Then
+            dueDay = Val(IvTopRec0.IYear0) * 360 + Val(IvTopRec0.IMonth0) * 30 + Val(IvTopRec0.term0)
+            If IvTopRec0.md0 = "M" Then dueDay = dueDay + 30 Else dueDay = dueDay + Val(IvTopRec0.IDay0)
+            If todaynumber > dueDay Then
                 If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then
                     PrintText(e, CompSetup0.OrdOverDueNote0, 18, top1, True)
                 End If

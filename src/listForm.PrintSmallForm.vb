@@ -6,7 +6,7 @@ Partial Public Class listForm
     Inherits System.Windows.Forms.Form
 
     Public Sub PrintsmallformData(ByVal e)
-        Dim AcuntName = " "
+        Dim status = " "
         ' The letterhead and boxes are drawn before any text, and always when exportboxs is 1.
         If Val(CompSetup0.OprintLhead0) = 1 Or exportboxs = 1 Then Call PrintLetterhead(e)
         If Val(CompSetup0.OprintBox0) = 1 Or exportboxs = 1 Then Call PrintsmallformBoxs(e)
@@ -17,17 +17,17 @@ Partial Public Class listForm
         PFontUnderline = False
 
         PForeColor = System.Drawing.Color.Black
-        Call OrderStatus(AcuntName)
-        Dim T1 As Integer
+        Call OrderStatus(status)
+        Dim w As Integer
         ' The width is measured after the 16pt bold font is set, so the font lines must stay above
         ' this.
-        T1 = TextWidth(e, Rub)
+        w = TextWidth(e, Rub)
         ' This centres the title in a 250-wide area. A 100-wide title starts 75 in from the header
-        ' x.
-        PrintText(e, Rub, Val(HEAD0(1).width0) + ((250 - T1) / 2), CInt(Val(HEAD0(1).height0)) + 5, True)
+        ' top.
+        PrintText(e, Rub, Val(HEAD0(1).width0) + ((250 - w) / 2), CInt(Val(HEAD0(1).height0)) + 5, True)
 
         Q = 660
-        Call printOrderbody(e, AcuntName, Q)
+        Call printOrderbody(e, status, Q)
         ' Q is reset to 660 before each body print. A 0 after the call means the items ran past
         ' the page, so the totals are left for the next page and the page count goes up.
         If Q = 0 Then
@@ -46,18 +46,18 @@ Partial Public Class listForm
         If printToT = 6 Then
 
             PFontSize = 12
-            Dim X As Integer
-            X = 705
-            PrintText(e, "Ex-" & taxL & " Total", 625, X, False)
+            Dim top As Integer
+            top = 705
+            PrintText(e, "Ex-" & taxL & " Total", 625, top, False)
             ' The ex-tax figure is total minus tax, so 110 with 10 tax prints 100.
-            PrintText(e, Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.invtaxtot0), "currency"), 768, X, False)
-            X = X + 19
-            PrintText(e, taxL & " Total", 625, X, False)
-            PrintText(e, Format(Val(IvTopRec0.invtaxtot0), "currency"), 768, X, False)
-            X = X + 19
-            PrintText(e, "Total With " & taxL, 625, X, False)
-            PrintText(e, Format(Val(IvTopRec0.invTotal0), "currency"), 768, X, False)
-            X = X + 19
+            PrintText(e, Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.invtaxtot0), "currency"), 768, top, False)
+            top = top + 19
+            PrintText(e, taxL & " Total", 625, top, False)
+            PrintText(e, Format(Val(IvTopRec0.invtaxtot0), "currency"), 768, top, False)
+            top = top + 19
+            PrintText(e, "Total With " & taxL, 625, top, False)
+            PrintText(e, Format(Val(IvTopRec0.invTotal0), "currency"), 768, top, False)
+            top = top + 19
 
 
             ' Paid (P) or credited (C) forms show the full total and a zero outstanding. Any other
@@ -66,59 +66,59 @@ Partial Public Class listForm
             If Val(IvTopRec0.PartPaid0) <> 0 Or IvTopRec0.Stat0 = "P" Or IvTopRec0.Stat0 = "C" Then
 
                 If IvTopRec0.Stat0 = "P" Or IvTopRec0.Stat0 = "C" Then
-                    If IvTopRec0.Stat0 = "P" Then PrintText(e, "Filled Amount", 625, X, False)
-                    If IvTopRec0.Stat0 = "C" Then PrintText(e, "Credited Amount", 625, X, False)
-                    PrintText(e, Format(Val(IvTopRec0.invTotal0), "currency"), 768, X, False)
+                    If IvTopRec0.Stat0 = "P" Then PrintText(e, "Filled Amount", 625, top, False)
+                    If IvTopRec0.Stat0 = "C" Then PrintText(e, "Credited Amount", 625, top, False)
+                    PrintText(e, Format(Val(IvTopRec0.invTotal0), "currency"), 768, top, False)
 
-                    X = X + 27
+                    top = top + 27
 
-                    PrintText(e, "Outstanding Total", 625, X, False)
-                    PrintText(e, Format(0, "currency"), 768, X, False)
+                    PrintText(e, "Outstanding Total", 625, top, False)
+                    PrintText(e, Format(0, "currency"), 768, top, False)
 
                 Else
-                    If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then PrintText(e, "Filled Amount", 625, X, False)
-                    If IvTopRec0.Stat0 = "R" Then PrintText(e, "Credited Amount", 625, X, False)
+                    If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then PrintText(e, "Filled Amount", 625, top, False)
+                    If IvTopRec0.Stat0 = "R" Then PrintText(e, "Credited Amount", 625, top, False)
 
-                    PrintText(e, Format(Val(IvTopRec0.PartPaid0), "currency"), 768, X, False)
-                    X = X + 27
+                    PrintText(e, Format(Val(IvTopRec0.PartPaid0), "currency"), 768, top, False)
+                    top = top + 27
                     If InStr("NRD", IvTopRec0.Stat0) > 0 Then
-                        PrintText(e, "Outstanding Total", 625, X, False)
+                        PrintText(e, "Outstanding Total", 625, top, False)
                     Else
-                        PrintText(e, AcuntName & " Total", 625, X, False)
+                        PrintText(e, status & " Total", 625, top, False)
                     End If
-                    PrintText(e, Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency"), 768, X, False)
+                    PrintText(e, Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency"), 768, top, False)
                 End If
 
             Else
-                X = X + 27
-                PrintText(e, AcuntName & " Total ", 625, X, False)
-                PrintText(e, Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency"), 768, X, False)
+                top = top + 27
+                PrintText(e, status & " Total ", 625, top, False)
+                PrintText(e, Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency"), 768, top, False)
             End If
 
         End If
 
         PFontSize = 10
-        Dim X2 As Integer
-        X2 = 705
+        Dim top1 As Integer
+        top1 = 705
         If CompSetup0.OPrintSpare0 = "1" And (Trim(IvTopRec0.spare10) <> "") Then
-            Dim Y As Single
-            ' Each custom field is centred in a 140-wide column, at x 15 and x 170.
-            Y = 1.4 * 100
-            T1 = ((Y - TextWidth(e, Trim(AllSetup0.OrdSpareName0))) / 2)
-            PrintText(e, Trim(AllSetup0.OrdSpareName0), 15 + T1, X2, True)
-            Y = 1.4 * 100
-            T1 = ((Y - TextWidth(e, Trim(IvTopRec0.spare10))) / 2)
-            PrintText(e, Trim(IvTopRec0.spare10), 15 + T1, X2 + 16, True)
+            Dim colWidth As Single
+            ' Each custom field is centred in a 140-wide column, at top 15 and top 170.
+            colWidth = 1.4 * 100
+            w = ((colWidth - TextWidth(e, Trim(AllSetup0.OrdSpareName0))) / 2)
+            PrintText(e, Trim(AllSetup0.OrdSpareName0), 15 + w, top1, True)
+            colWidth = 1.4 * 100
+            w = ((colWidth - TextWidth(e, Trim(IvTopRec0.spare10))) / 2)
+            PrintText(e, Trim(IvTopRec0.spare10), 15 + w, top1 + 16, True)
         End If
 
         If CompSetup0.OPrintCode0 = "1" And (Trim(IvTopRec0.code0) <> "") Then
-            Dim Y As Single
-            Y = 1.4 * 100
-            T1 = ((Y - TextWidth(e, Trim(AllSetup0.OrdCodeName0))) / 2)
-            PrintText(e, Trim(AllSetup0.OrdCodeName0), 170 + T1, X2, True)
-            Y = 1.4 * 100
-            T1 = ((Y - TextWidth(e, Trim(IvTopRec0.code0))) / 2)
-            PrintText(e, Trim(IvTopRec0.code0), 170 + T1, X2 + 16, True)
+            Dim colWidth As Single
+            colWidth = 1.4 * 100
+            w = ((colWidth - TextWidth(e, Trim(AllSetup0.OrdCodeName0))) / 2)
+            PrintText(e, Trim(AllSetup0.OrdCodeName0), 170 + w, top1, True)
+            colWidth = 1.4 * 100
+            w = ((colWidth - TextWidth(e, Trim(IvTopRec0.code0))) / 2)
+            PrintText(e, Trim(IvTopRec0.code0), 170 + w, top1 + 16, True)
         End If
 
         PFontBold = True
@@ -129,45 +129,45 @@ Partial Public Class listForm
         If IvTopRec0.Stat0 = "R" Then PrintText(e, "Goods Returned By - " & Trim(User0(Val(IvTopRec0.Staff0)).username0), 18, 792, True) : PFontBold = False
 
 
-        X2 = 741
+        top1 = 741
         PFontSize = 10
-        TextLongprint(e, CompSetup0.ordnote10, 425, 18, X2, 2, 12, 0)
-        X2 = 766
+        TextLongprint(e, CompSetup0.ordnote10, 425, 18, top1, 2, 12, 0)
+        top1 = 766
         PFontSize = 10
-        TextLongprint(e, CompSetup0.ordnote20, 425, 18, X2, 2, 12, 0)
+        TextLongprint(e, CompSetup0.ordnote20, 425, 18, top1, 2, 12, 0)
 
         PFontBold = True
 
-        X2 = 817
+        top1 = 817
         PFontSize = 10
-        Dim End1 As Double
+        Dim dueDay As Double
         If InStr("ND", IvTopRec0.Stat0) > 0 Then
             ' This is an approximate day number with 360-day years and 30-day months, plus the
             ' term. For example, year 2020, month 3, term 14 and day 10 give 727200 + 90 + 14 + 10
             ' = 727314. Past that, the order counts as overdue.
-            End1 = (Val(IvTopRec0.IYear0) * 360) + (Val(IvTopRec0.IMonth0) * 30) + Val(IvTopRec0.term0)
+            dueDay = (Val(IvTopRec0.IYear0) * 360) + (Val(IvTopRec0.IMonth0) * 30) + Val(IvTopRec0.term0)
             ' When md0 is "M", a flat 30 days is added instead of the issue day.
             If IvTopRec0.md0 = "M" Then
-                End1 = End1 + 30
+                dueDay = dueDay + 30
             Else
-                End1 = End1 + Val(IvTopRec0.IDay0)
+                dueDay = dueDay + Val(IvTopRec0.IDay0)
             End If
-            If todaynumber > End1 Then
+            If todaynumber > dueDay Then
                 If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then
-                    PrintText(e, "NOTE: " & CompSetup0.OrdOverDueNote0, 18, X2, True)
+                    PrintText(e, "NOTE: " & CompSetup0.OrdOverDueNote0, 18, top1, True)
                 End If
 
             Else
-                If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then PrintText(e, "NOTE: " & CompSetup0.notfillNote0, 18, X2, True)
+                If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then PrintText(e, "NOTE: " & CompSetup0.notfillNote0, 18, top1, True)
 
             End If
         End If
 
         If IvTopRec0.Stat0 = "P" Then
-            PrintText(e, "NOTE: " & CompSetup0.FilledNote0, 18, X2, True)
+            PrintText(e, "NOTE: " & CompSetup0.FilledNote0, 18, top1, True)
         End If
         If IvTopRec0.Stat0 = "Q" Then
-            TextLongprint(e, "NOTE: This is NOT an Order, only a Price and Availability request. ", 425, 18, X2, 2, 12, 0)
+            TextLongprint(e, "NOTE: This is NOT an Order, only a Price and Availability request. ", 425, 18, top1, 2, 12, 0)
         End If
         PFontBold = False
         ' The page count is reset so the next form starts from zero.

@@ -13,8 +13,8 @@ Partial Public Class listForm
 	''' </summary>
 	Public Sub PrintSTDformData(ByVal e) 
 		
-		Dim attnname As String
-		attnname = " "
+		Dim status As String
+		status = " "
 		
 
 		
@@ -38,17 +38,17 @@ Partial Public Class listForm
         
         
 
-        OrderStatus(attnname)
+        OrderStatus(status)
 		
 		
-		Dim y As Integer
+		Dim w As Integer
 		
-		Y = TextWidth(e, Rub)
+		w = TextWidth(e, Rub)
 		' Centres Rub in a 250-wide band that starts at HEAD0(1).width0. A text width of 100 puts
 		' it at width0 + 75.
-		printtext(e, Rub, Val(HEAD0(1).width0) + (250 - Y) / 2, CInt(Val(HEAD0(1).height0)) + 5, True)
+		printtext(e, Rub, Val(HEAD0(1).width0) + (250 - w) / 2, CInt(Val(HEAD0(1).height0)) + 5, True)
 		Q = 810
-		printOrderbody(e, attnname, Q)
+		printOrderbody(e, status, Q)
 		
 		
 		' The next-page path skips the reset at PrintEnd, so pageNum keeps its new value for the
@@ -66,29 +66,29 @@ Partial Public Class listForm
 			GoTo XX5
 		End If
 		
-		Dim dotty As Integer
+		Dim top As Integer
 		PFontSize = 12
-		dotty = 850
+		top = 850
 		
-		Dim test1 As String
-		test1 = "Ex-" & taxL & " Total"
-		PrintText(e, test1, 625, dotty, False)
+		Dim txt As String
+		txt = "Ex-" & taxL & " Total"
+		PrintText(e, txt, 625, top, False)
 		' Ex-tax figure is the total less tax: 115 total with 15 tax prints 100.
-		test1 = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.invtaxtot0), "currency")
-		PrintText(e, test1, 768, dotty, False)
-		dotty = dotty + 26
+		txt = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.invtaxtot0), "currency")
+		PrintText(e, txt, 768, top, False)
+		top = top + 26
 		
-		test1 = taxL & " Total"
-		PrintText(e, test1, 625, dotty, False)
-		test1 = Format(Val(IvTopRec0.invtaxtot0), "currency")
-		PrintText(e, test1, 768, dotty, False)
-		dotty = dotty + 26
+		txt = taxL & " Total"
+		PrintText(e, txt, 625, top, False)
+		txt = Format(Val(IvTopRec0.invtaxtot0), "currency")
+		PrintText(e, txt, 768, top, False)
+		top = top + 26
 		
-		test1 = "Total With " & taxL
-		PrintText(e, test1, 625, dotty, False)
-		test1 = Format(Val(IvTopRec0.invTotal0), "currency")
-		PrintText(e, test1, 768, dotty, False)
-		dotty = dotty + 26
+		txt = "Total With " & taxL
+		PrintText(e, txt, 625, top, False)
+		txt = Format(Val(IvTopRec0.invTotal0), "currency")
+		PrintText(e, txt, 768, top, False)
+		top = top + 26
 		
 		
 		If Val(IvTopRec0.PartPaid0) <> 0 Or IvTopRec0.Stat0 = "P" Or IvTopRec0.Stat0 = "C" Then
@@ -97,55 +97,55 @@ Partial Public Class listForm
 			' orders show PartPaid and the remainder, so 100 total with 40 paid prints 60.
 			If IvTopRec0.Stat0 = "P" Or IvTopRec0.Stat0 = "C" Then
 				If IvTopRec0.Stat0 = "P" Then
-					test1 = "Filled Amount"
-					printtext(e, test1, 625, dotty, False)
+					txt = "Filled Amount"
+					printtext(e, txt, 625, top, False)
 				End If
 				If IvTopRec0.Stat0 = "C" Then
-					test1 = "Credited Amount"
-					printtext(e, test1, 625, dotty, False)
+					txt = "Credited Amount"
+					printtext(e, txt, 625, top, False)
 				End If
 				
-				test1 = Format(Val(IvTopRec0.invTotal0), "currency")
-				printtext(e, test1, 768, dotty, False)
-				dotty = dotty + 25
+				txt = Format(Val(IvTopRec0.invTotal0), "currency")
+				printtext(e, txt, 768, top, False)
+				top = top + 25
 				
-				test1 = "Outstanding Total "
-				printtext(e, test1, 625, dotty, False)
-				test1 = Format(0, "currency")
-				printtext(e, test1, 768, dotty, False)
+				txt = "Outstanding Total "
+				printtext(e, txt, 625, top, False)
+				txt = Format(0, "currency")
+				printtext(e, txt, 768, top, False)
 			Else
 				
 				If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then
-					test1 = "Filled Amount"
-					printtext(e, test1, 625, dotty, False)
+					txt = "Filled Amount"
+					printtext(e, txt, 625, top, False)
 				End If
 				If IvTopRec0.Stat0 = "R" Then
-					test1 = "Credited Amount"
-					printtext(e, test1, 625, dotty, False)
+					txt = "Credited Amount"
+					printtext(e, txt, 625, top, False)
 				End If
 				
-				test1 = Format(Val(IvTopRec0.PartPaid0), "currency")
-				printtext(e, test1, 768, dotty, False)
-				dotty = dotty + 25
+				txt = Format(Val(IvTopRec0.PartPaid0), "currency")
+				printtext(e, txt, 768, top, False)
+				top = top + 25
 				
-				test1 = attnname & " Total "
+				txt = status & " Total "
 				
-				printtext(e, test1, 625, dotty, False)
-				test1 = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency")
-				printtext(e, test1, 768, dotty, False)
+				printtext(e, txt, 625, top, False)
+				txt = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency")
+				printtext(e, txt, 768, top, False)
 				
 			End If
 			
 		Else
 			
 			' Skips one row so this balance lands on the same row as in the part-paid layout.
-			dotty = dotty + 25
+			top = top + 25
 			
-			test1 = attnname & " Total "
+			txt = status & " Total "
 			
-			printtext(e, test1, 625, dotty, False)
-			test1 = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency")
-			printtext(e, test1, 768, dotty, False)
+			printtext(e, txt, 625, top, False)
+			txt = Format(Val(IvTopRec0.invTotal0) - Val(IvTopRec0.PartPaid0), "currency")
+			printtext(e, txt, 768, top, False)
 			
 		End If
 		
@@ -156,23 +156,23 @@ XX5:
 		
 		
 		PFontSize = 10
-		dotty = 860
+		top = 860
 		
 		If CompSetup0.OPrintSpare0 = "1" And Trim(IvTopRec0.spare10) <> "" Then
 			' Centres text in a 140-wide column at x 15. A width of 60 gives x = 40, so it prints
 			' at 55.
 			x = (140 - Printing.TextWidth(e, Trim(AllSetup0.OrdSpareName0))) / 2
-			PrintText(e, Trim(AllSetup0.OrdSpareName0), 15 + x, dotty, True)
+			PrintText(e, Trim(AllSetup0.OrdSpareName0), 15 + x, top, True)
 			x = (140 - Printing.TextWidth(e, Trim(IvTopRec0.spare10))) / 2
-			PrintText(e, Trim(IvTopRec0.spare10), 15 + x, dotty + 16, True)
+			PrintText(e, Trim(IvTopRec0.spare10), 15 + x, top + 16, True)
 		End If
 		
 		If CompSetup0.OPrintCode0 = "1" And Trim(IvTopRec0.code0) <> "" Then
 			
 			x = (140 - Printing.TextWidth(e, Trim(AllSetup0.OrdCodeName0))) / 2
-			PrintText(e, Trim(AllSetup0.OrdCodeName0), 160 + x, dotty, True)
+			PrintText(e, Trim(AllSetup0.OrdCodeName0), 160 + x, top, True)
 			x = (140 - Printing.TextWidth(e, Trim(IvTopRec0.code0))) / 2
-			PrintText(e, Trim(IvTopRec0.code0), 160 + x, dotty + 16, True)
+			PrintText(e, Trim(IvTopRec0.code0), 160 + x, top + 16, True)
 		Else
 			
 		End If
@@ -182,29 +182,29 @@ XX5:
 		
 		If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then
 			' A non-numeric Staff0 gives Val 0, so User0(0) is used.
-			test1 = "Goods Ordered By - " & Trim(User0(Val(IvTopRec0.Staff0)).username0) & "  :  Signature."
-			PrintText(e, test1, 18, 955, True)
+			txt = "Goods Ordered By - " & Trim(User0(Val(IvTopRec0.Staff0)).username0) & "  :  Signature."
+			PrintText(e, txt, 18, 955, True)
 		End If
 		If IvTopRec0.Stat0 = "Q" Then
-			test1 = "P & A is Requested By - " & Trim(User0(Val(IvTopRec0.Staff0)).username0)
-			PrintText(e, test1, 18, 955, True)
+			txt = "P & A is Requested By - " & Trim(User0(Val(IvTopRec0.Staff0)).username0)
+			PrintText(e, txt, 18, 955, True)
 		End If
 		If IvTopRec0.Stat0 = "R" Then
-			test1 = "Goods Returned By - " & Trim(User0(Val(IvTopRec0.Staff0)).username0) & "  :  Signature."
-			PrintText(e, test1, 18, 955, True)
+			txt = "Goods Returned By - " & Trim(User0(Val(IvTopRec0.Staff0)).username0) & "  :  Signature."
+			PrintText(e, txt, 18, 955, True)
 			PFontBold = False
 		End If
 		
-		dotty = 895
+		top = 895
 		PFontSize = 10
-		TextLongprint(e, CompSetup0.ordnote10, 425, 18, dotty, 2, 12, 0)
-		dotty = 920
+		TextLongprint(e, CompSetup0.ordnote10, 425, 18, top, 2, 12, 0)
+		top = 920
 		PFontSize = 10
-		TextLongprint(e, CompSetup0.ordnote20, 425, 18, dotty, 2, 12, 0)
+		TextLongprint(e, CompSetup0.ordnote20, 425, 18, top, 2, 12, 0)
 		
-		Dim Days As Double
+		Dim dueDay As Double
 		PFontBold = True
-		dotty = 985
+		top = 985
 		PFontSize = 10
 		
 		If IvTopRec0.Stat0 = "N" Or IvTopRec0.Stat0 = "D" Then
@@ -212,26 +212,26 @@ XX5:
 			' Due day uses 360-day years and 30-day months, so todaynumber must be on the same
 			' scale. For example, year 10, month 3, term 30 and day 15 give 3735. With md0 "M", a
 			' flat 30 replaces the day.
-			Days = Val(IvTopRec0.IYear0) * 360 + Val(IvTopRec0.IMonth0) * 30 + Val(IvTopRec0.term0)
+			dueDay = Val(IvTopRec0.IYear0) * 360 + Val(IvTopRec0.IMonth0) * 30 + Val(IvTopRec0.term0)
 			If IvTopRec0.md0 = "M" Then
-				Days = Days + 30
+				dueDay = dueDay + 30
 			Else
-				Days = Days + Val(IvTopRec0.IDay0)
+				dueDay = dueDay + Val(IvTopRec0.IDay0)
 			End If
-			If todaynumber > Days Then
-				TextLongprint(e, "NOTE: " & CompSetup0.OrdOverDueNote0, 425, 18, dotty, 2, 12, 0)
+			If todaynumber > dueDay Then
+				TextLongprint(e, "NOTE: " & CompSetup0.OrdOverDueNote0, 425, 18, top, 2, 12, 0)
 			Else
-				TextLongprint(e, "NOTE: " & CompSetup0.notfillNote0, 425, 18, dotty, 2, 12, 0)
+				TextLongprint(e, "NOTE: " & CompSetup0.notfillNote0, 425, 18, top, 2, 12, 0)
 			End If
 		End If
 		
 		If IvTopRec0.Stat0 = "Q" Then
-			TextLongprint(e, "NOTE: " & "This is NOT an Order, only a Price and Availability request. ", 425, 18, dotty, 2, 12, 0)
+			TextLongprint(e, "NOTE: " & "This is NOT an Order, only a Price and Availability request. ", 425, 18, top, 2, 12, 0)
 		End If
 		
 		
 		If IvTopRec0.Stat0 = "P" Then
-			TextLongprint(e, "NOTE: " & CompSetup0.FilledNote0, 425, 18, dotty, 2, 12, 0)
+			TextLongprint(e, "NOTE: " & CompSetup0.FilledNote0, 425, 18, top, 2, 12, 0)
 		End If
 		
 		
@@ -248,8 +248,8 @@ PrintEnd:
 		Exit Sub
 PageNext: 
 		
-		test1 = "TOTAL ON NEXT PAGE"
-		printtext(e, test1, 470, 880, True)
+		txt = "TOTAL ON NEXT PAGE"
+		printtext(e, txt, 470, 880, True)
 		
 	End Sub
 	
