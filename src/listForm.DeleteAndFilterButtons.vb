@@ -56,8 +56,8 @@ Partial Public Class listForm
                 ' A missing or unplayable sound file must not stop the cancel path. This stays in
                 ' effect for the rest of the sub.
                 On Error Resume Next
-                Dim Bye_bye_sound As New System.Media.SoundPlayer("poscans.wav")
-                Bye_bye_sound.Play()
+                Dim player As New System.Media.SoundPlayer("poscans.wav")
+                player.Play()
             Else
                 Beep()
             End If

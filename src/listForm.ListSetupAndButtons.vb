@@ -284,9 +284,9 @@ Partial Public Class listForm
     Private Sub OkListSetupBut(ByVal bot1 As Integer, ByVal bot2 As Integer)
         '  show invlist
 
-        Dim tf6 As String
-        Dim sv As Integer
-        Dim ft As Integer
+        Dim typeFilter As String
+        Dim staff As Integer
+        Dim payFilter As Integer
         LoadingLabel.Visible = True
 
         newIvListPanel.Visible = False
@@ -302,40 +302,40 @@ Partial Public Class listForm
         ReDim IvAray0(50000)
         '  find contents of sales box
         If SalesCk.Checked = True Then
-            sv = 0
+            staff = 0
         Else
             ' Combo index is shifted by one so that 0 can mean all. With nothing selected,
             ' SelectedIndex is -1, which also gives 0.
-            sv = salesCombo.SelectedIndex + 1
+            staff = salesCombo.SelectedIndex + 1
         End If
         If PayAllCk.Checked = True Then
-            ft = 0
+            payFilter = 0
         Else
-            ' ft: 0 = all, 1 = not paid, 2 = paid. If both boxes were ticked, paid would win
+            ' payFilter: 0 = all, 1 = not paid, 2 = paid. If both boxes were ticked, paid would win
             ' because it is tested last.
             If NotPaidCk.Checked = True Then
                 ' toptext was started by the All or One supplier buttons. The filter words are
                 ' appended to it here.
                 toptext = toptext & " Pending "
-                ft = 1
+                payFilter = 1
             End If
 
             If PaidCk.Checked = True Then
                 toptext = toptext & " Finalised "
-                ft = 2
+                payFilter = 2
             End If
 
         End If
 
         If FormAllCk.Checked = True Then
-            tf6 = "0"
+            typeFilter = "0"
 
         Else
             ' Only one type code is passed. When several types are ticked, the last one tested
             ' wins: PandA over Laybuy over Iv.
-            If IvCk.CheckState = 1 Then tf6 = "1"
-            If LaybuyCk.CheckState = 1 Then tf6 = "2"
-            If PandACk.CheckState = 1 Then tf6 = "3"
+            If IvCk.CheckState = 1 Then typeFilter = "1"
+            If LaybuyCk.CheckState = 1 Then typeFilter = "2"
+            If PandACk.CheckState = 1 Then typeFilter = "3"
 
         End If
 
@@ -370,7 +370,7 @@ Partial Public Class listForm
                 IvTopFile = Nothing
                 ' IvArayEndi carries over from book to book, so results from all books end up in
                 ' one list.
-                LOADInvListFile(myfile, IvArayEndi, FindText, sv, ft, tf6, custrecnum, bot1, bot2, 0, 1)
+                LOADInvListFile(myfile, IvArayEndi, FindText, staff, payFilter, typeFilter, custrecnum, bot1, bot2, 0, 1)
 
                 ' The warning is raised after each book that is over the limit, but the loop still
                 ' goes on to the next book.

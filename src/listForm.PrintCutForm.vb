@@ -15,7 +15,6 @@ Partial Public Class listForm
         Dim status$ = " "
         Dim top%, w%, I%
         Dim dueDay#, J%
-        Dim kk As Boolean
         Dim txt$
         If Val(CompSetup0.OprintLhead0) = 1 Or exportboxs = 1 Then
             PrintLetterhead(e)

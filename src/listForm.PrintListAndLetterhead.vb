@@ -14,11 +14,11 @@ Partial Public Class listForm
         Dim m As Double
         LL = IvAray0(AC).IPre0
         ' Val drops leading zeros and any text after the digits, e.g. "00123" prints as "123".
-        m = CDbl(Val(IvAray0(AC).recordnum0))
+        m = Val(IvAray0(AC).recordnum0)
         C = LL & m.ToString
         Call PrintText(e, C, 41, T, False)
         ' A linked account number is prefixed with "#" to mark it.
-        If CDbl(Val(IvAray0(AC).LinkedActnum0)) > 0 Then
+        If Val(IvAray0(AC).LinkedActnum0) > 0 Then
             m = Val(IvAray0(AC).Actnum0)
             C = "#" & m.ToString
             Call PrintText(e, C, 83, T, False)

@@ -367,7 +367,7 @@ Public Module ordModule
 
     ''' <summary>Capitals the first letter of each word and leaves the rest as typed.</summary>
     Public Function BCaseF(ByVal text As String) As String
-        Dim chars() As Char = CStr(text & "").ToCharArray()
+        Dim chars() As Char = (text & "").ToCharArray()
         For n As Integer = 0 To chars.Length - 1
             If n = 0 OrElse chars(n - 1) = " "c Then chars(n) = Char.ToUpper(chars(n))
         Next

@@ -399,7 +399,6 @@ SetNext:
     ''' Does nothing when already editing. New orders and InvMode 2 skip the lock and pin checks.
     ''' </summary>
     Private Sub editBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles editBut.Click
-        Dim TEST As Boolean
         If InvMode = 1 Then Exit Sub
         If Notepanel.Visible = True Then noteexitBut_Click(Nothing, Nothing)
         ReturnBut_Click(sender, e)
@@ -410,11 +409,10 @@ SetNext:
         'Networking  Check if already being edited and msg 
         If IvTopRec0.locktag0 = "1" Then
             ' No is the default; Yes overrides the tag and reloads the order.
-            TEST = MsgBox("This Order is tagged as being edited by another user." & vbCr & _
+            If MsgBox("This Order is tagged as being edited by another user." & vbCr & _
             "Please check, if not press Yes to override tag.", _
              MsgBoxStyle.DefaultButton2 + MsgBoxStyle.YesNo + _
-             MsgBoxStyle.Critical, "Networking Warning") = MsgBoxResult.No
-            If TEST Then Exit Sub
+             MsgBoxStyle.Critical, "Networking Warning") = MsgBoxResult.No Then Exit Sub
             loadOrder(Pre, InvNumber)
             fillOrderBoxs()
         End If

@@ -8,15 +8,10 @@ Partial Public Class ordTopForm
     Inherits System.Windows.Forms.Form
 
     Private Sub EmailBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmailBut.Click
-        Dim invRecs54 As String = Pre & "ordtop.iv4"
-        loadone(invRecs54, 0, InvNumber, 20, IvTopLn)
+        loadone(Pre & "ordtop.iv4", 0, InvNumber, 20, IvTopLn)
 
         If IvTopRec0.locktag0 = "1" Then
-            Dim RetVal1 As MsgBoxResult
-
-            RetVal1 = MsgBox("This Order is tagged as being edited by another user." & Chr(13) & "Please check, if not press Yes to override tag.", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Exclamation, "Networking Warning")
-
-            If RetVal1 = MsgBoxResult.No Then Exit Sub
+            If MsgBox("This Order is tagged as being edited by another user." & Chr(13) & "Please check, if not press Yes to override tag.", MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton2 + MsgBoxStyle.Exclamation, "Networking Warning") = MsgBoxResult.No Then Exit Sub
             ' A second confirmation is needed: the user must type OK in any case after answering
             ' Yes.
             If UCase(InputBox("Type 'OK' to Enter Network Locked Order", " Network Locked Order", "")) <> "OK" Then Exit Sub
@@ -218,8 +213,8 @@ no:
     End Sub
 
     Private Sub copyBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles copyBut.Click
-        Dim InvNumber5 As Integer
-        Dim Pre5 As String
+        Dim copyNumber As Integer
+        Dim copyPre As String
         If Notepanel.Visible = True Then noteexitBut_Click(Nothing, Nothing)
         loadone(Pre & "OrdTop.iv4", InvEndi, 1, 0, IvTopLn)
         utilform.inputPanel.Visible = True
@@ -235,16 +230,16 @@ no:
         ' A copy needs a prefix and at least one digit, such as "A1".
         If Len(Trim(Rub)) < 2 Then Exit Sub
         Rub = UCase(Trim(Rub))
-        Pre5 = Mid$(Rub, 1, 1)
-        InvNumber5 = Val(Mid$(Rub, 2, Len(Rub) - 1))
+        copyPre = Mid$(Rub, 1, 1)
+        copyNumber = Val(Mid$(Rub, 2, Len(Rub) - 1))
         ' This overwrites InvEndi with the source book's count; PasFile and the saved copy reload
         ' the current book's count.
-        loadone(Pre5 & "OrdTop.iv4", InvEndi, 1, 0, IvTopLn)
+        loadone(copyPre & "OrdTop.iv4", InvEndi, 1, 0, IvTopLn)
         If InvEndi = 0 Then GoTo PasFile
-        If (InvNumber5 < 1 Or InvNumber5 > InvEndi) Then GoTo PasFile
+        If (copyNumber < 1 Or copyNumber > InvEndi) Then GoTo PasFile
 
 
-        loadOrdertocopy(Pre5, InvNumber5)
+        loadOrdertocopy(copyPre, copyNumber)
         ' The copy always goes into the current book Pre, even when the source came from another
         ' prefix. InvNumber comes back 0 when no free slot exists.
         FindEmptyOrder(Pre & "OrdTop.iv4", 0, InvNumber, IvTopLn)

@@ -23,7 +23,7 @@ Partial Public Class ordTopForm
         toplabel.Text = Mid(toplabel.Text & Space(39), 1, 39)
         ' The record number goes through Val, so leading spaces and zeros are dropped. For
         ' example, "  0042" shows as 42.
-        invnumLabel.Text = IvTopRec0.IPre0 & CDbl(Val(IvTopRec0.recordnum0)).ToString
+        invnumLabel.Text = IvTopRec0.IPre0 & Val(IvTopRec0.recordnum0).ToString
         namebox.Text = Trim(IvTopRec0.name0)
         firstBox.Text = Trim(IvTopRec0.first0)
         contactBox.Text = Trim(IvTopRec0.contact0)
@@ -149,9 +149,9 @@ Partial Public Class ordTopForm
             ' 3-7 go to 5, and 8-9 go up to the next 10. For example, 12.34 becomes 12.35, 12.38
             ' becomes 12.40 and 12.32 becomes 12.30.
             Dim rounddol As Decimal = Val(Strings.Right(IvTopRec0.invTotal0, 1)) / 100
-            If CDbl(rounddol) < 0.03 Then tot = tot - rounddol
-            If CDbl(rounddol) > 0.02 And CDbl(rounddol) < 0.08 Then tot = tot - rounddol + 0.05
-            If CDbl(rounddol) > 0.07 Then tot = tot - rounddol + 0.1
+            If rounddol < 0.03 Then tot = tot - rounddol
+            If rounddol > 0.02 And rounddol < 0.08 Then tot = tot - rounddol + 0.05
+            If rounddol > 0.07 Then tot = tot - rounddol + 0.1
             IvTopRec0.invTotal0 = Format(tot, "0.00")
         Else
             IvTopRec0.invTotal0 = Format(totsell, "0.00")

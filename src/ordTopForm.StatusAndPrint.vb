@@ -475,11 +475,9 @@ Partial Public Class ordTopForm
     End Sub
 
     Private Sub PrnBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrnBut.Click
-        Dim a1 As String = Pre & "ordtop.iv4"
-        Dim b1 As Integer = 0
         ' Reads the order's top record first so that locktag0 can be checked before the whole
         ' order is loaded.
-        Call loadone(a1, b1, InvNumber, 20, IvTopLn)
+        Call loadone(Pre & "ordtop.iv4", 0, InvNumber, 20, IvTopLn)
         ' A lock tag of "1" needs two confirmations: Yes in the warning, then typing OK in any
         ' case. Either refusal stops the print.
         If IvTopRec0.locktag0 = "1" Then

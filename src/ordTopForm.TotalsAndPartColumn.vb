@@ -22,7 +22,7 @@ Partial Public Class ordTopForm
     Private Sub InvReTotal()
         subtot = 0 : subtax = 0 : totsell = 0 : totcost = 0 : totTax = 0
         totlabour = 0 : labourcost = 0 : totparts = 0 : Partscost = 0 : PointsTot = 0
-        Dim RR As Decimal
+        Dim rounddol As Decimal
         For I = 1 To 80
             ' Each line's points value is raised to at least the setup's points-per-dollar value.
             If Val(ivlist0(I).Points0) < Val(AllSetup0.PointsPerDoll0) Then
@@ -101,10 +101,10 @@ Partial Public Class ordTopForm
         If Val(CompSetup0.Oround0) = 1 Then
             IvTopRec0.invTotal0 = Format$(totsell, "0.00")
             tot = Val(IvTopRec0.invTotal0)
-            RR = (Val(Strings.Right(IvTopRec0.invTotal0, 1)) / 100)
-            If RR < 0.03 Then tot = tot - RR
-            If RR > 0.02 And RR < 0.08 Then tot = tot - RR + 0.05
-            If RR > 0.07 Then tot = tot - RR + 0.1
+            rounddol = (Val(Strings.Right(IvTopRec0.invTotal0, 1)) / 100)
+            If rounddol < 0.03 Then tot = tot - rounddol
+            If rounddol > 0.02 And rounddol < 0.08 Then tot = tot - rounddol + 0.05
+            If rounddol > 0.07 Then tot = tot - rounddol + 0.1
             IvTopRec0.invTotal0 = Format$(tot, "0.00")
         Else
             IvTopRec0.invTotal0 = Format$(totsell, "0.00")
