@@ -211,7 +211,7 @@ Partial Public Class listForm
         helpbox.Text = sender.tag
     End Sub
 
-    Private Sub perLabel_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PaidLabel.MouseEnter
+    Private Sub PaidLabel_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles PaidLabel.MouseEnter
         helpbox.Text = sender.tag
     End Sub
 

@@ -269,7 +269,7 @@ Partial Public Class ordTopForm
             MsgBox("Parts on Supplied Orders can not be changed." + vbCr + "To Edit, change Order Status to [Ordered Parts]'", MsgBoxStyle.Critical, "Edit Order Bottom")
         End If
     End Sub
-    Private Sub sellCol_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextBox241.MouseClick, TextBox261.MouseClick, TextBox262.MouseClick, TextBox263.MouseClick, TextBox264.MouseClick, TextBox265.MouseClick, TextBox266.MouseClick, _
+    Private Sub qtyCol_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextBox241.MouseClick, TextBox261.MouseClick, TextBox262.MouseClick, TextBox263.MouseClick, TextBox264.MouseClick, TextBox265.MouseClick, TextBox266.MouseClick, _
                 TextBox267.MouseClick, TextBox268.MouseClick, TextBox269.MouseClick, TextBox270.MouseClick, TextBox271.MouseClick, TextBox272.MouseClick, TextBox273.MouseClick, TextBox274.MouseClick, TextBox275.MouseClick, TextBox276.MouseClick, _
                 TextBox277.MouseClick, TextBox278.MouseClick, TextBox279.MouseClick, TextBox280.MouseClick, TextBox281.MouseClick, TextBox282.MouseClick, TextBox283.MouseClick, TextBox284.MouseClick, TextBox285.MouseClick, TextBox286.MouseClick, _
                 TextBox287.MouseClick, TextBox288.MouseClick, TextBox289.MouseClick, TextBox290.MouseClick, TextBox291.MouseClick, TextBox292.MouseClick, TextBox293.MouseClick, TextBox294.MouseClick, TextBox295.MouseClick, TextBox296.MouseClick, _
@@ -298,7 +298,7 @@ Partial Public Class ordTopForm
             MsgBox("Parts on Supplied Orders can not be changed." + vbCr + "To Edit, change Order Status to [Ordered Parts]'", MsgBoxStyle.Critical, "Edit Order Bottom")
         End If
     End Sub
-  Private Sub qtyCol_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextBox321.MouseClick, TextBox361.MouseClick, TextBox362.MouseClick, TextBox363.MouseClick, TextBox364.MouseClick, TextBox365.MouseClick, TextBox366.MouseClick, _
+  Private Sub receivedCol_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextBox321.MouseClick, TextBox361.MouseClick, TextBox362.MouseClick, TextBox363.MouseClick, TextBox364.MouseClick, TextBox365.MouseClick, TextBox366.MouseClick, _
                 TextBox367.MouseClick, TextBox368.MouseClick, TextBox369.MouseClick, TextBox370.MouseClick, TextBox371.MouseClick, TextBox372.MouseClick, TextBox373.MouseClick, TextBox374.MouseClick, TextBox375.MouseClick, TextBox376.MouseClick, _
                 TextBox377.MouseClick, TextBox378.MouseClick, TextBox379.MouseClick, TextBox380.MouseClick, TextBox341.MouseClick, TextBox342.MouseClick, TextBox343.MouseClick, TextBox344.MouseClick, TextBox345.MouseClick, TextBox346.MouseClick, _
                 TextBox347.MouseClick, TextBox348.MouseClick, TextBox349.MouseClick, TextBox350.MouseClick, TextBox351.MouseClick, TextBox352.MouseClick, TextBox353.MouseClick, TextBox354.MouseClick, TextBox355.MouseClick, TextBox356.MouseClick, _

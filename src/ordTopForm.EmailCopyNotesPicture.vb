@@ -305,7 +305,7 @@ PasFile:
         saveone("SNamedata.bw1", 0, custrecnum, 10, custln)
     End Sub
 
-    Private Sub NotesBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles noteBut.Click
+    Private Sub noteBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles noteBut.Click
         custrecnum = Val(IvTopRec0.Actnum0)
         Notepanel.Visible = True
         ' Notes are a separate record of length 2000 per customer. noteexitBut writes the box

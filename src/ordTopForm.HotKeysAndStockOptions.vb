@@ -8,7 +8,7 @@ Partial Public Class ordTopForm
    Private Sub namebox_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles namebox.Leave, contactBox.Leave, firstBox.Leave, addBox.Leave
        sender.text = BCaseF(sender.text.ToString)
    End Sub
-   Private Sub pointTxtBox_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AllBut.MouseEnter
+   Private Sub AllBut_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AllBut.MouseEnter
        helpbox.Text = sender.tag
    End Sub
    Private Sub CEmailBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CEmailBut.Click
@@ -84,7 +84,7 @@ EndMail:
        newinvtag = 0
        PayInvBut_Click(sender, e)
    End Sub
-   Private Sub partpay2but_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles partpayBut.Click
+   Private Sub partpayBut_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles partpayBut.Click
        viewBut_Click(sender, e)
        newinvtag = 0
        PartFillBut_Click(sender, e)
@@ -381,7 +381,7 @@ Defaults:
 
    End Sub
 
-   Private Sub askQutCk_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles askQutCk.Click, AskPriceCk.Click, listfullCk.Click, scanbackCk.Click
+   Private Sub askQutCk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles askQutCk.Click, AskPriceCk.Click, listfullCk.Click, scanbackCk.Click
        ScanBox.Select()
    End Sub
 

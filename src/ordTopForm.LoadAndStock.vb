@@ -1,6 +1,6 @@
 Partial Public Class ordTopForm
     Inherits System.Windows.Forms.Form
-    Private Sub InvTopForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ordTopForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' Row n uses five boxes that are 80 apart: part TextBoxn, cost n+80, tax n+160, quantity
         ' n+240, received n+320. For example, row 5 is TextBox5, 85, 165, 245 and 325. Rows run 1
@@ -630,7 +630,7 @@ Partial Public Class ordTopForm
     ''' This runs every time the form is shown, not just once, so the order boxes are refilled from
     ''' the current data on each show.
     ''' </summary>
-    Private Sub InvTopForm_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
+    Private Sub ordTopForm_VisibleChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.VisibleChanged
         If Me.Visible Then
             Application.DoEvents()
             JobL.Text = "Job No."

@@ -83,7 +83,7 @@ Partial Public Class ordTopForm
     ''' TextBox321 to TextBox400 form the received column, and the same set is wired to the Enter
     ''' and Leave handlers below.
     ''' </summary>
-    Private Sub recevedcol_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
+    Private Sub receivedCol_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
         TextBox361.MouseEnter, TextBox362.MouseEnter, TextBox363.MouseEnter, TextBox364.MouseEnter, _
         TextBox365.MouseEnter, TextBox366.MouseEnter, TextBox367.MouseEnter, TextBox368.MouseEnter, TextBox369.MouseEnter, _
         TextBox370.MouseEnter, TextBox371.MouseEnter, TextBox372.MouseEnter, TextBox373.MouseEnter, TextBox374.MouseEnter, _
@@ -106,7 +106,7 @@ Partial Public Class ordTopForm
 
     End Sub
 
-    Private Sub recevedCol_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
+    Private Sub receivedCol_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
         TextBox361.Enter, TextBox362.Enter, TextBox363.Enter, TextBox364.Enter, TextBox365.Enter, TextBox366.Enter, _
         TextBox367.Enter, TextBox368.Enter, TextBox369.Enter, TextBox370.Enter, TextBox371.Enter, TextBox372.Enter, _
         TextBox373.Enter, TextBox374.Enter, TextBox375.Enter, TextBox376.Enter, TextBox377.Enter, TextBox378.Enter, _
@@ -145,7 +145,7 @@ Partial Public Class ordTopForm
 
     End Sub
 
-    Private Sub recevedCol_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
+    Private Sub receivedCol_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
         TextBox361.Leave, TextBox362.Leave, TextBox363.Leave, TextBox364.Leave, TextBox365.Leave, _
         TextBox366.Leave, TextBox367.Leave, TextBox368.Leave, TextBox369.Leave, TextBox370.Leave, TextBox371.Leave, _
         TextBox372.Leave, TextBox373.Leave, TextBox374.Leave, TextBox375.Leave, TextBox376.Leave, TextBox377.Leave, _
@@ -331,7 +331,7 @@ Partial Public Class ordTopForm
 
     End Sub
 
-    Private Sub InvTopForm_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseClick
+    Private Sub ordTopForm_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseClick
         Beep()
         If InvMode = 0 Then
             editBut_Click(sender, e)

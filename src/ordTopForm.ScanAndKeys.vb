@@ -292,7 +292,7 @@ End157:
         typedIn = ""
     End Sub
 
-    Private Sub InvTopForm_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
+    Private Sub ordTopForm_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown
 
 
         If e.KeyData = Keys.F1 Then
