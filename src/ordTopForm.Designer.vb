@@ -259,11 +259,6 @@ Partial Public Class ordTopForm
     Friend WithEvents TextBox218 As System.Windows.Forms.TextBox
 
 #End Region
-#Region "Class Level Variables"
-#End Region
-#Region "Procedures"
-
-#End Region
     Friend WithEvents TextBox219 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox220 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox241 As System.Windows.Forms.TextBox
@@ -365,35 +360,35 @@ Partial Public Class ordTopForm
     Friend WithEvents TextBox299 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox300 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox321 As System.Windows.Forms.TextBox
-  ''' <summary>
-  ''' WithEvents lets handlers in this class attach through Handles clauses. Assigning a new TextBox
-  ''' to one of these fields moves those handlers to the new box and unhooks the old one.
-  ''' </summary>
-  Friend WithEvents TextBox302 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox303 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox304 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox305 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox306 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox307 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox308 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox309 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox310 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox311 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox312 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox313 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox314 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox315 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox316 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox317 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox318 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox319 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox320 As System.Windows.Forms.TextBox
-  ''' <summary>
-  ''' Renaming or removing any of these fields stops every Handles clause naming it from compiling.
-  ''' </summary>
-  Friend WithEvents TextBox224 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox225 As System.Windows.Forms.TextBox
-  Friend WithEvents TextBox226 As System.Windows.Forms.TextBox
+    ''' <summary>
+    ''' WithEvents lets handlers in this class attach through Handles clauses. Assigning a new TextBox
+    ''' to one of these fields moves those handlers to the new box and unhooks the old one.
+    ''' </summary>
+    Friend WithEvents TextBox302 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox303 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox304 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox305 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox306 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox307 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox308 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox309 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox310 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox311 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox312 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox313 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox314 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox315 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox316 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox317 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox318 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox319 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox320 As System.Windows.Forms.TextBox
+    ''' <summary>
+    ''' Renaming or removing any of these fields stops every Handles clause naming it from compiling.
+    ''' </summary>
+    Friend WithEvents TextBox224 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox225 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox226 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox361 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox362 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox363 As System.Windows.Forms.TextBox
@@ -588,24 +583,24 @@ Partial Public Class ordTopForm
     Friend WithEvents TextBox399 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox400 As System.Windows.Forms.TextBox
     Friend WithEvents TextBox301 As System.Windows.Forms.TextBox
-	''' <summary>
-	''' WithEvents lets handler methods bind to these controls through Handles clauses. Assigning a
-	''' new control to one of these fields moves its handlers to that control, so a replacement
-	''' control must be assigned through the field to keep its handlers.
-	''' </summary>
-	Friend WithEvents m1 As System.Windows.Forms.Button
-	Friend WithEvents HotkeyExit As System.Windows.Forms.Button
-	Friend WithEvents b7 As System.Windows.Forms.Button
-	Friend WithEvents b6 As System.Windows.Forms.Button
-	Friend WithEvents b5 As System.Windows.Forms.Button
-	Friend WithEvents b4 As System.Windows.Forms.Button
-	Friend WithEvents b3 As System.Windows.Forms.Button
-	Friend WithEvents b2 As System.Windows.Forms.Button
-	Friend WithEvents b33 As System.Windows.Forms.Button
-	Friend WithEvents b25 As System.Windows.Forms.Button
-	Friend WithEvents b17 As System.Windows.Forms.Button
-	Friend WithEvents b9 As System.Windows.Forms.Button
-	Friend WithEvents b1 As System.Windows.Forms.Button
+    ''' <summary>
+    ''' WithEvents lets handler methods bind to these controls through Handles clauses. Assigning a
+    ''' new control to one of these fields moves its handlers to that control, so a replacement
+    ''' control must be assigned through the field to keep its handlers.
+    ''' </summary>
+    Friend WithEvents m1 As System.Windows.Forms.Button
+    Friend WithEvents HotkeyExit As System.Windows.Forms.Button
+    Friend WithEvents b7 As System.Windows.Forms.Button
+    Friend WithEvents b6 As System.Windows.Forms.Button
+    Friend WithEvents b5 As System.Windows.Forms.Button
+    Friend WithEvents b4 As System.Windows.Forms.Button
+    Friend WithEvents b3 As System.Windows.Forms.Button
+    Friend WithEvents b2 As System.Windows.Forms.Button
+    Friend WithEvents b33 As System.Windows.Forms.Button
+    Friend WithEvents b25 As System.Windows.Forms.Button
+    Friend WithEvents b17 As System.Windows.Forms.Button
+    Friend WithEvents b9 As System.Windows.Forms.Button
+    Friend WithEvents b1 As System.Windows.Forms.Button
     Friend WithEvents hotkeyBut As System.Windows.Forms.Button
     Friend WithEvents hotkeyCk As System.Windows.Forms.CheckBox
     Friend WithEvents Label137 As System.Windows.Forms.Label
