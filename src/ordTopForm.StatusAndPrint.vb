@@ -69,14 +69,14 @@ Partial Public Class ordTopForm
                 ' This pass runs while Stat0 still holds the old code, with 0 as the last
                 ' argument. The pass after the code changes uses the new code and 1. Running them
                 ' in the other order would put both passes under the new code.
-                Call AdjustStockAndSales((ivlist0(I)), IvTopRec0.Stat0, 0, 0, 0)
+                Call AdjustStockAndSales(ivlist0(I), IvTopRec0.Stat0, 0, 0, 0)
                 I = I + 1
             Loop Until I = 81
             IvTopRec0.Stat0 = "P"
             If MsgBox("Do you wish to Add the Stock to the stock book", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Remove Stock") = MsgBoxResult.Yes Then
                 I = 1
                 Do
-                    Call AdjustStockAndSales((ivlist0(I)), IvTopRec0.Stat0, 0, 0, 1)
+                    Call AdjustStockAndSales(ivlist0(I), IvTopRec0.Stat0, 0, 0, 1)
                     ' When stock is added, each row is marked fully received by copying the
                     ' ordered quantity. Otherwise the received figures are blanked.
                     ivlist0(I).TotQtyRecv0 = ivlist0(I).Qty0
@@ -152,7 +152,7 @@ Partial Public Class ordTopForm
             IvTopRec0.Stat0 = "Q" 'and load back with new stat code!
             I = 1
             Do
-                Call AdjustStockAndSales((ivlist0(I)), IvTopRec0.Stat0, 0, 0, 1)
+                Call AdjustStockAndSales(ivlist0(I), IvTopRec0.Stat0, 0, 0, 1)
                 IvListOrig0(I) = ivlist0(I)
                 I = I + 1
             Loop Until I = 81
@@ -220,7 +220,7 @@ Partial Public Class ordTopForm
                         ivlist0(I).CurrQtyRecv0 = Val(ivlist0(I).Qty0) - Val(ivlist0(I).TotQtyRecv0)
                     End If
                 End If
-                Call AdjustStockAndSales((ivlist0(I)), IvTopRec0.Stat0, 0, 0, 1)
+                Call AdjustStockAndSales(ivlist0(I), IvTopRec0.Stat0, 0, 0, 1)
                 IvListOrig0(I) = ivlist0(I)
                 I = I + 1
             Loop Until I = 81
@@ -255,7 +255,7 @@ Partial Public Class ordTopForm
             End If
             I = 1
             Do
-                Call AdjustStockAndSales((ivlist0(I)), IvTopRec0.Stat0, 0, 0, 0)
+                Call AdjustStockAndSales(ivlist0(I), IvTopRec0.Stat0, 0, 0, 0)
                 I = I + 1
             Loop Until I = 81
 
@@ -291,7 +291,7 @@ Partial Public Class ordTopForm
                 If MsgBox("Do you wish to remove Stock from the stock book", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Remove Stock") = MsgBoxResult.Yes Then
                     I = 1
                     Do
-                        Call AdjustStockAndSales((ivlist0(I)), IvTopRec0.Stat0, 0, 0, 1)
+                        Call AdjustStockAndSales(ivlist0(I), IvTopRec0.Stat0, 0, 0, 1)
                         I = I + 1
                     Loop Until I = 81
                 End If
@@ -314,7 +314,7 @@ Partial Public Class ordTopForm
             IvTopRec0.Stat0 = "R"
             I = 1
             Do
-                Call AdjustStockAndSales((ivlist0(I)), IvTopRec0.Stat0, 0, 0, 1)
+                Call AdjustStockAndSales(ivlist0(I), IvTopRec0.Stat0, 0, 0, 1)
                 I = I + 1
             Loop Until I = 81
             Call resetstats()
@@ -372,13 +372,13 @@ Partial Public Class ordTopForm
             End If
             I = 1
             Do
-                Call AdjustStockAndSales((ivlist0(I)), IvTopRec0.Stat0, 0, 0, 0)
+                Call AdjustStockAndSales(ivlist0(I), IvTopRec0.Stat0, 0, 0, 0)
                 I = I + 1
             Loop Until I = 81
             IvTopRec0.Stat0 = "C"
             I = 1
             Do
-                Call AdjustStockAndSales((ivlist0(I)), IvTopRec0.Stat0, 0, 0, 1)
+                Call AdjustStockAndSales(ivlist0(I), IvTopRec0.Stat0, 0, 0, 1)
                 ' Each returned row is shown as fully credited by copying Qty0 into TotQtyRecv0.
                 ivlist0(I).TotQtyRecv0 = ivlist0(I).Qty0
                 ivlist0(I).CurrQtyRecv0 = " "
