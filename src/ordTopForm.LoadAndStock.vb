@@ -832,12 +832,12 @@ line:
         On Error Resume Next
 
         If FileListBox.SelectedIndex > -1 And Trim(FileListBox.Text) <> "" Then
-            Dim DPNAME As String = (Trim(FileListBox.Text))
+            Dim partFile As String = Trim(FileListBox.Text)
             ' The last four characters, the ".Pbf" extension, are dropped. For example,
             ' "Parts.Pbf" becomes "Parts" before BCaseF.
-            DPNAME = BCaseF(Mid(DPNAME, 1, Len(DPNAME) - 4))
-            fileBox.Text = DPNAME
-            CompSetup0.PartFileName0 = DPNAME
+            partFile = BCaseF(Mid(partFile, 1, Len(partFile) - 4))
+            fileBox.Text = partFile
+            CompSetup0.PartFileName0 = partFile
             ' The chosen file is saved in this computer's own order setup file, and the parts are
             ' reloaded from it straight away.
             saveone("OrdSetup" & computer & ".fil", 0, 1, 7, compsetupln)

@@ -10,12 +10,12 @@ Partial Public Class ordTopForm
         On Error Resume Next
         FileListBox.Visible = False
         Me.fileBox.Enabled = True
-        Dim Thisone As String
+        Dim partFile As String
         If Trim(fileBox.Text) = "" Then ' if no file name takes linkvar FILENAME as the file to open  
         Else                            ' ortherwise  accepts a keyed in file name                
-            Thisone = BCaseF(Trim(fileBox.Text))
-            If FILENAME <> Thisone Then
-                FILENAME = BCaseF(Thisone)
+            partFile = BCaseF(Trim(fileBox.Text))
+            If FILENAME <> partFile Then
+                FILENAME = BCaseF(partFile)
                 Me.Cursor = Cursors.WaitCursor
                 ' Reloads the part file only when the typed name differs from FILENAME. A blank
                 ' box keeps the current file and just rebuilds the list.
