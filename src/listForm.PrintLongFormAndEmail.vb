@@ -46,7 +46,7 @@ Partial Public Class listForm
             txt = Format(Val(IvTopRec0.invTotal0), "currency")
             PrintText(e, txt, 768, top) : top = top + 19
             If Val(IvTopRec0.PartPaid0) <> 0 Or IvTopRec0.Stat0 = "P" Or IvTopRec0.Stat0 = "C" Then
-                ' P and dueDay mean the whole total was filled or credited, so the outstanding amount
+                ' P and C mean the whole total was filled or credited, so the outstanding amount
                 ' is always printed as 0.
                 If IvTopRec0.Stat0 = "P" Or IvTopRec0.Stat0 = "C" Then
                     If IvTopRec0.Stat0 = "P" Then txt = "Filled Amount" : PrintText(e, txt, 625, top)

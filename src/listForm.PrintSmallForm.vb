@@ -23,7 +23,7 @@ Partial Public Class listForm
         ' this.
         w = TextWidth(e, Rub)
         ' This centres the title in a 250-wide area. A 100-wide title starts 75 in from the header
-        ' top.
+        ' x.
         PrintText(e, Rub, Val(HEAD0(1).width0) + ((250 - w) / 2), CInt(Val(HEAD0(1).height0)) + 5, True)
 
         Q = 660
@@ -102,7 +102,7 @@ Partial Public Class listForm
         top1 = 705
         If CompSetup0.OPrintSpare0 = "1" And (Trim(IvTopRec0.spare10) <> "") Then
             Dim colWidth As Single
-            ' Each custom field is centred in a 140-wide column, at top 15 and top 170.
+            ' Each custom field is centred in a 140-wide column, at x 15 and x 170.
             colWidth = 1.4 * 100
             w = ((colWidth - TextWidth(e, Trim(AllSetup0.OrdSpareName0))) / 2)
             PrintText(e, Trim(AllSetup0.OrdSpareName0), 15 + w, top1, True)
